@@ -1,0 +1,4 @@
+Namespace My
+    Friend Class MyApplication1
+    End Class
+End Namespace

@@ -1,0 +1,267 @@
+Imports System.Drawing.Text
+Imports System.Data.SqlClient
+Imports System.Drawing.Printing
+
+
+Public Class PDF58mm
+    Dim conexion, conexion2 As New Conexion
+    Public dato, datocolumna, datotabla As String
+    Public Detalle_v_n, det_fac_not As String
+    Dim sucursalgenera As String
+
+    Dim printDoc As New PrintDocument()
+    Dim currentPage As Integer = 0
+    Dim itemsPerPage As Integer = 10
+    Dim totalItems As Integer = 0
+
+    Dim preview As New PrintPreviewDialog()
+
+    Public Sub mostrar()
+        AddHandler printDoc.PrintPage, AddressOf print_PrintPage
+        Dim paperSize As New PaperSize("58mm", 200, 850)
+        printDoc.DefaultPageSettings.PaperSize = paperSize
+
+        totalItems = 20
+
+        Dim totalPages As Integer = Math.Ceiling(totalItems / itemsPerPage)
+
+        currentPage = 0
+
+        preview.PrintPreviewControl.Zoom = 1.0
+        preview.Document = printDoc
+        preview.Show()
+        Dim siguiente As New Button()
+        siguiente.Text = "Siguiente página"
+        AddHandler siguiente.Click, Sub()
+                                        currentPage += 1
+
+                                        If currentPage >= totalPages Then
+                                            preview.Close()
+                                        Else
+
+                                            preview.PrintPreviewControl.InvalidatePreview()
+                                        End If
+                                    End Sub
+        preview.Controls.Add(siguiente)
+        AddHandler preview.FormClosing, AddressOf preview_FormClosing
+        preview.Show()
+
+
+
+        ' Crear un temporizador para cerrar automáticamente después de 15 segundos
+        Dim timer As New Timer()
+        timer.Interval = 15000
+        AddHandler timer.Tick, Sub()
+                                   preview.Close()
+                                   timer.Stop()
+                               End Sub
+        timer.Start()
+    End Sub
+
+    Private Sub preview_FormClosing(sender As Object, e As FormClosingEventArgs)
+
+    End Sub
+
+    Public Sub mostrar2()
+        Dim pd As New PrintDocument()
+        AddHandler pd.PrintPage, AddressOf print_PrintPage
+        pd.Print()
+    End Sub
+
+    Public Sub impresionfactura()
+        conexion2.consultatext("SELECT * FROM Parametros where UsuarioId = '" & Form1.Label4.Text & "'")
+        sucursalgenera = conexion2.dr.Item("sucursalgenera").ToString
+        conexion2.conexion.Close()
+
+    End Sub
+
+
+    Private Sub print_PrintPage(sender As Object, e As PrintPageEventArgs)
+        conexion.consultatext("SELECT * FROM " & datotabla & " where " & datocolumna & " = '" & dato & "'")
+        Dim clienteid As String = conexion.dr.Item("ClienteId")
+        Dim FechaFac As String = conexion.dr.Item("ComprobantevFecha").ToString
+        Dim Comprobante As String = conexion.dr.Item("ComprobantevNumero").ToString
+        Dim subTotal As String = conexion.dr.Item("ComprobantevSubtotal").ToString
+        Dim subTotal12 As String = conexion.dr.Item("ComprobantevSubtotal12").ToString
+        Dim subTotal0 As String = conexion.dr.Item("ComprobantevSubtotal0").ToString
+        Dim SubtotalIva As String = conexion.dr.Item("ComprobantevIvatotal").ToString
+        Dim Total As String = conexion.dr.Item("ComprobantevTotal").ToString
+        Dim claveacceso As String = conexion.dr.Item("Docsri").ToString
+        Dim claveacceso2 As String = Mid(claveacceso, 26, 25)
+        claveacceso = Mid(claveacceso, 1, 25)
+        Dim facturaId As String = conexion.dr.Item("ComprobantevId")
+        conexion.conexion.Close()
+
+        conexion.consultatext("SELECT * FROM Clientes where ClienteId = '" & clienteid & "'")
+        Dim Cedula As String = conexion.dr.Item("ClienteCiruc").ToString
+        Dim NombreCliente As String = conexion.dr.Item("ClienteNombre").ToString
+        Dim direccion As String = conexion.dr.Item("ClienteDireccion").ToString
+        conexion.conexion.Close()
+
+        conexion.consultatext("SELECT * FROM Empresas where EmpresaRuc = '" & Form1.Label5.Text & "'")
+        Dim Ruc As String = conexion.dr.Item("EmpresaRuc").ToString
+        Dim EmpresaId As String = conexion.dr.Item("EmpresaId").ToString
+        Dim NombreE As String = conexion.dr.Item("EmpresaPropietario").ToString
+        Dim NombreS As String = conexion.dr.Item("EmpresaNombre").ToString
+        Dim Direccionv As String = conexion.dr.Item("EmpresaDireccion").ToString
+        conexion.conexion.Close()
+
+
+        Dim Y As Integer = 0
+        Dim Y2 As Integer = 1
+        Dim Yy3 As Integer = 0
+        Dim sf As New StringFormat(StringFormatFlags.DirectionRightToLeft)
+        Dim x As Integer = 5
+        Dim Col3 As Integer = 155
+
+
+        ''''''''''''''''PARAMETROS PARA IMPRIMIR SI LA FACTURA ES DE SUCURSAL SI NO DE 1 EMPRESA
+
+        'leer parametro de usuario
+
+
+        impresionfactura()
+        If sucursalgenera = "1" Or sucursalgenera = "" Then
+            conexion.consultatext("SELECT * FROM Tbdatosfacturacionelectronicas where FkEmpresa = '" & EmpresaId & "'")
+            If conexion.dr.Item("Dfeimagen") = "no" Then
+                e.Graphics.DrawString("NO LOGO", New Font("Arial", 13, FontStyle.Bold), Brushes.Black, 25, 0)
+            Else
+                Dim URL = Convert.ToString(conexion.dr.Item("Dfeimagen"))
+                Dim imagen = Image.FromFile(URL)
+                e.Graphics.DrawImage(imagen, 10, 0, 160, 160)
+            End If
+        ElseIf sucursalgenera = 2 Then
+            Col3 = Col3 - 150
+        End If
+        conexion.conexion.Close()
+
+        e.Graphics.DrawString(NombreS, New Font("Tahoma", 8, FontStyle.Bold), Brushes.Black, 20, Col3)
+        Col3 = Col3 + 15
+        e.Graphics.DrawString(Ruc, New Font("Verdana", 8, FontStyle.Bold), Brushes.Black, 20, Col3)
+        Col3 = Col3 + 20
+        e.Graphics.DrawString("SUCURSAL", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 0, Col3)
+        e.Graphics.DrawString(Mid(Comprobante, 1, 3), New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 70, Col3)
+        Col3 = Col3 + 15
+        e.Graphics.DrawString("DIRECCION:", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 0, Col3)
+        e.Graphics.DrawString(Direccionv, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 70, Col3)
+        Col3 = Col3 + 15
+        e.Graphics.DrawString("**************************************" & Y2, New Font("Verdana", 6, FontStyle.Bold), Brushes.Black, 0, Col3)
+
+        Dim Cabecera As String
+        If Detalle_v_n = "DetalleVenta" Then
+            Cabecera = "FACTURA"
+        ElseIf Detalle_v_n = "DetalleNota" Then
+            Cabecera = "ESTIMADO"
+        End If
+
+        Col3 = Col3 + 10
+        e.Graphics.DrawString(Cabecera & " PROFORMA", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, 25, Col3)
+
+        Col3 = Col3 + 20
+        e.Graphics.DrawString("Comprobante:", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 15, Col3)
+        e.Graphics.DrawString(Comprobante, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 85, Col3)
+        Col3 = Col3 + 20
+        e.Graphics.DrawString("Datos del Cliente", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 15, Col3)
+        Col3 = Col3 + 15
+        e.Graphics.DrawString("Nombre:", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 15, Col3)
+        e.Graphics.DrawString(NombreCliente, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 85, Col3)
+        Col3 = Col3 + 15
+        e.Graphics.DrawString("Cedula:", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 15, Col3)
+        e.Graphics.DrawString(Cedula, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 85, Col3)
+        Col3 = Col3 + 15
+        e.Graphics.DrawString("Direccion:", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 15, Col3)
+        e.Graphics.DrawString(direccion, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 85, Col3)
+        Col3 = Col3 + 15
+        e.Graphics.DrawString("Fecha:", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 15, Col3)
+        e.Graphics.DrawString(FechaFac, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 85, Col3)
+        Col3 = Col3 + 15
+        e.Graphics.DrawString("*****************************************", New Font("Verdana", 6, FontStyle.Bold), Brushes.Black, 0, Col3)
+        Col3 = Col3 + 15
+        e.Graphics.DrawString("Descripcion", New Font("Arial", 7, FontStyle.Bold), Brushes.Blue, x, Col3)
+        x = x + 80
+        e.Graphics.DrawString("Cant.", New Font("Arial", 7, FontStyle.Bold), Brushes.Blue, x, Col3)
+        x = x + 28
+        e.Graphics.DrawString("P.UNI", New Font("Arial", 7, FontStyle.Bold), Brushes.Blue, x, Col3)
+        x = x + 31
+        e.Graphics.DrawString("P.TOTAL", New Font("Arial", 7, FontStyle.Bold), Brushes.Blue, x, Col3)
+        x = x - 140
+        Col3 = Col3 + 15
+
+        Dim dgvGrid_Detalle_Producto11 As New DataGridView
+        conexion.consulta("select ProductoId, DetallevCantidad, DetallevValor, DetallevTotal FROM " & Detalle_v_n & " where ComprobantevId = '" & facturaId & "'")
+        dgvGrid_Detalle_Producto11.DataSource = conexion.dv
+
+        Dim Items As Integer = (conexion.dv.Count.ToString)
+
+        For Y = Y To conexion.dv.Count.ToString - 1
+
+            ''''''''''''''''''''''''''''''''''
+            If Yy3 = 41 Then
+                Yy3 = 0
+                Y2 = Y2 + 1
+                e.HasMorePages = True
+                Exit For
+            End If
+            ''''''''''''''''''''''''''''''''''
+            conexion.consultatext("SELECT * FROM Productos where ProductoId = '" & conexion.dv(Y).Row(0).ToString & "'")
+            Dim descripcion As String = conexion.dr.Item("ProductoDescripcion").ToString
+            conexion.conexion.Close()
+            descripcion = Mid(descripcion, 1, 15)
+            e.Graphics.DrawString(descripcion, New Font("Arial", 6, FontStyle.Bold), Brushes.Black, x, Col3)
+            x = x + 105
+            e.Graphics.DrawString(CInt(conexion.dv(Y).Row(1).ToString), New Font("Arial", 6, FontStyle.Bold), Brushes.Black, x, Col3, sf)
+            x = x + 30
+            e.Graphics.DrawString(conexion.dv(Y).Row(2).ToString, New Font("Arial", 6, FontStyle.Bold), Brushes.Black, x, Col3, sf)
+            e.Graphics.DrawString("████████████████████████████████████████     ", New Font("Arial", 6, FontStyle.Regular), Brushes.White, x, Col3)
+            x = x + 10
+            e.Graphics.DrawString(conexion.dv(Y).Row(3).ToString, New Font("Arial", 6, FontStyle.Bold), Brushes.Black, x, Col3)
+            x = 5
+            Col3 = Col3 + 12
+
+            Yy3 = Yy3 + 1
+        Next
+        Col3 = Col3 + 10
+        x = x + 70
+        e.Graphics.DrawString("Sub total:", New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3)
+        x = x + 100
+        e.Graphics.DrawString(subTotal, New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3, sf)
+        Col3 = Col3 + 10
+        x = x - 100
+        e.Graphics.DrawString("Sub-IVA:", New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3)
+        x = x + 100
+        e.Graphics.DrawString(subTotal12, New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3, sf)
+        Col3 = Col3 + 10
+        x = x - 100
+        e.Graphics.DrawString("Sub-0:", New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3)
+        x = x + 100
+        e.Graphics.DrawString(subTotal0, New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3, sf)
+        Col3 = Col3 + 10
+        x = x - 100
+        e.Graphics.DrawString("IVA:", New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3)
+        x = x + 100
+        e.Graphics.DrawString(SubtotalIva, New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3, sf)
+        Col3 = Col3 + 10
+        x = x - 100
+        e.Graphics.DrawString("Total:", New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3)
+        x = x + 100
+        e.Graphics.DrawString(Total, New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3, sf)
+        Col3 = Col3 + 20
+
+        x = x - 130
+        e.Graphics.DrawString("Gracias por su compra", New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3)
+        Col3 = Col3 + 25
+        x = x - 25
+        e.Graphics.DrawString("Clave de Acceso - Autorizacion", New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3)
+        Col3 = Col3 + 15
+        x = x + 145
+        e.Graphics.DrawString(claveacceso, New Font("Arial", 7, FontStyle.Regular), Brushes.Black, x, Col3, sf)
+        Col3 = Col3 + 15
+        x = x - 1
+        e.Graphics.DrawString(claveacceso2, New Font("Arial", 7, FontStyle.Regular), Brushes.Black, x, Col3, sf)
+        Col3 = Col3 + 20
+        x = x + 20
+        e.Graphics.DrawString(".", New Font("Arial", 7, FontStyle.Regular), Brushes.Black, x, Col3, sf)
+        e.HasMorePages = False
+    End Sub
+
+End Class
