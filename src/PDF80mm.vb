@@ -256,7 +256,7 @@ Public Class PDF80mm
                 Exit For
             End If
 
-            conexion.consultatext("SELECT * FROM Productos where ProductoId = " & Literal(conexion.dv().Item(item).Row(0).ToString))
+            conexion.consultatext("SELECT * FROM Productos where ProductoId = " & Literal(conexion.dv.Item(item).Row(0).ToString))
 
 
             Dim descripcion_producto As String = conexion.dr.Item("ProductoDescripcion").ToString
@@ -272,12 +272,12 @@ Public Class PDF80mm
             px = px + 140
             ' CInt rounds a fractional quantity to the nearest whole number, with halves going to
             ' the even one.
-            e.Graphics.DrawString(CInt(conexion.dv().Item(item).Row(1).ToString), New Font("Arial", 8, FontStyle.Bold), Brushes.Black, px, py, formato)  ''Cantidad
+            e.Graphics.DrawString(CInt(conexion.dv.Item(item).Row(1).ToString), New Font("Arial", 8, FontStyle.Bold), Brushes.Black, px, py, formato)  ''Cantidad
             px = px + 40
-            e.Graphics.DrawString(conexion.dv().Item(item).Row(2).ToString, New Font("Arial", 8, FontStyle.Bold), Brushes.Black, px, py, formato) ''Valor Unitario
+            e.Graphics.DrawString(conexion.dv.Item(item).Row(2).ToString, New Font("Arial", 8, FontStyle.Bold), Brushes.Black, px, py, formato) ''Valor Unitario
             e.Graphics.DrawString("████████████████████████████████████████     ", New Font("Arial", 7, FontStyle.Regular), Brushes.White, px, py)
             px = px + 50
-            e.Graphics.DrawString(conexion.dv().Item(item).Row(3).ToString, New Font("Arial", 8, FontStyle.Bold), Brushes.Black, px, py, formato) ''Valor Total
+            e.Graphics.DrawString(conexion.dv.Item(item).Row(3).ToString, New Font("Arial", 8, FontStyle.Bold), Brushes.Black, px, py, formato) ''Valor Total
             px = 5
             py = py + 12
             nup = nup + 1

@@ -1,4 +1,4 @@
 Namespace My
-    Friend Class MyApplication1
+    Partial Friend Class MyApplication
     End Class
 End Namespace
