@@ -39,6 +39,15 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://cel.sri.gob.ec/comprobantes-electronicos-ws/RecepcionComprobantesOffline?wsdl")>  _
+        Public ReadOnly Property SriRecepcion() As String
+            Get
+                Return CType(Me("SriRecepcion"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

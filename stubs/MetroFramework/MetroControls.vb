@@ -73,12 +73,13 @@ Namespace MetroFramework.Controls
         End Property
 
         Protected Overrides Sub OnTextChanged(e As EventArgs)
-            marca.Visible = (Text = "")
+            If marca IsNot Nothing Then marca.Visible = (Text = "")
             MyBase.OnTextChanged(e)
         End Sub
 
         Protected Overrides Sub OnBackColorChanged(e As EventArgs)
-            marca.BackColor = BackColor
+            ' TextBox's own constructor sets the colour before this class's fields exist.
+            If marca IsNot Nothing Then marca.BackColor = BackColor
             MyBase.OnBackColorChanged(e)
         End Sub
     End Class
