@@ -248,10 +248,10 @@ insert into " & tabla & "
 
                 ' Label33.Text is compared with a number, so VB converts the text to Double, and
                 ' non-numeric text throws InvalidCastException. Purchases with Label33 at 0 take
-                ' the total from column 7 with no discount. Every other case reads the total from
+                ' the total from column 8 with no discount. Every other case reads the total from
                 ' column 5 and the discount from column 4.
                 If Form1.RadioButton6.Checked And Label33.Text = 0 Then
-                    total = row.Cells(7).Value
+                    total = row.Cells(8).Value
                     descuento = 0
                 ElseIf Label33.Text > 0 Then
                     total = row.Cells(5).Value
@@ -590,7 +590,7 @@ END
     ''' </summary>
     Private Sub IconButton3_Click(sender As Object, e As EventArgs) Handles IconButton3.Click
         Form1.IsModified = False
-        formulario.OpenChildForm(New Factura())
+        formulario.OpenChildForm(New Crearfac())
         Form1.IsModified = False
         Me.Close()
     End Sub

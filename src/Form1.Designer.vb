@@ -22,6 +22,14 @@ Partial Class Form1
         Me.components = New System.ComponentModel.Container()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.CerrarSesionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.DocumentosToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.FacturaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.NotaVentaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CompraToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.NotaDebitoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.NotaCreditoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ClientesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ProveedoresToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PanelDatos = New System.Windows.Forms.Panel()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
@@ -65,7 +73,7 @@ Partial Class Form1
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CerrarSesionToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DocumentosToolStripMenuItem, Me.ClientesToolStripMenuItem, Me.ProveedoresToolStripMenuItem, Me.CerrarSesionToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(1100, 24)
@@ -75,6 +83,47 @@ Partial Class Form1
         '
         Me.CerrarSesionToolStripMenuItem.Name = "CerrarSesionToolStripMenuItem"
         Me.CerrarSesionToolStripMenuItem.Text = "Cerrar sesión"
+        '
+        'DocumentosToolStripMenuItem
+        '
+        Me.DocumentosToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FacturaToolStripMenuItem, Me.NotaVentaToolStripMenuItem, Me.CompraToolStripMenuItem, Me.NotaDebitoToolStripMenuItem, Me.NotaCreditoToolStripMenuItem})
+        Me.DocumentosToolStripMenuItem.Name = "DocumentosToolStripMenuItem"
+        Me.DocumentosToolStripMenuItem.Text = "Documentos"
+        '
+        'FacturaToolStripMenuItem
+        '
+        Me.FacturaToolStripMenuItem.Name = "FacturaToolStripMenuItem"
+        Me.FacturaToolStripMenuItem.Text = "Factura"
+        '
+        'NotaVentaToolStripMenuItem
+        '
+        Me.NotaVentaToolStripMenuItem.Name = "NotaVentaToolStripMenuItem"
+        Me.NotaVentaToolStripMenuItem.Text = "Nota de venta"
+        '
+        'CompraToolStripMenuItem
+        '
+        Me.CompraToolStripMenuItem.Name = "CompraToolStripMenuItem"
+        Me.CompraToolStripMenuItem.Text = "Compra"
+        '
+        'NotaDebitoToolStripMenuItem
+        '
+        Me.NotaDebitoToolStripMenuItem.Name = "NotaDebitoToolStripMenuItem"
+        Me.NotaDebitoToolStripMenuItem.Text = "Nota de débito"
+        '
+        'NotaCreditoToolStripMenuItem
+        '
+        Me.NotaCreditoToolStripMenuItem.Name = "NotaCreditoToolStripMenuItem"
+        Me.NotaCreditoToolStripMenuItem.Text = "Nota de crédito"
+        '
+        'ClientesToolStripMenuItem
+        '
+        Me.ClientesToolStripMenuItem.Name = "ClientesToolStripMenuItem"
+        Me.ClientesToolStripMenuItem.Text = "Clientes"
+        '
+        'ProveedoresToolStripMenuItem
+        '
+        Me.ProveedoresToolStripMenuItem.Name = "ProveedoresToolStripMenuItem"
+        Me.ProveedoresToolStripMenuItem.Text = "Proveedores"
         '
         'PanelDatos
         '
@@ -360,6 +409,14 @@ Partial Class Form1
 
     Friend WithEvents MenuStrip1 As MenuStrip
     Friend WithEvents CerrarSesionToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DocumentosToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FacturaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents NotaVentaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CompraToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents NotaDebitoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents NotaCreditoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ClientesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ProveedoresToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents PanelDatos As Panel
     Friend WithEvents GroupBox1 As GroupBox
     Friend WithEvents GroupBox2 As GroupBox

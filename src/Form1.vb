@@ -51,6 +51,50 @@ Public Class Form1
         leerserial()
     End Sub
 
+    Private formulario As New Formularios
+
+    ''' <summary>Opens the sales and purchase screen for the document type of that radio button.</summary>
+    Private Sub AbrirDocumento(tipo As RadioButton)
+        tipo.Checked = True
+        RadioButton4.Checked = False
+        formulario.OpenChildForm(New Crearfac)
+    End Sub
+
+    Private Sub FacturaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FacturaToolStripMenuItem.Click
+        AbrirDocumento(RadioButton5)
+    End Sub
+
+    Private Sub NotaVentaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NotaVentaToolStripMenuItem.Click
+        AbrirDocumento(RadioButton2)
+    End Sub
+
+    Private Sub CompraToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CompraToolStripMenuItem.Click
+        AbrirDocumento(RadioButton6)
+    End Sub
+
+    Private Sub NotaDebitoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NotaDebitoToolStripMenuItem.Click
+        AbrirDocumento(RadioButton8)
+    End Sub
+
+    Private Sub NotaCreditoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NotaCreditoToolStripMenuItem.Click
+        AbrirDocumento(RadioButton9)
+    End Sub
+
+    Private Sub ClientesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClientesToolStripMenuItem.Click
+        RadioButton4.Checked = False
+        formulario.OpenChildForm(New Panel_cliente)
+    End Sub
+
+    Private Sub ProveedoresToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ProveedoresToolStripMenuItem.Click
+        RadioButton4.Checked = True
+        formulario.OpenChildForm(New Panel_cliente)
+    End Sub
+
+    ''' <summary>The client or supplier form (Crea_Clientes) follows the panel's mode.</summary>
+    Private Sub RadioButton4_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton4.CheckedChanged
+        If RadioButton4.Checked Then RadioButton7.Checked = True Else RadioButton3.Checked = True
+    End Sub
+
     Private Sub CerrarSesionToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CerrarSesionToolStripMenuItem.Click
         Me.Close()
     End Sub

@@ -39,3 +39,30 @@ Public Module Usuario
     End Sub
 
 End Module
+
+''' <summary>What a user does in the program: log in, type into a grid cell.</summary>
+Public Module Programa
+
+    ''' <summary>Logs in to the starter company as ADMIN through the login window; returns the main window.</summary>
+    Public Function Entrar() As PridaVik.Form1
+        Dim sesion = PridaVik.My.MyProject.Forms.Sesion
+        sesion.cargaempres()
+        sesion.ComboBox1.SelectedIndex = sesion.ComboBox1.FindStringExact("EMPRESA DEMO")
+        sesion.User.Text = "ADMIN"
+        sesion.Pass.Text = "ADMIN"
+        sesion.sesionini()
+        Return PridaVik.My.MyProject.Forms.Form1
+    End Function
+
+    ''' <summary>Types a value into a cell and leaves it, as the grid's CellEndEdit sees it.</summary>
+    Public Sub Escribir(grid As DataGridView, fila As Integer, columna As Integer, valor As Object)
+        grid.Rows(fila).Cells(columna).Value = valor
+        GetType(DataGridView).GetMethod("OnCellEndEdit", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(columna, fila)})
+    End Sub
+
+    ''' <summary>Presses a key in a control, as its KeyPress handlers see it.</summary>
+    Public Sub Tecla(control As Control, tecla As Char)
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {New KeyPressEventArgs(tecla)})
+    End Sub
+
+End Module
