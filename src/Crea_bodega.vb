@@ -137,7 +137,7 @@ values ('" & MetroTextBox1.Text.Replace("'", "''") & "','" & MetroTextBox2.Text.
             bodega_p = conexion.dr.Item("bodega_id").ToString
             conexion.conexion.Close()
 
-            conexion.Actualizar("Productos", "bodega_id = " & bodega_p + "", "where bodega_id = " & idp + "")
+            conexion.Actualizar("Productos", "bodega_id = " & bodega_p + "", "bodega_id = " & idp + "")
 
             conexion.conexion.Close()
             CARGA1()

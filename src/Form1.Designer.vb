@@ -30,6 +30,13 @@ Partial Class Form1
         Me.NotaCreditoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ClientesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ProveedoresToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.InventarioToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.BodegasToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.UnidadesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ProductoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.BusquedasToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.BuscarClienteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.BuscarReporteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PanelDatos = New System.Windows.Forms.Panel()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
@@ -73,7 +80,7 @@ Partial Class Form1
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DocumentosToolStripMenuItem, Me.ClientesToolStripMenuItem, Me.ProveedoresToolStripMenuItem, Me.CerrarSesionToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DocumentosToolStripMenuItem, Me.ClientesToolStripMenuItem, Me.ProveedoresToolStripMenuItem, Me.InventarioToolStripMenuItem, Me.BusquedasToolStripMenuItem, Me.CerrarSesionToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(1100, 24)
@@ -124,6 +131,43 @@ Partial Class Form1
         '
         Me.ProveedoresToolStripMenuItem.Name = "ProveedoresToolStripMenuItem"
         Me.ProveedoresToolStripMenuItem.Text = "Proveedores"
+        '
+        'InventarioToolStripMenuItem
+        '
+        Me.InventarioToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BodegasToolStripMenuItem, Me.UnidadesToolStripMenuItem, Me.ProductoToolStripMenuItem})
+        Me.InventarioToolStripMenuItem.Name = "InventarioToolStripMenuItem"
+        Me.InventarioToolStripMenuItem.Text = "Inventario"
+        '
+        'BodegasToolStripMenuItem
+        '
+        Me.BodegasToolStripMenuItem.Name = "BodegasToolStripMenuItem"
+        Me.BodegasToolStripMenuItem.Text = "Bodegas"
+        '
+        'UnidadesToolStripMenuItem
+        '
+        Me.UnidadesToolStripMenuItem.Name = "UnidadesToolStripMenuItem"
+        Me.UnidadesToolStripMenuItem.Text = "Unidades"
+        '
+        'ProductoToolStripMenuItem
+        '
+        Me.ProductoToolStripMenuItem.Name = "ProductoToolStripMenuItem"
+        Me.ProductoToolStripMenuItem.Text = "Producto"
+        '
+        'BusquedasToolStripMenuItem
+        '
+        Me.BusquedasToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BuscarClienteToolStripMenuItem, Me.BuscarReporteToolStripMenuItem})
+        Me.BusquedasToolStripMenuItem.Name = "BusquedasToolStripMenuItem"
+        Me.BusquedasToolStripMenuItem.Text = "Búsquedas"
+        '
+        'BuscarClienteToolStripMenuItem
+        '
+        Me.BuscarClienteToolStripMenuItem.Name = "BuscarClienteToolStripMenuItem"
+        Me.BuscarClienteToolStripMenuItem.Text = "Clientes"
+        '
+        'BuscarReporteToolStripMenuItem
+        '
+        Me.BuscarReporteToolStripMenuItem.Name = "BuscarReporteToolStripMenuItem"
+        Me.BuscarReporteToolStripMenuItem.Text = "Reportes"
         '
         'PanelDatos
         '
@@ -417,6 +461,13 @@ Partial Class Form1
     Friend WithEvents NotaCreditoToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ClientesToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ProveedoresToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents InventarioToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BodegasToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents UnidadesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ProductoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BusquedasToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BuscarClienteToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents BuscarReporteToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents PanelDatos As Panel
     Friend WithEvents GroupBox1 As GroupBox
     Friend WithEvents GroupBox2 As GroupBox

@@ -95,6 +95,29 @@ Public Class Form1
         If RadioButton4.Checked Then RadioButton7.Checked = True Else RadioButton3.Checked = True
     End Sub
 
+    ''' <summary>Warehouses and units keep the main window disabled while they are open, so they get their own window.</summary>
+    Private Sub BodegasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BodegasToolStripMenuItem.Click
+        Dim bodegas As New Crea_bodega
+        bodegas.Show()
+    End Sub
+
+    Private Sub UnidadesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UnidadesToolStripMenuItem.Click
+        Dim unidades As New Crea_uni_tipo
+        unidades.Show()
+    End Sub
+
+    Private Sub ProductoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ProductoToolStripMenuItem.Click
+        formulario.OpenChildForm(New Crear_Produc)
+    End Sub
+
+    Private Sub BuscarClienteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BuscarClienteToolStripMenuItem.Click
+        formulario.OpenChildForm(New bus_cliente)
+    End Sub
+
+    Private Sub BuscarReporteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BuscarReporteToolStripMenuItem.Click
+        formulario.OpenChildForm(New busqueda_reporte)
+    End Sub
+
     Private Sub CerrarSesionToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CerrarSesionToolStripMenuItem.Click
         Me.Close()
     End Sub
