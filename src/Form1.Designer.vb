@@ -37,6 +37,7 @@ Partial Class Form1
         Me.BusquedasToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.BuscarClienteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.BuscarReporteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ReimprimirToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PanelDatos = New System.Windows.Forms.Panel()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
@@ -93,7 +94,7 @@ Partial Class Form1
         '
         'DocumentosToolStripMenuItem
         '
-        Me.DocumentosToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FacturaToolStripMenuItem, Me.NotaVentaToolStripMenuItem, Me.CompraToolStripMenuItem, Me.NotaDebitoToolStripMenuItem, Me.NotaCreditoToolStripMenuItem})
+        Me.DocumentosToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FacturaToolStripMenuItem, Me.NotaVentaToolStripMenuItem, Me.CompraToolStripMenuItem, Me.NotaDebitoToolStripMenuItem, Me.NotaCreditoToolStripMenuItem, Me.ReimprimirToolStripMenuItem})
         Me.DocumentosToolStripMenuItem.Name = "DocumentosToolStripMenuItem"
         Me.DocumentosToolStripMenuItem.Text = "Documentos"
         '
@@ -168,6 +169,11 @@ Partial Class Form1
         '
         Me.BuscarReporteToolStripMenuItem.Name = "BuscarReporteToolStripMenuItem"
         Me.BuscarReporteToolStripMenuItem.Text = "Reportes"
+        '
+        'ReimprimirToolStripMenuItem
+        '
+        Me.ReimprimirToolStripMenuItem.Name = "ReimprimirToolStripMenuItem"
+        Me.ReimprimirToolStripMenuItem.Text = "Reimprimir..."
         '
         'PanelDatos
         '
@@ -468,6 +474,7 @@ Partial Class Form1
     Friend WithEvents BusquedasToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents BuscarClienteToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents BuscarReporteToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ReimprimirToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents PanelDatos As Panel
     Friend WithEvents GroupBox1 As GroupBox
     Friend WithEvents GroupBox2 As GroupBox

@@ -118,6 +118,15 @@ Public Class Form1
         formulario.OpenChildForm(New busqueda_reporte)
     End Sub
 
+    ''' <summary>Prints a saved document again, of the type chosen in the Documento group.</summary>
+    Private Sub ReimprimirToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ReimprimirToolStripMenuItem.Click
+        Dim numero = InputBox("Número del documento a imprimir (por ejemplo 001-001-000000001):", "Reimprimir")
+        If numero.Trim() = "" Then Return
+        Dim impresion As New visualimpresionfact
+        impresion.Label3.Text = numero.Trim()
+        impresion.Show()
+    End Sub
+
     Private Sub CerrarSesionToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CerrarSesionToolStripMenuItem.Click
         Me.Close()
     End Sub

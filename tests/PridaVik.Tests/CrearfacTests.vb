@@ -6,18 +6,6 @@ Public Class CrearfacTests
     Private ReadOnly principal As PridaVik.Form1 = Entrar()
     Private ReadOnly dialogos As New Dialogos
 
-    Private Function Valor(sql As String) As String
-        cx.consultatext(sql)
-        Dim dato = If(cx.dr.HasRows, cx.dr(0).ToString(), Nothing)
-        cx.conexion.Close()
-        Return dato
-    End Function
-
-    Private Sub Producto(codigo As String, precio As String, iva As String, cantidad As Integer)
-        cx.insertar("INSERT INTO Productos (ProductoCod, ProductoDescripcion, ProductoEstado, ProductoCosto, ProductoPrecio1, ProductoPrecio2, ProductoPrecio3, ProductoCantidad, ProductoIva, ProductoFabricacion, ProductoUbicacion, ProductoTipo, categoria_id, sub_categoria_id, bodega_id, unidad_compra_id, unidad_venta_id, imagen_id)
-VALUES ('" & codigo & "', 'Producto " & codigo & "', 'act', 1, " & precio & ", " & precio & ", " & precio & ", " & cantidad & ", '" & iva & "', 0, 'A1', 0, 1, 1, 1, 1, 1, 0)")
-    End Sub
-
     Private Function Abrir(menu As ToolStripMenuItem) As PridaVik.Crearfac
         menu.PerformClick()
         Return CType(principal.PanelContenido.Tag, PridaVik.Crearfac)

@@ -65,4 +65,20 @@ Public Module Programa
         GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {New KeyPressEventArgs(tecla)})
     End Sub
 
+    ''' <summary>The first value of a query on the selected company, or Nothing without rows.</summary>
+    Public Function Valor(sql As String) As String
+        Dim cx As New PridaVik.Conexion
+        cx.consultatext(sql)
+        Dim dato = If(cx.dr.HasRows, cx.dr(0).ToString(), Nothing)
+        cx.conexion.Close()
+        Return dato
+    End Function
+
+    ''' <summary>Adds an active product to the selected company.</summary>
+    Public Sub Producto(codigo As String, precio As String, iva As String, cantidad As Integer)
+        Dim cx As New PridaVik.Conexion
+        cx.insertar("INSERT INTO Productos (ProductoCod, ProductoDescripcion, ProductoEstado, ProductoCosto, ProductoPrecio1, ProductoPrecio2, ProductoPrecio3, ProductoCantidad, ProductoIva, ProductoFabricacion, ProductoUbicacion, ProductoTipo, categoria_id, sub_categoria_id, bodega_id, unidad_compra_id, unidad_venta_id, imagen_id)
+VALUES ('" & codigo & "', 'Producto " & codigo & "', 'act', 1, " & precio & ", " & precio & ", " & precio & ", " & cantidad & ", '" & iva & "', 0, 'A1', 0, 1, 1, 1, 1, 1, 0)")
+    End Sub
+
 End Module

@@ -6,13 +6,6 @@ Public Class PantallasTests
     Private ReadOnly principal As PridaVik.Form1 = Entrar()
     Private ReadOnly dialogos As New Dialogos
 
-    Private Function Valor(sql As String) As String
-        cx.consultatext(sql)
-        Dim dato = If(cx.dr.HasRows, cx.dr(0).ToString(), Nothing)
-        cx.conexion.Close()
-        Return dato
-    End Function
-
     Private Shared Sub Elegir(grid As DataGridView, columna As Integer, valor As String)
         Dim fila = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) Convert.ToString(r.Cells(columna).Value).Trim() = valor)
         grid.CurrentCell = fila.Cells(1)
@@ -40,8 +33,8 @@ Public Class PantallasTests
         Assert.Equal("Bodega editada", Valor("SELECT Nombre_bodega FROM bodega WHERE bodega_id = " & id).Trim())
         Assert.Equal("1", Valor("SELECT COUNT(*) FROM bodega WHERE codigo_bodega = '" & codigo & "'"))
 
-        cx.insertar("INSERT INTO Productos (ProductoCod, ProductoDescripcion, ProductoEstado, ProductoCosto, ProductoPrecio1, ProductoPrecio2, ProductoPrecio3, ProductoCantidad, ProductoFabricacion, ProductoTipo, categoria_id, sub_categoria_id, bodega_id, unidad_compra_id, unidad_venta_id, imagen_id)
-VALUES ('P" & codigo & "', 'En bodega', 'act', 1, 1, 1, 1, 1, 0, 0, 1, 1, " & id & ", 1, 1, 0)")
+        Producto("P" & codigo, "1", "0.00", 1)
+        cx.insertar("UPDATE Productos SET bodega_id = " & id & " WHERE ProductoCod = 'P" & codigo & "'")
         Elegir(bodegas.DataGridView1, 1, codigo)
         dialogos.Respuesta = DialogResult.Yes
         Clic(bodegas.IconButton6)
@@ -75,8 +68,7 @@ VALUES ('P" & codigo & "', 'En bodega', 'act', 1, 1, 1, 1, 1, 0, 0, 1, 1, " & id
     <Fact>
     Public Sub CantidadDelProductoSeActualiza()
         Dim codigo = "Q" & Guid.NewGuid().ToString("N").Substring(0, 6)
-        cx.insertar("INSERT INTO Productos (ProductoCod, ProductoDescripcion, ProductoEstado, ProductoCosto, ProductoPrecio1, ProductoPrecio2, ProductoPrecio3, ProductoCantidad, ProductoFabricacion, ProductoTipo, categoria_id, sub_categoria_id, bodega_id, unidad_compra_id, unidad_venta_id, imagen_id)
-VALUES ('" & codigo & "', 'Cantidad', 'act', 1, 1, 1, 1, 3, 0, 0, 1, 1, 1, 1, 1, 0)")
+        Producto(codigo, "1", "0.00", 3)
         Dim cantidad As New PridaVik.prodagotadoono
         cantidad.Label2.Text = codigo
         cantidad.TextBox1.Text = "7"

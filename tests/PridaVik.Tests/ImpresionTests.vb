@@ -1,0 +1,77 @@
+Imports System.Drawing.Printing
+Imports System.IO
+Imports System.Reflection
+
+''' <summary>Receipts of a saved sale invoice: the three page layouts, and printing to the PDF printer.</summary>
+Public Class ImpresionTests
+    Implements IDisposable
+
+    Private ReadOnly principal As PridaVik.Form1 = Entrar()
+    Private ReadOnly dialogos As New Dialogos
+    Private ReadOnly codigo As String = "I" & Guid.NewGuid().ToString("N").Substring(0, 4)
+
+    ''' <summary>Saves a sale to CONSUMIDOR FINAL of one product, printed as MetroComboBox3 and CheckBox1 say.</summary>
+    Private Function Vender(impresion As String) As String
+        Producto(codigo, "4.00", "0.00", 10)
+        principal.FacturaToolStripMenuItem.PerformClick()
+        Dim fac = CType(principal.PanelContenido.Tag, PridaVik.Crearfac)
+        Dim numero = fac.Label16.Text
+        fac.MetroComboBox3.Text = impresion
+        fac.CheckBox1.Checked = False
+        fac.TextBox1.Text = "9999999999"
+        Tecla(fac.TextBox1, ChrW(Keys.Enter))
+        fac.DataGridView1.Rows.Add()
+        Escribir(fac.DataGridView1, 0, 0, codigo)
+        Clic(fac.IconButton7)
+        Return numero
+    End Function
+
+    <Theory>
+    <InlineData(GetType(PridaVik.PDF58mm))>
+    <InlineData(GetType(PridaVik.PDF80mm))>
+    <InlineData(GetType(PridaVik.PDFA4))>
+    Public Sub CadaFormatoDibujaLaFactura(formato As Type)
+        Dim numero = Vender("No imprimir")
+        Dim pagina = Activator.CreateInstance(formato)
+        formato.GetField("dato").SetValue(pagina, numero)
+        formato.GetField("datocolumna").SetValue(pagina, "ComprobantevNumero")
+        formato.GetField("datotabla").SetValue(pagina, "ComprobanteVenta")
+        formato.GetField("Detalle_v_n").SetValue(pagina, "DetalleVenta")
+        Dim documento As New PrintDocument With {.PrintController = New PreviewPrintController}
+        Dim dibujar = formato.GetMethod("print_PrintPage", BindingFlags.NonPublic Or BindingFlags.Instance)
+        AddHandler documento.PrintPage, DirectCast([Delegate].CreateDelegate(GetType(PrintPageEventHandler), pagina, dibujar), PrintPageEventHandler)
+        documento.Print()
+        Dim paginas = CType(documento.PrintController, PreviewPrintController).GetPreviewPageInfo()
+        Assert.NotEmpty(paginas)
+        Dim lineas = CType(formato.GetField("conexion", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(pagina), PridaVik.Conexion).dv
+        Assert.Equal(1, lineas.Count)
+        Assert.Equal(Valor("SELECT ProductoId FROM Productos WHERE ProductoCod = '" & codigo & "'"), lineas(0).Row(0).ToString())
+        Assert.Empty(dialogos.Textos)
+    End Sub
+
+    <Fact>
+    Public Sub SinVistaPreviaSeImprimeEnPdf()
+        Dim carpeta = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Directory.CreateDirectory(carpeta)
+        Dim antes = Directory.GetFiles(carpeta, "*.pdf").ToList()
+        Dim numero = Vender("Punto Venta 80mm")
+        Dim nuevo As String = Nothing
+        For intento = 1 To 60
+            nuevo = Directory.GetFiles(carpeta, "*.pdf").Except(antes).FirstOrDefault()
+            If nuevo IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        Assert.NotNull(nuevo)
+        Threading.Thread.Sleep(1000)
+        Dim texto = Process.Start(New ProcessStartInfo("pdftotext", """" & nuevo & """ -") With {.RedirectStandardOutput = True, .UseShellExecute = False}).StandardOutput.ReadToEnd()
+        Assert.Contains("EMPRESA DEMO", texto)
+        Assert.Contains("9999999999", texto)
+        Assert.Contains("Producto " & codigo, texto)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        dialogos.Dispose()
+        principal.Close()
+    End Sub
+
+End Class
