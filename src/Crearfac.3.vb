@@ -304,7 +304,7 @@ Partial Public Class Crearfac
         If Form1.RadioButton5.Checked = True Or Form1.RadioButton2.Checked = True Or Form1.RadioButton8.Checked = True Or Form1.RadioButton9.Checked = True Or Form1.RadioButton10.Checked = True Or Label33.Text > 0 Then
             If DataGridView1.Rows.Count > 0 Then
 
-                For Each row As DataGridViewRow In DataGridView1.Rows
+                For Each row As DataGridViewRow In DataGridView1.Rows.Cast(Of DataGridViewRow)().ToList()
 
                     'PROBANDO BORRAR FILA VACIA
 

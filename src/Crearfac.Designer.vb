@@ -45,7 +45,7 @@ Partial Class Crearfac
         Me.IconPictureBox3 = New FontAwesome.Sharp.IconPictureBox()
         Me.IconPictureBox4 = New FontAwesome.Sharp.IconPictureBox()
         Me.IconPictureBox5 = New FontAwesome.Sharp.IconPictureBox()
-        Me.DataGridView1 = New System.Windows.Forms.DataGridView()
+        Me.DataGridView1 = New RejillaDetalle()
         Me.IconButton5 = New FontAwesome.Sharp.IconButton()
         Me.IconButton3 = New FontAwesome.Sharp.IconButton()
         Me.IconButton7 = New FontAwesome.Sharp.IconButton()
@@ -95,7 +95,7 @@ Partial Class Crearfac
         'Label15
         '
         Me.Label15.AutoSize = True
-        Me.Label15.Location = New System.Drawing.Point(760, 12)
+        Me.Label15.Location = New System.Drawing.Point(700, 12)
         Me.Label15.Text = "N°:"
         Me.Label15.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.0!, System.Drawing.FontStyle.Bold)
         Me.Label15.Name = "Label15"
@@ -103,7 +103,7 @@ Partial Class Crearfac
         'Label16
         '
         Me.Label16.AutoSize = True
-        Me.Label16.Location = New System.Drawing.Point(800, 12)
+        Me.Label16.Location = New System.Drawing.Point(740, 12)
         Me.Label16.Text = "001-001-000000001"
         Me.Label16.Font = New System.Drawing.Font("Microsoft Sans Serif", 14.0!, System.Drawing.FontStyle.Bold)
         Me.Label16.Name = "Label16"
@@ -262,13 +262,13 @@ Partial Class Crearfac
         'Label19
         '
         Me.Label19.AutoSize = True
-        Me.Label19.Location = New System.Drawing.Point(880, 50)
+        Me.Label19.Location = New System.Drawing.Point(845, 50)
         Me.Label19.Text = "Precio:"
         Me.Label19.Name = "Label19"
         '
         'MetroComboBox2
         '
-        Me.MetroComboBox2.Location = New System.Drawing.Point(960, 47)
+        Me.MetroComboBox2.Location = New System.Drawing.Point(925, 47)
         Me.MetroComboBox2.Size = New System.Drawing.Size(150, 21)
         Me.MetroComboBox2.Items.AddRange(New Object() {"Precio 1", "Precio 2", "Precio 3"})
         Me.MetroComboBox2.Name = "MetroComboBox2"
@@ -276,13 +276,13 @@ Partial Class Crearfac
         'Label27
         '
         Me.Label27.AutoSize = True
-        Me.Label27.Location = New System.Drawing.Point(880, 80)
+        Me.Label27.Location = New System.Drawing.Point(845, 80)
         Me.Label27.Text = "Impresión:"
         Me.Label27.Name = "Label27"
         '
         'MetroComboBox3
         '
-        Me.MetroComboBox3.Location = New System.Drawing.Point(960, 77)
+        Me.MetroComboBox3.Location = New System.Drawing.Point(925, 77)
         Me.MetroComboBox3.Size = New System.Drawing.Size(150, 21)
         Me.MetroComboBox3.Items.AddRange(New Object() {"Punto Venta 58mm", "Punto Venta 80mm", "Hoja A4", "No imprimir"})
         Me.MetroComboBox3.Name = "MetroComboBox3"
@@ -290,35 +290,35 @@ Partial Class Crearfac
         'CheckBox1
         '
         Me.CheckBox1.AutoSize = True
-        Me.CheckBox1.Location = New System.Drawing.Point(960, 104)
+        Me.CheckBox1.Location = New System.Drawing.Point(925, 104)
         Me.CheckBox1.Text = "Ver antes de imprimir"
         Me.CheckBox1.Name = "CheckBox1"
         '
         'Label32
         '
         Me.Label32.AutoSize = True
-        Me.Label32.Location = New System.Drawing.Point(880, 134)
+        Me.Label32.Location = New System.Drawing.Point(845, 134)
         Me.Label32.Text = "Procesos:"
         Me.Label32.Name = "Label32"
         '
         'CheckBox2
         '
         Me.CheckBox2.AutoSize = True
-        Me.CheckBox2.Location = New System.Drawing.Point(960, 132)
+        Me.CheckBox2.Location = New System.Drawing.Point(925, 132)
         Me.CheckBox2.Text = "SRI"
         Me.CheckBox2.Name = "CheckBox2"
         '
         'CheckBox3
         '
         Me.CheckBox3.AutoSize = True
-        Me.CheckBox3.Location = New System.Drawing.Point(1020, 132)
+        Me.CheckBox3.Location = New System.Drawing.Point(985, 132)
         Me.CheckBox3.Text = "Correo"
         Me.CheckBox3.Name = "CheckBox3"
         '
         'Label35
         '
         Me.Label35.AutoSize = True
-        Me.Label35.Location = New System.Drawing.Point(880, 158)
+        Me.Label35.Location = New System.Drawing.Point(845, 158)
         Me.Label35.Text = "Computadora no conectada."
         Me.Label35.Visible = False
         Me.Label35.ForeColor = System.Drawing.Color.Red
@@ -326,7 +326,7 @@ Partial Class Crearfac
         '
         'IconPictureBox1
         '
-        Me.IconPictureBox1.Location = New System.Drawing.Point(1115, 80)
+        Me.IconPictureBox1.Location = New System.Drawing.Point(1075, 80)
         Me.IconPictureBox1.Size = New System.Drawing.Size(17, 17)
         Me.IconPictureBox1.IconChar = FontAwesome.Sharp.IconChar.Question
         Me.IconPictureBox1.IconSize = 17
@@ -334,7 +334,7 @@ Partial Class Crearfac
         '
         'IconPictureBox2
         '
-        Me.IconPictureBox2.Location = New System.Drawing.Point(1115, 132)
+        Me.IconPictureBox2.Location = New System.Drawing.Point(1075, 132)
         Me.IconPictureBox2.Size = New System.Drawing.Size(17, 17)
         Me.IconPictureBox2.IconChar = FontAwesome.Sharp.IconChar.Question
         Me.IconPictureBox2.IconSize = 17
@@ -368,8 +368,7 @@ Partial Class Crearfac
         'DataGridView1
         '
         Me.DataGridView1.Location = New System.Drawing.Point(10, 200)
-        Me.DataGridView1.Size = New System.Drawing.Size(1120, 300)
-        Me.DataGridView1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.DataGridView1.Size = New System.Drawing.Size(1050, 300)
         Me.DataGridView1.Name = "DataGridView1"
         '
         'IconButton5
@@ -437,13 +436,13 @@ Partial Class Crearfac
         'Label9
         '
         Me.Label9.AutoSize = True
-        Me.Label9.Location = New System.Drawing.Point(880, 510)
+        Me.Label9.Location = New System.Drawing.Point(845, 510)
         Me.Label9.Text = "Subtotal 0%:"
         Me.Label9.Name = "Label9"
         '
         'TextBox8
         '
-        Me.TextBox8.Location = New System.Drawing.Point(980, 507)
+        Me.TextBox8.Location = New System.Drawing.Point(935, 507)
         Me.TextBox8.Size = New System.Drawing.Size(150, 20)
         Me.TextBox8.ReadOnly = True
         Me.TextBox8.Name = "TextBox8"
@@ -451,13 +450,13 @@ Partial Class Crearfac
         'Label10
         '
         Me.Label10.AutoSize = True
-        Me.Label10.Location = New System.Drawing.Point(880, 534)
+        Me.Label10.Location = New System.Drawing.Point(845, 534)
         Me.Label10.Text = "Subtotal IVA:"
         Me.Label10.Name = "Label10"
         '
         'TextBox9
         '
-        Me.TextBox9.Location = New System.Drawing.Point(980, 531)
+        Me.TextBox9.Location = New System.Drawing.Point(935, 531)
         Me.TextBox9.Size = New System.Drawing.Size(150, 20)
         Me.TextBox9.ReadOnly = True
         Me.TextBox9.Name = "TextBox9"
@@ -465,13 +464,13 @@ Partial Class Crearfac
         'Label20
         '
         Me.Label20.AutoSize = True
-        Me.Label20.Location = New System.Drawing.Point(880, 558)
+        Me.Label20.Location = New System.Drawing.Point(845, 558)
         Me.Label20.Text = "Descuento:"
         Me.Label20.Name = "Label20"
         '
         'TextBox12
         '
-        Me.TextBox12.Location = New System.Drawing.Point(980, 555)
+        Me.TextBox12.Location = New System.Drawing.Point(935, 555)
         Me.TextBox12.Size = New System.Drawing.Size(150, 20)
         Me.TextBox12.ReadOnly = True
         Me.TextBox12.Name = "TextBox12"
@@ -479,13 +478,13 @@ Partial Class Crearfac
         'Label11
         '
         Me.Label11.AutoSize = True
-        Me.Label11.Location = New System.Drawing.Point(880, 582)
+        Me.Label11.Location = New System.Drawing.Point(845, 582)
         Me.Label11.Text = "Subtotal:"
         Me.Label11.Name = "Label11"
         '
         'TextBox10
         '
-        Me.TextBox10.Location = New System.Drawing.Point(980, 579)
+        Me.TextBox10.Location = New System.Drawing.Point(935, 579)
         Me.TextBox10.Size = New System.Drawing.Size(150, 20)
         Me.TextBox10.ReadOnly = True
         Me.TextBox10.Name = "TextBox10"
@@ -493,13 +492,13 @@ Partial Class Crearfac
         'Label12
         '
         Me.Label12.AutoSize = True
-        Me.Label12.Location = New System.Drawing.Point(880, 606)
+        Me.Label12.Location = New System.Drawing.Point(845, 606)
         Me.Label12.Text = "IVA:"
         Me.Label12.Name = "Label12"
         '
         'TextBox5
         '
-        Me.TextBox5.Location = New System.Drawing.Point(980, 603)
+        Me.TextBox5.Location = New System.Drawing.Point(935, 603)
         Me.TextBox5.Size = New System.Drawing.Size(150, 20)
         Me.TextBox5.ReadOnly = True
         Me.TextBox5.Name = "TextBox5"
@@ -507,13 +506,13 @@ Partial Class Crearfac
         'Label17
         '
         Me.Label17.AutoSize = True
-        Me.Label17.Location = New System.Drawing.Point(880, 630)
+        Me.Label17.Location = New System.Drawing.Point(845, 630)
         Me.Label17.Text = "TOTAL:"
         Me.Label17.Name = "Label17"
         '
         'TextBox11
         '
-        Me.TextBox11.Location = New System.Drawing.Point(980, 627)
+        Me.TextBox11.Location = New System.Drawing.Point(935, 627)
         Me.TextBox11.Size = New System.Drawing.Size(150, 20)
         Me.TextBox11.ReadOnly = True
         Me.TextBox11.Name = "TextBox11"
@@ -688,9 +687,9 @@ Partial Class Crearfac
         'Crearfac
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.AutoScroll = True
-        Me.ClientSize = New System.Drawing.Size(1140, 660)
+        Me.ClientSize = New System.Drawing.Size(1100, 660)
         Me.Controls.Add(Me.Label36)
         Me.Controls.Add(Me.Label34)
         Me.Controls.Add(Me.Label33)
@@ -762,6 +761,7 @@ Partial Class Crearfac
         Me.Controls.Add(Me.Label13)
         Me.Controls.Add(Me.Label16)
         Me.Controls.Add(Me.Label15)
+        Me.ActiveControl = Me.TextBox1
         Me.Name = "Crearfac"
         Me.Text = "Documento"
         CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()

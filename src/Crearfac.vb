@@ -90,7 +90,9 @@ Partial Public Class Crearfac
             MessageBox.Show("Ingrese al menos un producto.")
             Return
         End If
-        ' The guardado subs read every grid row, so the blank new row is left out while they run.
+        ' The cell being typed is committed first. The guardado subs read every grid row, so the
+        ' blank new row is left out while they run.
+        DataGridView1.CurrentCell = Nothing
         DataGridView1.AllowUserToAddRows = False
         Dim secuencia As String = ""
         If Form1.RadioButton5.Checked Then

@@ -182,7 +182,7 @@ Partial Class Form1
         Me.PanelDatos.Controls.AddRange(New System.Windows.Forms.Control() {Me.Label2, Me.Label1, Me.Label3, Me.Label4, Me.Label7, Me.Label5, Me.Label8, Me.Label6, Me.Label9, Me.Label17, Me.Label10, Me.Label11, Me.Label13, Me.Label12, Me.Label14, Me.ivalbl, Me.Label15, Me.lblivasubido, Me.Label16, Me.Label18, Me.GroupBox1, Me.GroupBox2, Me.RadioButton4})
         Me.PanelDatos.Location = New System.Drawing.Point(0, 24)
         Me.PanelDatos.Name = "PanelDatos"
-        Me.PanelDatos.Size = New System.Drawing.Size(220, 676)
+        Me.PanelDatos.Size = New System.Drawing.Size(190, 676)
         Me.PanelDatos.TabIndex = 1
         '
         'Label2
@@ -196,7 +196,7 @@ Partial Class Form1
         'Label1
         '
         Me.Label1.Location = New System.Drawing.Point(8, 23)
-        Me.Label1.Size = New System.Drawing.Size(204, 15)
+        Me.Label1.Size = New System.Drawing.Size(176, 15)
         Me.Label1.Name = "Label1"
         Me.Label1.Text = ""
         '
@@ -211,7 +211,7 @@ Partial Class Form1
         'Label4
         '
         Me.Label4.Location = New System.Drawing.Point(8, 57)
-        Me.Label4.Size = New System.Drawing.Size(204, 15)
+        Me.Label4.Size = New System.Drawing.Size(176, 15)
         Me.Label4.Name = "Label4"
         Me.Label4.Text = ""
         '
@@ -226,7 +226,7 @@ Partial Class Form1
         'Label5
         '
         Me.Label5.Location = New System.Drawing.Point(8, 91)
-        Me.Label5.Size = New System.Drawing.Size(204, 15)
+        Me.Label5.Size = New System.Drawing.Size(176, 15)
         Me.Label5.Name = "Label5"
         Me.Label5.Text = ""
         '
@@ -241,7 +241,7 @@ Partial Class Form1
         'Label6
         '
         Me.Label6.Location = New System.Drawing.Point(8, 125)
-        Me.Label6.Size = New System.Drawing.Size(204, 15)
+        Me.Label6.Size = New System.Drawing.Size(176, 15)
         Me.Label6.Name = "Label6"
         Me.Label6.Text = ""
         '
@@ -256,7 +256,7 @@ Partial Class Form1
         'Label17
         '
         Me.Label17.Location = New System.Drawing.Point(8, 159)
-        Me.Label17.Size = New System.Drawing.Size(204, 15)
+        Me.Label17.Size = New System.Drawing.Size(176, 15)
         Me.Label17.Name = "Label17"
         Me.Label17.Text = ""
         '
@@ -271,7 +271,7 @@ Partial Class Form1
         'Label11
         '
         Me.Label11.Location = New System.Drawing.Point(8, 193)
-        Me.Label11.Size = New System.Drawing.Size(204, 15)
+        Me.Label11.Size = New System.Drawing.Size(176, 15)
         Me.Label11.Name = "Label11"
         Me.Label11.Text = ""
         '
@@ -286,7 +286,7 @@ Partial Class Form1
         'Label12
         '
         Me.Label12.Location = New System.Drawing.Point(8, 227)
-        Me.Label12.Size = New System.Drawing.Size(204, 15)
+        Me.Label12.Size = New System.Drawing.Size(176, 15)
         Me.Label12.Name = "Label12"
         Me.Label12.Text = ""
         '
@@ -301,7 +301,7 @@ Partial Class Form1
         'ivalbl
         '
         Me.ivalbl.Location = New System.Drawing.Point(8, 261)
-        Me.ivalbl.Size = New System.Drawing.Size(204, 15)
+        Me.ivalbl.Size = New System.Drawing.Size(176, 15)
         Me.ivalbl.Name = "ivalbl"
         Me.ivalbl.Text = ""
         '
@@ -316,7 +316,7 @@ Partial Class Form1
         'lblivasubido
         '
         Me.lblivasubido.Location = New System.Drawing.Point(8, 295)
-        Me.lblivasubido.Size = New System.Drawing.Size(204, 15)
+        Me.lblivasubido.Size = New System.Drawing.Size(176, 15)
         Me.lblivasubido.Name = "lblivasubido"
         Me.lblivasubido.Text = ""
         '
@@ -331,7 +331,7 @@ Partial Class Form1
         'Label18
         '
         Me.Label18.Location = New System.Drawing.Point(8, 329)
-        Me.Label18.Size = New System.Drawing.Size(204, 15)
+        Me.Label18.Size = New System.Drawing.Size(176, 15)
         Me.Label18.Name = "Label18"
         Me.Label18.Text = ""
         '
@@ -340,7 +340,7 @@ Partial Class Form1
         Me.GroupBox1.Controls.AddRange(New System.Windows.Forms.Control() {Me.RadioButton5, Me.RadioButton2, Me.RadioButton6, Me.RadioButton8, Me.RadioButton9, Me.RadioButton10})
         Me.GroupBox1.Location = New System.Drawing.Point(8, 352)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(204, 152)
+        Me.GroupBox1.Size = New System.Drawing.Size(176, 152)
         Me.GroupBox1.Text = "Documento"
         '
         'RadioButton5
@@ -390,7 +390,7 @@ Partial Class Form1
         Me.GroupBox2.Controls.AddRange(New System.Windows.Forms.Control() {Me.RadioButton3, Me.RadioButton7})
         Me.GroupBox2.Location = New System.Drawing.Point(8, 510)
         Me.GroupBox2.Name = "GroupBox2"
-        Me.GroupBox2.Size = New System.Drawing.Size(204, 64)
+        Me.GroupBox2.Size = New System.Drawing.Size(176, 64)
         Me.GroupBox2.Text = "Ficha"
         '
         'RadioButton3
@@ -418,9 +418,9 @@ Partial Class Form1
         'PanelContenido
         '
         Me.PanelContenido.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.PanelContenido.Location = New System.Drawing.Point(220, 24)
+        Me.PanelContenido.Location = New System.Drawing.Point(190, 24)
         Me.PanelContenido.Name = "PanelContenido"
-        Me.PanelContenido.Size = New System.Drawing.Size(880, 676)
+        Me.PanelContenido.Size = New System.Drawing.Size(910, 676)
         Me.PanelContenido.TabIndex = 2
         '
         'Timer1
