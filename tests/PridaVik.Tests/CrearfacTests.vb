@@ -22,10 +22,9 @@ Public Class CrearfacTests
         fac.TextBox1.Text = "9999999999"
         Tecla(fac.TextBox1, ChrW(Keys.Enter))
         Assert.Equal("CONSUMIDOR FINAL", fac.TextBox2.Text)
-        fac.DataGridView1.Rows.Add()
-        Escribir(fac.DataGridView1, 0, 0, "A" & sufijo)
-        fac.DataGridView1.Rows.Add()
-        Escribir(fac.DataGridView1, 1, 0, "B" & sufijo)
+        EscribirNueva(fac.DataGridView1, 0, "A" & sufijo)
+        EscribirNueva(fac.DataGridView1, 0, "B" & sufijo)
+        Assert.Equal("Producto B" & sufijo, fac.DataGridView1.Rows(1).Cells(1).Value)
         Escribir(fac.DataGridView1, 1, 2, "2")
         Assert.Equal(15.0, CDbl(fac.TextBox11.Text), 2)
 

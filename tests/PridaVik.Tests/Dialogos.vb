@@ -60,6 +60,15 @@ Public Module Programa
         GetType(DataGridView).GetMethod("OnCellEndEdit", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(columna, fila)})
     End Sub
 
+    ''' <summary>Types a value into the grid's new row, as a user does, and waits for the grid's handlers.</summary>
+    Public Sub EscribirNueva(grid As DataGridView, columna As Integer, valor As String)
+        grid.CurrentCell = grid.Rows(grid.NewRowIndex).Cells(columna)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = valor
+        grid.EndEdit()
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>Presses a key in a control, as its KeyPress handlers see it.</summary>
     Public Sub Tecla(control As Control, tecla As Char)
         GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {New KeyPressEventArgs(tecla)})
