@@ -38,6 +38,7 @@ Partial Class Form1
         Me.BuscarClienteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.BuscarReporteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ReimprimirToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.HerramientasToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PanelDatos = New System.Windows.Forms.Panel()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
@@ -81,7 +82,7 @@ Partial Class Form1
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DocumentosToolStripMenuItem, Me.ClientesToolStripMenuItem, Me.ProveedoresToolStripMenuItem, Me.InventarioToolStripMenuItem, Me.BusquedasToolStripMenuItem, Me.CerrarSesionToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DocumentosToolStripMenuItem, Me.ClientesToolStripMenuItem, Me.ProveedoresToolStripMenuItem, Me.InventarioToolStripMenuItem, Me.BusquedasToolStripMenuItem, Me.HerramientasToolStripMenuItem, Me.CerrarSesionToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(1100, 24)
@@ -174,6 +175,11 @@ Partial Class Form1
         '
         Me.ReimprimirToolStripMenuItem.Name = "ReimprimirToolStripMenuItem"
         Me.ReimprimirToolStripMenuItem.Text = "Reimprimir..."
+        '
+        'HerramientasToolStripMenuItem
+        '
+        Me.HerramientasToolStripMenuItem.Name = "HerramientasToolStripMenuItem"
+        Me.HerramientasToolStripMenuItem.Text = "Herramientas"
         '
         'PanelDatos
         '
@@ -475,6 +481,7 @@ Partial Class Form1
     Friend WithEvents BuscarClienteToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents BuscarReporteToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ReimprimirToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents HerramientasToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents PanelDatos As Panel
     Friend WithEvents GroupBox1 As GroupBox
     Friend WithEvents GroupBox2 As GroupBox

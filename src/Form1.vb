@@ -127,6 +127,10 @@ Public Class Form1
         impresion.Show()
     End Sub
 
+    Private Sub HerramientasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles HerramientasToolStripMenuItem.Click
+        formulario.OpenChildForm(New Herramientas)
+    End Sub
+
     Private Sub CerrarSesionToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CerrarSesionToolStripMenuItem.Click
         Me.Close()
     End Sub

@@ -1,7 +1,7 @@
 Partial Public Class Herramientas
     Inherits System.Windows.Forms.Form
 
-    Private Sub Herramientas_Load(sender As Object, e As EventArgs)
+    Private Sub Herramientas_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         iniciousuarioparametrofactura()
 
@@ -31,7 +31,7 @@ Partial Public Class Herramientas
             precio_factura = 2
         ElseIf ComboBox1.Text = "Precio 2" Then
             precio_factura = 3
-        ElseIf ComboBox1.Text = "Precio ingresado al cliente" Then
+        ElseIf ComboBox1.Text = "Precio 3" Then
             precio_factura = 4
 
         End If
@@ -102,8 +102,10 @@ Partial Public Class Herramientas
             mostrar_precio = 1
         ElseIf ComboBox6.Text = "Solo Precio 2" Then
             mostrar_precio = 2
-        ElseIf ComboBox6.Text = "Todos los Precios" Then
+        ElseIf ComboBox6.Text = "Solo Precio 3" Then
             mostrar_precio = 3
+        ElseIf ComboBox6.Text = "Todos los Precios" Then
+            mostrar_precio = 4
         End If
         If ComboBox11.Text = "IVA" Then
             producto_iva = 1
@@ -138,6 +140,10 @@ producto_iva_crea = '" & producto_iva_crea & "', sucursalgenera = '" & sucursalg
         MessageBox.Show("Parametros actualizados cierre la sesion para aplicar los cambios")
 
     End Sub
+    Private Sub IconButton7_Click(sender As Object, e As EventArgs) Handles IconButton7.Click
+        sucursal()
+    End Sub
+
     Sub sucursal()
         conexion.consultatext("SELECT * FROM Empresas where EmpresaRuc = '" & Replace(MetroTextBox3.Text, "'", "''") & "'")
         Dim empresaId As String = Replace(conexion.dr("EmpresaId").ToString(), "'", "''")
@@ -149,7 +155,7 @@ producto_iva_crea = '" & producto_iva_crea & "', sucursalgenera = '" & sucursalg
 BEGIN
 UPDATE SUCURSAL
 SET ID_EMPRESA = '" & empresaId & "', ID_PC = '" & idPc & "', sucursal = '" & nombreSucursal & "', SECUENCIAL = '" & secuencial & "'
-WHERE ID_PC = '" & idPc & " and ' 
+WHERE ID_PC = '" & idPc & "' and sucursal = '" & nombreSucursal & "'
 END
 ELSE
 BEGIN 

@@ -30,6 +30,7 @@ Partial Public Class Herramientas
         Dim mostrar_com_ven As Integer = CInt(conexion.dr.Item("mostrar_com_ven").ToString())
         Dim empresa_parametro As Integer = CInt(conexion.dr.Item("empresa_parametro").ToString())
         Dim acceso_parametro As Integer = CInt(conexion.dr.Item("acceso_parametro").ToString())
+        sucursalgenera = TryCast(conexion.dr.Item("sucursalgenera"), String)
         conexion.conexion.Close()
 
 
@@ -97,24 +98,15 @@ Partial Public Class Herramientas
         End If
 
         If producto_iva = 1 Then
-            ComboBox7.Text = "IVA"
+            ComboBox11.Text = "IVA"
         ElseIf producto_iva = 2 Then
-            ComboBox7.Text = "Sin IVA"
-        End If
-
-
-        If mostrar_com_ven = 1 Then
-            ComboBox7.Text = "Compra"
-        ElseIf mostrar_com_ven = 2 Then
-            ComboBox7.Text = "Venta"
-        ElseIf mostrar_com_ven = 3 Then
-            ComboBox7.Text = "Ambos"
+            ComboBox11.Text = "Sin IVA"
         End If
 
         If producto_iva_crea = 1 Then
-            ComboBox11.Text = "IVA"
+            ComboBox7.Text = "IVA"
         ElseIf producto_iva_crea = 2 Then
-            ComboBox11.Text = "Sin IVA"
+            ComboBox7.Text = "Sin IVA"
         End If
 
 

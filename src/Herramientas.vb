@@ -10,6 +10,12 @@ Partial Public Class Herramientas
     'Requerido por el Diseñador de Windows Forms
     Private components As System.ComponentModel.IContainer
 
+    Public Sub New()
+        InitializeComponent()
+        conexion_empres = New Conexion_empresa
+        conexion = New Conexion
+    End Sub
+
     Friend WithEvents Label31 As Label
     Friend WithEvents MetroTextBox10 As MetroFramework.Controls.MetroTextBox
     Friend WithEvents Label32 As Label
