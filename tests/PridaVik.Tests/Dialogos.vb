@@ -10,6 +10,8 @@ Public NotInheritable Class Dialogos
     Private ReadOnly reloj As New Timer With {.Interval = 50}
     Public ReadOnly Textos As New List(Of String)
     Public Property Respuesta As DialogResult = DialogResult.OK
+    ''' <summary>What the user does in any other window that opens while the code runs.</summary>
+    Public Property AlAbrir As Action(Of Form)
 
     Public Sub New()
         AddHandler reloj.Tick, AddressOf Revisar
@@ -22,6 +24,10 @@ Public NotInheritable Class Dialogos
                 Dim campo = abierto.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 Textos.Add(CStr(campo.GetValue(abierto)))
                 abierto.DialogResult = Respuesta
+            ElseIf AlAbrir IsNot Nothing AndAlso abierto.Modal AndAlso abierto.Visible Then
+                Dim accion = AlAbrir
+                AlAbrir = Nothing
+                accion(abierto)
             End If
         Next
     End Sub
@@ -43,13 +49,13 @@ End Module
 ''' <summary>What a user does in the program: log in, type into a grid cell.</summary>
 Public Module Programa
 
-    ''' <summary>Logs in to the starter company as ADMIN through the login window; returns the main window.</summary>
-    Public Function Entrar() As PridaVik.Form1
+    ''' <summary>Logs in through the login window, by default to the starter company as ADMIN; returns the main window.</summary>
+    Public Function Entrar(Optional usuario As String = "ADMIN", Optional clave As String = "ADMIN", Optional empresa As String = "EMPRESA DEMO") As PridaVik.Form1
         Dim sesion = PridaVik.My.MyProject.Forms.Sesion
         sesion.cargaempres()
-        sesion.ComboBox1.SelectedIndex = sesion.ComboBox1.FindStringExact("EMPRESA DEMO")
-        sesion.User.Text = "ADMIN"
-        sesion.Pass.Text = "ADMIN"
+        sesion.ComboBox1.SelectedIndex = sesion.ComboBox1.FindStringExact(empresa)
+        sesion.User.Text = usuario
+        sesion.Pass.Text = clave
         sesion.sesionini()
         Return PridaVik.My.MyProject.Forms.Form1
     End Function
