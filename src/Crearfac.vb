@@ -123,9 +123,32 @@ Partial Public Class Crearfac
         DataGridView1.AllowUserToAddRows = True
         serial(secuencia)
         impresionfac()
+        If Form1.RadioButton5.Checked AndAlso CheckBox2.Checked Then
+            enviarsri()
+        End If
         Form1.IsModified = False
         Dim crn As New Compruebaserie
         crn.correlativo(Label16, "SecuencialNumero", secuencia, Form1.Label17.Text, Idempresac)
+    End Sub
+
+    ''' <summary>
+    ''' Sends the saved sale invoice to the SRI: access key, signed XML, reception, authorization and
+    ''' RIDE, then mails both to the client when CheckBox3 is ticked.
+    ''' </summary>
+    Private Sub enviarsri()
+        Dim sri As New ejecucionSRI
+        conexion.conexion.Open()
+        Try
+            sri.idsri = CInt(consultarvalor("SELECT ComprobantevId FROM ComprobanteVenta WHERE ComprobantevNumero = @numero", "@numero", Label16.Text))
+        Finally
+            conexion.conexion.Close()
+        End Try
+        sri.calculomod11("2")
+        sri.GetXmlFacturaAsync()
+        sri.autorizacion()
+        sri.autorizaono()
+        sri.generapdf()
+        If CheckBox3.Checked Then sri.enviapdf(sri.idsri.ToString())
     End Sub
 
     ''' <summary>The Eliminar column removes its row, and the totals follow.</summary>

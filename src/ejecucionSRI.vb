@@ -627,7 +627,7 @@ Public Class ejecucionSRI
 
         ' The unsigned and signed files share the access key as their name. Later steps find the
         ' signed file by Docsri alone.
-        signer.Sign("C:\" & carpeta.carpeta & "\facturaelectronicaprocesados\" & cadena & ".xml", "C:\VN\documentosfirmados\" & cadena & ".xml", Dfeubicacionarchivop12, Dfecontrasena)
+        signer.Sign("C:\" & carpeta.carpeta & "\facturaelectronicaprocesados\" & cadena & ".xml", "C:\" & carpeta.carpeta & "\documentosfirmados\" & cadena & ".xml", Dfeubicacionarchivop12, Dfecontrasena)
     End Function
 
 
@@ -673,7 +673,7 @@ Public Class ejecucionSRI
             estado1 = 2
             ' A DEVUELTA reply is read as having at least one comprobante with at least one
             ' message. An empty list throws here.
-            estado2 = "DEVUELTA " & respuestas.Comprobantes(0).Mensajes(0).mensaje.ToString
+            estado2 = "DEVUELTA " & respuestas.Comprobantes(0).Mensajes(0).mensajes.ToString
 
         ElseIf respuestas.Estado.Equals("EN PROCESAMIENTO") Then
             estado1 = 3

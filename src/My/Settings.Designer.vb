@@ -48,6 +48,24 @@ Namespace My
                 Return CType(Me("SriRecepcion"),String)
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://cel.sri.gob.ec/comprobantes-electronicos-ws/AutorizacionComprobantesOffline?wsdl")>  _
+        Public ReadOnly Property SriAutorizacion() As String
+            Get
+                Return CType(Me("SriAutorizacion"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://celcer.sri.gob.ec/comprobantes-electronicos-ws/RecepcionComprobantesOffline?wsdl")>  _
+        Public ReadOnly Property SriRecepcionPruebas() As String
+            Get
+                Return CType(Me("SriRecepcionPruebas"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

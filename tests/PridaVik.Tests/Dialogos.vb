@@ -96,4 +96,39 @@ Public Module Programa
 VALUES ('" & codigo & "', 'Producto " & codigo & "', 'act', 1, " & precio & ", " & precio & ", " & precio & ", " & cantidad & ", '" & iva & "', 0, 'A1', 0, 1, 1, 1, 1, 1, 0)")
     End Sub
 
+    ''' <summary>
+    ''' Saves a sale invoice to CONSUMIDOR FINAL of one unit of each new product, printed as the
+    ''' impresion text says; returns its number. The SRI and mail boxes are ticked when asked.
+    ''' </summary>
+    Public Function Vender(principal As PridaVik.Form1, impresion As String, ParamArray productos As String()) As String
+        Return Vender(principal, impresion, False, productos)
+    End Function
+
+    Public Function Vender(principal As PridaVik.Form1, impresion As String, sri As Boolean, ParamArray productos As String()) As String
+        principal.FacturaToolStripMenuItem.PerformClick()
+        Dim fac = CType(principal.PanelContenido.Tag, PridaVik.Crearfac)
+        Dim numero = fac.Label16.Text
+        fac.MetroComboBox3.Text = impresion
+        fac.CheckBox1.Checked = False
+        fac.TextBox1.Text = "9999999999"
+        Tecla(fac.TextBox1, ChrW(Keys.Enter))
+        For Each codigo In productos
+            If Valor("SELECT ProductoId FROM Productos WHERE ProductoCod = '" & codigo & "'") Is Nothing Then Producto(codigo, "4.00", "0.00", 10)
+            EscribirNueva(fac.DataGridView1, 0, codigo)
+        Next
+        fac.CheckBox2.Enabled = True
+        fac.CheckBox2.Checked = sri
+        fac.CheckBox3.Checked = sri
+        Clic(fac.IconButton7)
+        Return numero
+    End Function
+
+    ''' <summary>Points the program's SRI service addresses at the SRI stand-in on this machine.</summary>
+    Public Sub ApuntarSri()
+        For Each servicio In {"SriRecepcion", "SriRecepcionPruebas", "SriAutorizacion"}
+            Dim direccion = CStr(PridaVik.My.MySettings.Default(servicio))
+            PridaVik.My.MySettings.Default(servicio) = System.Text.RegularExpressions.Regex.Replace(direccion, "https://[^/]+/", "http://127.0.0.1:8085/")
+        Next
+    End Sub
+
 End Module

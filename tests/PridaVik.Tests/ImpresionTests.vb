@@ -10,28 +10,12 @@ Public Class ImpresionTests
     Private ReadOnly dialogos As New Dialogos
     Private ReadOnly codigo As String = "I" & Guid.NewGuid().ToString("N").Substring(0, 4)
 
-    ''' <summary>Saves a sale to CONSUMIDOR FINAL of one product, printed as MetroComboBox3 and CheckBox1 say.</summary>
-    Private Function Vender(impresion As String) As String
-        Producto(codigo, "4.00", "0.00", 10)
-        principal.FacturaToolStripMenuItem.PerformClick()
-        Dim fac = CType(principal.PanelContenido.Tag, PridaVik.Crearfac)
-        Dim numero = fac.Label16.Text
-        fac.MetroComboBox3.Text = impresion
-        fac.CheckBox1.Checked = False
-        fac.TextBox1.Text = "9999999999"
-        Tecla(fac.TextBox1, ChrW(Keys.Enter))
-        fac.DataGridView1.Rows.Add()
-        Escribir(fac.DataGridView1, 0, 0, codigo)
-        Clic(fac.IconButton7)
-        Return numero
-    End Function
-
     <Theory>
     <InlineData(GetType(PridaVik.PDF58mm))>
     <InlineData(GetType(PridaVik.PDF80mm))>
     <InlineData(GetType(PridaVik.PDFA4))>
     Public Sub CadaFormatoDibujaLaFactura(formato As Type)
-        Dim numero = Vender("No imprimir")
+        Dim numero = Vender(principal, "No imprimir", codigo)
         Dim pagina = Activator.CreateInstance(formato)
         formato.GetField("dato").SetValue(pagina, numero)
         formato.GetField("datocolumna").SetValue(pagina, "ComprobantevNumero")
@@ -54,7 +38,7 @@ Public Class ImpresionTests
         Dim carpeta = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
         Directory.CreateDirectory(carpeta)
         Dim antes = Directory.GetFiles(carpeta, "*.pdf").ToList()
-        Dim numero = Vender("Punto Venta 80mm")
+        Dim numero = Vender(principal, "Punto Venta 80mm", codigo)
         Dim nuevo As String = Nothing
         For intento = 1 To 60
             nuevo = Directory.GetFiles(carpeta, "*.pdf").Except(antes).FirstOrDefault()

@@ -1,0 +1,113 @@
+Imports System.IO
+Imports System.Xml
+
+''' <summary>The SRI electronic invoice of a saved sale, through ejecucionSRI's own steps.</summary>
+Public Class SriTests
+    Implements IDisposable
+
+    Private ReadOnly dialogos As New Dialogos
+    Private ReadOnly principal As PridaVik.Form1
+
+    Public Sub New()
+        ApuntarSri()
+        principal = Entrar()
+    End Sub
+
+    ''' <summary>A sale invoice of the given products, saved without SRI; returns its ejecucionSRI.</summary>
+    Private Function Documento(ParamArray productos As String()) As PridaVik.ejecucionSRI
+        Dim numero = Vender(principal, "No imprimir", productos)
+        Dim sri As New PridaVik.ejecucionSRI With {.idsri = CInt(Valor("SELECT ComprobantevId FROM ComprobanteVenta WHERE ComprobantevNumero = '" & numero & "'"))}
+        principal.RadioButton5.Checked = True
+        Return sri
+    End Function
+
+    Private Function Clave(sri As PridaVik.ejecucionSRI) As String
+        Return Valor("SELECT Docsri FROM ComprobanteVenta WHERE ComprobantevId = " & sri.idsri)
+    End Function
+
+    Private Function Nuevo(precio As String, iva As String) As String
+        Dim codigo = "S" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Producto(codigo, precio, iva, 10)
+        Return codigo
+    End Function
+
+    <Fact>
+    Public Sub ClaveDeAccesoLlevaSuDigitoVerificador()
+        Dim sri = Documento(Nuevo("4.00", "0.00"))
+        sri.calculomod11("2")
+        Dim clave = Me.Clave(sri)
+        Assert.Matches("^[0-9]{49}$", clave)
+        Dim suma = 0, peso = 2
+        For i = 47 To 0 Step -1
+            suma += CInt(clave(i).ToString()) * peso
+            peso = If(peso = 7, 2, peso + 1)
+        Next
+        Dim digito = 11 - suma Mod 11
+        Assert.Equal(If(digito = 11, 0, If(digito = 10, 1, digito)), CInt(clave(48).ToString()))
+    End Sub
+
+    <Theory>
+    <InlineData("12.00", Nothing, "4")>
+    <InlineData(Nothing, "0.00", "0")>
+    <InlineData("12.00", "0.00", "0,4")>
+    Public Sub XmlFirmadoConSusImpuestos(gravado As String, cero As String, porcentajes As String)
+        Dim productos As New List(Of String)
+        If gravado IsNot Nothing Then productos.Add(Nuevo("11.50", gravado))
+        If cero IsNot Nothing Then productos.Add(Nuevo("2.00", cero))
+        Dim sri = Documento(productos.ToArray())
+        sri.calculomod11("2")
+        sri.GetXmlFacturaAsync()
+        Dim firmado As New XmlDocument
+        firmado.Load("C:\TELLAREX\documentosfirmados\" & Clave(sri) & ".xml")
+        Assert.Equal(1, firmado.GetElementsByTagName("Signature", "http://www.w3.org/2000/09/xmldsig#").Count)
+        Dim codigos = firmado.SelectNodes("/factura/infoFactura/totalConImpuestos/totalImpuesto/codigoPorcentaje").Cast(Of XmlNode)().Select(Function(n) n.InnerText)
+        Assert.Equal(porcentajes, String.Join(",", codigos))
+        Assert.Equal(productos.Count, firmado.SelectNodes("/factura/detalles/detalle").Count)
+    End Sub
+
+    <Fact>
+    Public Sub RecibidaYAutorizadaOFirmaAlteradaDevuelta()
+        Dim bueno = Documento(Nuevo("11.50", "12.00"))
+        bueno.calculomod11("2")
+        bueno.GetXmlFacturaAsync()
+        bueno.autorizacion()
+        bueno.autorizaono()
+        Assert.Equal("RECIBIDA", Valor("SELECT estado_2 FROM ComprobanteVenta WHERE ComprobantevId = " & bueno.idsri))
+        Assert.Equal("AUTORIZADO", Valor("SELECT estado_3 FROM ComprobanteVenta WHERE ComprobantevId = " & bueno.idsri))
+
+        Dim alterado = Documento(Nuevo("11.50", "12.00"))
+        alterado.calculomod11("2")
+        alterado.GetXmlFacturaAsync()
+        Dim ruta = "C:\TELLAREX\documentosfirmados\" & Clave(alterado) & ".xml"
+        File.WriteAllText(ruta, File.ReadAllText(ruta).Replace("<importeTotal>", "<importeTotal>1"))
+        alterado.autorizacion()
+        alterado.autorizaono()
+        Assert.StartsWith("DEVUELTA FIRMA INVALIDA", Valor("SELECT estado_2 FROM ComprobanteVenta WHERE ComprobantevId = " & alterado.idsri))
+        Assert.Equal("NO AUTORIZADO", Valor("SELECT estado_3 FROM ComprobanteVenta WHERE ComprobantevId = " & alterado.idsri))
+    End Sub
+
+    <Fact>
+    Public Sub FacturaConSriYCorreoDesdeElGuardado()
+        Dim correo = Environment.GetEnvironmentVariable("PRIDAVIK_CORREO")
+        Dim antes = Directory.GetFiles(correo).Length
+        Dim numero = Vender(principal, "No imprimir", True, Nuevo("11.50", "12.00"))
+        Dim id = Valor("SELECT ComprobantevId FROM ComprobanteVenta WHERE ComprobantevNumero = '" & numero & "'")
+        Assert.Equal("RECIBIDA", Valor("SELECT estado_2 FROM ComprobanteVenta WHERE ComprobantevId = " & id))
+        Assert.Equal("AUTORIZADO", Valor("SELECT estado_3 FROM ComprobanteVenta WHERE ComprobantevId = " & id))
+        Dim clave = Valor("SELECT Docsri FROM ComprobanteVenta WHERE ComprobantevId = " & id)
+        Assert.True(File.Exists("C:\TELLAREX\pdf\" & clave & ".pdf"))
+        Dim mensajes = Directory.GetFiles(correo).OrderBy(Function(f) File.GetLastWriteTime(f)).Skip(antes).ToList()
+        Assert.Single(mensajes)
+        Dim mensaje = File.ReadAllText(mensajes(0))
+        Assert.Contains("To: consumidor.final@correo.example", mensaje)
+        Assert.Contains(clave & ".pdf", mensaje)
+        Assert.Contains(clave & ".xml", mensaje)
+        Assert.Empty(dialogos.Textos)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        dialogos.Dispose()
+        principal.Close()
+    End Sub
+
+End Class
