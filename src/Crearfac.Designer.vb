@@ -45,7 +45,7 @@ Partial Class Crearfac
         Me.IconPictureBox3 = New FontAwesome.Sharp.IconPictureBox()
         Me.IconPictureBox4 = New FontAwesome.Sharp.IconPictureBox()
         Me.IconPictureBox5 = New FontAwesome.Sharp.IconPictureBox()
-        Me.DataGridView1 = New RejillaDetalle()
+        Me.DataGridView1 = New Rejilla()
         Me.IconButton5 = New FontAwesome.Sharp.IconButton()
         Me.IconButton3 = New FontAwesome.Sharp.IconButton()
         Me.IconButton7 = New FontAwesome.Sharp.IconButton()

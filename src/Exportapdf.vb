@@ -80,7 +80,8 @@ Public Class Exportapdf
         pdfTable.DefaultCell.BorderWidth = 1
 
         ' Agregar datos del DataGridView al PDF
-        For i As Integer = 0 To datagrid1.RowCount - 2
+        ' The grid's blank new row, when it has one, is not exported.
+        For i As Integer = 0 To datagrid1.RowCount - If(datagrid1.AllowUserToAddRows, 2, 1)
             For j As Integer = 0 To datagrid1.ColumnCount - 1
                 If j = columimagen Then
                     ' The image column must hold image data; Nothing here aborts the export.

@@ -39,6 +39,7 @@ Partial Class Form1
         Me.BuscarReporteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ReimprimirToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HerramientasToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CatalogoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PanelDatos = New System.Windows.Forms.Panel()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
@@ -82,7 +83,7 @@ Partial Class Form1
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DocumentosToolStripMenuItem, Me.ClientesToolStripMenuItem, Me.ProveedoresToolStripMenuItem, Me.InventarioToolStripMenuItem, Me.BusquedasToolStripMenuItem, Me.HerramientasToolStripMenuItem, Me.CerrarSesionToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DocumentosToolStripMenuItem, Me.ClientesToolStripMenuItem, Me.ProveedoresToolStripMenuItem, Me.InventarioToolStripMenuItem, Me.BusquedasToolStripMenuItem, Me.HerramientasToolStripMenuItem, Me.CatalogoToolStripMenuItem, Me.CerrarSesionToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(1100, 24)
@@ -180,6 +181,11 @@ Partial Class Form1
         '
         Me.HerramientasToolStripMenuItem.Name = "HerramientasToolStripMenuItem"
         Me.HerramientasToolStripMenuItem.Text = "Herramientas"
+        '
+        'CatalogoToolStripMenuItem
+        '
+        Me.CatalogoToolStripMenuItem.Name = "CatalogoToolStripMenuItem"
+        Me.CatalogoToolStripMenuItem.Text = "Catálogo"
         '
         'PanelDatos
         '
@@ -482,6 +488,7 @@ Partial Class Form1
     Friend WithEvents BuscarReporteToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ReimprimirToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents HerramientasToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CatalogoToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents PanelDatos As Panel
     Friend WithEvents GroupBox1 As GroupBox
     Friend WithEvents GroupBox2 As GroupBox

@@ -131,6 +131,10 @@ Public Class Form1
         formulario.OpenChildForm(New Herramientas)
     End Sub
 
+    Private Sub CatalogoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CatalogoToolStripMenuItem.Click
+        formulario.OpenChildForm(New diseño_factura)
+    End Sub
+
     Private Sub CerrarSesionToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CerrarSesionToolStripMenuItem.Click
         Me.Close()
     End Sub

@@ -229,7 +229,7 @@ Public Class diseño_factura
 
             ' Obtener imagen desde la carpeta de imágenes
 
-            Dim imagenPath As String = IO.Path.Combine(imagenesPath, codigoArticulo & ".jpg")
+            Dim imagenPath As String = imagenesPath & codigoArticulo & ".jpg"
 
             worksheet.Cells(fila, 1).Value = codigoArticulo
             worksheet.Cells(fila, 2).Value = descripcion

@@ -131,4 +131,22 @@ VALUES ('" & codigo & "', 'Producto " & codigo & "', 'act', 1, " & precio & ", "
         Next
     End Sub
 
+    ''' <summary>
+    ''' Creates a company through the tools window of the logged-in main window and logs in to it as
+    ''' ADMIN; returns its main window.
+    ''' </summary>
+    Public Function EmpresaNueva(principal As PridaVik.Form1, nombre As String, dialogos As Dialogos) As PridaVik.Form1
+        principal.HerramientasToolStripMenuItem.PerformClick()
+        Dim herramientas = CType(principal.PanelContenido.Tag, PridaVik.Herramientas)
+        herramientas.MetroTextBox3.Text = "1790011674001"
+        herramientas.MetroTextBox4.Text = "DUEÑO"
+        herramientas.MetroTextBox5.Text = "nueva@correo.example"
+        herramientas.MetroTextBox6.Text = nombre
+        herramientas.MetroTextBox7.Text = "Cuenca"
+        Clic(herramientas.btnagregaempresa)
+        Assert.Contains("La empresa, fue creada exitosamente. El usuario y clave son ADMIN", dialogos.Textos)
+        principal.Close()
+        Return Entrar("ADMIN", "ADMIN", nombre)
+    End Function
+
 End Module
