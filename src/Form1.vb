@@ -120,7 +120,7 @@ Public Class Form1
 
     ''' <summary>Prints a saved document again, of the type chosen in the Documento group.</summary>
     Private Sub ReimprimirToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ReimprimirToolStripMenuItem.Click
-        Dim numero = InputBox("Número del documento a imprimir (por ejemplo 001-001-000000001):", "Reimprimir")
+        Dim numero = InputBox("Número del documento:", "Reimprimir", "001-001-")
         If numero.Trim() = "" Then Return
         Dim impresion As New visualimpresionfact
         impresion.Label3.Text = numero.Trim()
