@@ -64,7 +64,7 @@ Public Class CatalogoTests
             End Using
         Next
         Assert.Equal({paginas(0), paginas(0), paginas(0)}, paginas)
-        Dim texto = Process.Start(New ProcessStartInfo("pdftotext", """C:\TELLAREX\catalogo\Reporte.pdf"" -") With {.RedirectStandardOutput = True, .UseShellExecute = False}).StandardOutput.ReadToEnd()
+        Dim texto = TextoPdf("C:\TELLAREX\catalogo\Reporte.pdf")
         Assert.Contains("LISTADO DE PRECIOS " & principal.Label6.Text, texto)
         Assert.Contains("Producto CAT1", texto)
         Assert.Contains("Producto CAT2", texto)
@@ -96,21 +96,9 @@ Public Class CatalogoTests
 
     <Fact>
     Public Sub EtiquetaSeImprime()
-        Dim carpeta = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-        Directory.CreateDirectory(carpeta)
-        Dim antes = Directory.GetFiles(carpeta, "*.pdf").ToList()
         Dim etiqueta As New PridaVik.Etiqueta("LAPIZ HB", "LAP01", "0.50", CType(PridaVik.Codigos.codigo128("A12345B", True), Image))
         Dim impresion As New PridaVik.ImpresionEtiqueta(etiqueta)
-        impresion.Print()
-        Dim nuevo As String = Nothing
-        For intento = 1 To 60
-            nuevo = Directory.GetFiles(carpeta, "*.pdf").Except(antes).FirstOrDefault()
-            If nuevo IsNot Nothing Then Exit For
-            Threading.Thread.Sleep(500)
-        Next
-        Assert.NotNull(nuevo)
-        Threading.Thread.Sleep(1000)
-        Dim texto = Process.Start(New ProcessStartInfo("pdftotext", """" & nuevo & """ -") With {.RedirectStandardOutput = True, .UseShellExecute = False}).StandardOutput.ReadToEnd()
+        Dim texto = Impreso(AddressOf impresion.Print)
         Assert.Contains("LAPIZ HB", texto)
         Assert.Contains("$0.50", texto)
     End Sub

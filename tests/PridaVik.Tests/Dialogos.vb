@@ -149,4 +149,27 @@ VALUES ('" & codigo & "', 'Producto " & codigo & "', 'act', 1, " & precio & ", "
         Return Entrar("ADMIN", "ADMIN", nombre)
     End Function
 
+    ''' <summary>The text of a PDF file.</summary>
+    Public Function TextoPdf(ruta As String) As String
+        Dim inicio As New ProcessStartInfo("pdftotext", """" & ruta & """ -") With {.RedirectStandardOutput = True, .UseShellExecute = False}
+        Return Process.Start(inicio).StandardOutput.ReadToEnd()
+    End Function
+
+    ''' <summary>Runs what prints, waits for the PDF that cups-pdf makes of it in $HOME/PDF and returns its text.</summary>
+    Public Function Impreso(imprimir As Action) As String
+        Dim carpeta = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        IO.Directory.CreateDirectory(carpeta)
+        Dim antes = IO.Directory.GetFiles(carpeta, "*.pdf").ToList()
+        imprimir()
+        Dim nuevo As String = Nothing
+        For intento = 1 To 60
+            nuevo = IO.Directory.GetFiles(carpeta, "*.pdf").Except(antes).FirstOrDefault()
+            If nuevo IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(500)
+        Next
+        Assert.NotNull(nuevo)
+        Threading.Thread.Sleep(1000)
+        Return TextoPdf(nuevo)
+    End Function
+
 End Module

@@ -35,19 +35,7 @@ Public Class ImpresionTests
 
     <Fact>
     Public Sub SinVistaPreviaSeImprimeEnPdf()
-        Dim carpeta = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
-        Directory.CreateDirectory(carpeta)
-        Dim antes = Directory.GetFiles(carpeta, "*.pdf").ToList()
-        Dim numero = Vender(principal, "Punto Venta 80mm", codigo)
-        Dim nuevo As String = Nothing
-        For intento = 1 To 60
-            nuevo = Directory.GetFiles(carpeta, "*.pdf").Except(antes).FirstOrDefault()
-            If nuevo IsNot Nothing Then Exit For
-            Threading.Thread.Sleep(500)
-        Next
-        Assert.NotNull(nuevo)
-        Threading.Thread.Sleep(1000)
-        Dim texto = Process.Start(New ProcessStartInfo("pdftotext", """" & nuevo & """ -") With {.RedirectStandardOutput = True, .UseShellExecute = False}).StandardOutput.ReadToEnd()
+        Dim texto = Impreso(Sub() Vender(principal, "Punto Venta 80mm", codigo))
         Assert.Contains("EMPRESA DEMO", texto)
         Assert.Contains("9999999999", texto)
         Assert.Contains("Producto " & codigo, texto)
