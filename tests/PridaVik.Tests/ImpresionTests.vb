@@ -1,5 +1,4 @@
 Imports System.Drawing.Printing
-Imports System.IO
 Imports System.Reflection
 
 ''' <summary>Receipts of a saved sale invoice: the three page layouts, and printing to the PDF printer.</summary>
