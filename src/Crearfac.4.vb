@@ -4,8 +4,7 @@ Partial Public Class Crearfac
 
     Sub impresionfac()
 
-        ' Only sales and notes set a print source. For other types each printer keeps whatever
-        ' source it was last given.
+        ' Only sales and notes set a print source; the save calls this for those two types alone.
         If Form1.RadioButton5.Checked Then
             pdfcon.dato = Label16.Text
             pdfcon.datocolumna = "ComprobantevNumero"

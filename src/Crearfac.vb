@@ -122,7 +122,7 @@ Partial Public Class Crearfac
         End If
         DataGridView1.AllowUserToAddRows = True
         serial(secuencia)
-        impresionfac()
+        If Form1.RadioButton5.Checked OrElse Form1.RadioButton2.Checked Then impresionfac()
         If Form1.RadioButton5.Checked AndAlso CheckBox2.Checked Then
             enviarsri()
         End If

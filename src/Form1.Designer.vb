@@ -34,6 +34,7 @@ Partial Class Form1
         Me.BodegasToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.UnidadesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ProductoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CantidadProductoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.BusquedasToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.BuscarClienteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.BuscarReporteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -137,7 +138,7 @@ Partial Class Form1
         '
         'InventarioToolStripMenuItem
         '
-        Me.InventarioToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BodegasToolStripMenuItem, Me.UnidadesToolStripMenuItem, Me.ProductoToolStripMenuItem})
+        Me.InventarioToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BodegasToolStripMenuItem, Me.UnidadesToolStripMenuItem, Me.ProductoToolStripMenuItem, Me.CantidadProductoToolStripMenuItem})
         Me.InventarioToolStripMenuItem.Name = "InventarioToolStripMenuItem"
         Me.InventarioToolStripMenuItem.Text = "Inventario"
         '
@@ -155,6 +156,11 @@ Partial Class Form1
         '
         Me.ProductoToolStripMenuItem.Name = "ProductoToolStripMenuItem"
         Me.ProductoToolStripMenuItem.Text = "Producto"
+        '
+        'CantidadProductoToolStripMenuItem
+        '
+        Me.CantidadProductoToolStripMenuItem.Name = "CantidadProductoToolStripMenuItem"
+        Me.CantidadProductoToolStripMenuItem.Text = "Cantidad de producto..."
         '
         'BusquedasToolStripMenuItem
         '
@@ -483,6 +489,7 @@ Partial Class Form1
     Friend WithEvents BodegasToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents UnidadesToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ProductoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CantidadProductoToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents BusquedasToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents BuscarClienteToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents BuscarReporteToolStripMenuItem As ToolStripMenuItem

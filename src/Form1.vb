@@ -110,6 +110,15 @@ Public Class Form1
         formulario.OpenChildForm(New Crear_Produc)
     End Sub
 
+    ''' <summary>Sets the stock quantity of the product whose code the user gives (prodagotadoono saves it).</summary>
+    Private Sub CantidadProductoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CantidadProductoToolStripMenuItem.Click
+        Dim codigo = InputBox("Código del producto:", "Cantidad de producto")
+        If codigo.Trim() = "" Then Return
+        Dim cantidad As New prodagotadoono
+        cantidad.Label2.Text = codigo.Trim()
+        cantidad.Show()
+    End Sub
+
     Private Sub BuscarClienteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BuscarClienteToolStripMenuItem.Click
         formulario.OpenChildForm(New bus_cliente)
     End Sub
@@ -118,10 +127,11 @@ Public Class Form1
         formulario.OpenChildForm(New busqueda_reporte)
     End Sub
 
-    ''' <summary>Prints a saved document again, of the type chosen in the Documento group.</summary>
+    ''' <summary>Prints a saved document again: a nota de venta when that type is chosen, else a sale invoice.</summary>
     Private Sub ReimprimirToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ReimprimirToolStripMenuItem.Click
         Dim numero = InputBox("Número del documento:", "Reimprimir", "001-001-")
         If numero.Trim() = "" Then Return
+        If Not RadioButton2.Checked Then RadioButton5.Checked = True
         Dim impresion As New visualimpresionfact
         impresion.Label3.Text = numero.Trim()
         impresion.Show()

@@ -3,7 +3,7 @@ Public Class Formularios
 
     ''' <summary>
     ''' Replaces the form shown in Form1's content area. While Form1.IsModified is set, the user is
-    ''' asked first, and the current form stays when the answer is no.
+    ''' asked first: the current form stays when the answer is no, and a yes clears the flag.
     ''' </summary>
     Public Sub OpenChildForm(childForm As Form)
         Dim actual As Form = TryCast(Form1.PanelContenido.Tag, Form)
@@ -12,6 +12,7 @@ Public Class Formularios
                     "Cambios sin guardar", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
                 Return
             End If
+            Form1.IsModified = False
             actual.Close()
         End If
         childForm.TopLevel = False

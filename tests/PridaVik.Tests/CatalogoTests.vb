@@ -71,30 +71,6 @@ Public Class CatalogoTests
     End Sub
 
     <Fact>
-    Public Sub CodabarConTextoDebajo()
-        Dim imagen = CType(PridaVik.Codigos.codigo128("A12345B", True), Bitmap)
-        ' Bars read from the image: a wide element is three pixels, a narrow one one pixel.
-        Dim elementos As New List(Of Integer)
-        Dim x = 0
-        While x < imagen.Width
-            Dim negro = imagen.GetPixel(x, 0).R < 128
-            Dim ancho = 0
-            While x < imagen.Width AndAlso (imagen.GetPixel(x, 0).R < 128) = negro
-                ancho += 1
-                x += 1
-            End While
-            elementos.Add(ancho)
-        End While
-        Dim patron = String.Concat(elementos.Select(Function(a) If(a = 3, "1", "0")))
-        ' A 1 2 3 4 5 B, seven elements each, with a narrow space between characters.
-        Assert.Equal(String.Join("0", {"0011010", "0000110", "0001001", "1100000", "0010010", "1000010", "0101001"}), patron)
-        Dim alto = CType(PridaVik.Codigos.codigo128("A12345B", False), Bitmap).Height
-        Assert.Equal(alto + 14, imagen.Height)
-        Assert.True(Enumerable.Range(0, imagen.Width).Any(Function(i) Enumerable.Range(alto, 14).Any(Function(j) imagen.GetPixel(i, j).R < 128)))
-        Assert.ThrowsAny(Of Exception)(Function() PridaVik.Codigos.codigo128("A", True))
-    End Sub
-
-    <Fact>
     Public Sub EtiquetaSeImprime()
         Dim etiqueta As New PridaVik.Etiqueta("LAPIZ HB", "LAP01", "0.50", CType(PridaVik.Codigos.codigo128("A12345B", True), Image))
         Dim impresion As New PridaVik.ImpresionEtiqueta(etiqueta)

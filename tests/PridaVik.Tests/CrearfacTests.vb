@@ -42,6 +42,34 @@ Public Class CrearfacTests
     End Sub
 
     <Fact>
+    Public Sub NotaDeDebitoSeGuardaSinImprimir()
+        Dim codigo = "D" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Producto(codigo, "3.00", "0.00", 5)
+        Dim nota = Abrir(principal.NotaDebitoToolStripMenuItem)
+        Dim numero = nota.Label16.Text
+        nota.MetroComboBox3.Text = "Punto Venta 58mm"
+        nota.CheckBox1.Checked = False
+        nota.TextBox1.Text = "9999999999"
+        Tecla(nota.TextBox1, ChrW(Keys.Enter))
+        EscribirNueva(nota.DataGridView1, 0, codigo)
+        Clic(nota.IconButton7)
+        Dim id = Valor("SELECT ComprobantevId FROM ComprobanteNotaDebito WHERE ComprobantevNumero = '" & numero & "'")
+        Assert.Equal("1", Valor("SELECT COUNT(*) FROM DetalleDebito WHERE ComprobantevId = " & id))
+        Assert.Empty(dialogos.Textos)
+    End Sub
+
+    <Fact>
+    Public Sub CerrarElDocumentoConCambiosNoVuelveAPreguntar()
+        Dim fac = Abrir(principal.FacturaToolStripMenuItem)
+        fac.TextBox1.Text = "9999999999"
+        dialogos.Respuesta = DialogResult.Yes
+        principal.ClientesToolStripMenuItem.PerformClick()
+        principal.ProveedoresToolStripMenuItem.PerformClick()
+        Assert.Equal({"El documento actual tiene cambios sin guardar. ¿Desea cerrarlo?"}, dialogos.Textos)
+        Assert.IsType(Of PridaVik.Panel_cliente)(principal.PanelContenido.Tag)
+    End Sub
+
+    <Fact>
     Public Sub CompraCreaElProductoNuevoYSumaAlExistente()
         Dim codigo = "N" & Guid.NewGuid().ToString("N").Substring(0, 6)
         cx.insertar("INSERT INTO proveedores (ClienteCiruc, ClienteNombre, ClienteEstado) VALUES ('1790011674001', 'PROVEEDOR DEMO', 'act')")

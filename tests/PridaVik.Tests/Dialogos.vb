@@ -75,6 +75,14 @@ Public Module Programa
         Application.DoEvents()
     End Sub
 
+    ''' <summary>What a user does in an InputBox: types the text and presses OK.</summary>
+    Public Function Escribe(texto As String) As Action(Of Form)
+        Return Sub(caja)
+                   caja.Controls.OfType(Of TextBox)().Single().Text = texto
+                   caja.DialogResult = DialogResult.OK
+               End Sub
+    End Function
+
     ''' <summary>Presses a key in a control, as its KeyPress handlers see it.</summary>
     Public Sub Tecla(control As Control, tecla As Char)
         GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {New KeyPressEventArgs(tecla)})
@@ -116,7 +124,6 @@ VALUES ('" & codigo & "', 'Producto " & codigo & "', 'act', 1, " & precio & ", "
             If Valor("SELECT ProductoId FROM Productos WHERE ProductoCod = '" & codigo & "'") Is Nothing Then Producto(codigo, "4.00", "0.00", 10)
             EscribirNueva(fac.DataGridView1, 0, codigo)
         Next
-        fac.CheckBox2.Enabled = True
         fac.CheckBox2.Checked = sri
         fac.CheckBox3.Checked = sri
         Clic(fac.IconButton7)

@@ -116,7 +116,6 @@ VALUES ('" & id & "','4','3','2','3','2','4','2','2','4','3','1','1','2')")
     <Fact>
     Public Sub SerialDemoYSerialDesconocido()
         Dim herramientas = Abrir()
-        PridaVik.Seriales.VerificaXML()
         Try
             Clic(herramientas.IconButton2)
             Dim registro = PridaVik.My.MyProject.Forms.RegistraSerialForm

@@ -5,7 +5,7 @@ Imports System.Reflection
 Public Class ImpresionTests
     Implements IDisposable
 
-    Private ReadOnly principal As PridaVik.Form1 = Entrar()
+    Private principal As PridaVik.Form1 = Entrar()
     Private ReadOnly dialogos As New Dialogos
     Private ReadOnly codigo As String = "I" & Guid.NewGuid().ToString("N").Substring(0, 4)
 
@@ -38,6 +38,21 @@ Public Class ImpresionTests
         Assert.Contains("EMPRESA DEMO", texto)
         Assert.Contains("9999999999", texto)
         Assert.Contains("Producto " & codigo, texto)
+    End Sub
+
+    <Fact>
+    Public Sub ReimprimirTrasEntrarImprimeLaFactura()
+        Dim numero = Vender(principal, "No imprimir", codigo)
+        principal.Close()
+        principal = Entrar()
+        dialogos.AlAbrir = Escribe(numero)
+        principal.ReimprimirToolStripMenuItem.PerformClick()
+        Assert.True(principal.RadioButton5.Checked)
+        Dim impresion = Application.OpenForms.OfType(Of PridaVik.visualimpresionfact)().Single()
+        impresion.ComboBox1.Text = "Formato A4"
+        impresion.CheckBox1.Checked = False
+        Assert.Contains(numero, Impreso(Sub() Clic(impresion.IconButton1)))
+        Assert.Empty(dialogos.Textos)
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

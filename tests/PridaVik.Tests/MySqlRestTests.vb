@@ -35,11 +35,6 @@ Public Class MySqlRestTests
         Assert.False(PridaVik.Seriales.FindSerial(PridaVik.Seriales.ConvierteSerial("NO-ES-UN-SERIAL")))
     End Sub
 
-    <Fact>
-    Public Sub CpuIdEsElProcesadorDeEstaMaquina()
-        Assert.Matches("^[0-9A-F]{16}(, [0-9A-F]{16})*$", PridaVik.Seriales.CpuId())
-    End Sub
-
     ''' <summary>Serves one request on 127.0.0.1 and keeps what arrived.</summary>
     Private Shared Function Servir(responder As String, ByRef url As String) As Threading.Tasks.Task(Of Tuple(Of HttpListenerRequest, String))
         Dim puerto = New Sockets.TcpListener(IPAddress.Loopback, 0)

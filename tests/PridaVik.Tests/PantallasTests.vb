@@ -66,11 +66,13 @@ Public Class PantallasTests
     End Sub
 
     <Fact>
-    Public Sub CantidadDelProductoSeActualiza()
+    Public Sub CantidadDelProductoDesdeElMenu()
         Dim codigo = "Q" & Guid.NewGuid().ToString("N").Substring(0, 6)
         Producto(codigo, "1", "0.00", 3)
-        Dim cantidad As New PridaVik.prodagotadoono
-        cantidad.Label2.Text = codigo
+        dialogos.AlAbrir = Escribe(codigo)
+        principal.CantidadProductoToolStripMenuItem.PerformClick()
+        Dim cantidad = Application.OpenForms.OfType(Of PridaVik.prodagotadoono)().Single()
+        Assert.Equal(codigo, cantidad.Label2.Text)
         cantidad.TextBox1.Text = "7"
         Clic(cantidad.IconButton1)
         Assert.Equal("7.00", Valor("SELECT ProductoCantidad FROM Productos WHERE ProductoCod = '" & codigo & "'").Replace(",", "."))

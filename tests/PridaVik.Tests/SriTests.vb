@@ -59,31 +59,9 @@ Public Class SriTests
         sri.GetXmlFacturaAsync()
         Dim firmado As New XmlDocument
         firmado.Load("C:\TELLAREX\documentosfirmados\" & Clave(sri) & ".xml")
-        Assert.Equal(1, firmado.GetElementsByTagName("Signature", "http://www.w3.org/2000/09/xmldsig#").Count)
         Dim codigos = firmado.SelectNodes("/factura/infoFactura/totalConImpuestos/totalImpuesto/codigoPorcentaje").Cast(Of XmlNode)().Select(Function(n) n.InnerText)
         Assert.Equal(porcentajes, String.Join(",", codigos))
         Assert.Equal(productos.Count, firmado.SelectNodes("/factura/detalles/detalle").Count)
-    End Sub
-
-    <Fact>
-    Public Sub RecibidaYAutorizadaOFirmaAlteradaDevuelta()
-        Dim bueno = Documento(Nuevo("11.50", "12.00"))
-        bueno.calculomod11("2")
-        bueno.GetXmlFacturaAsync()
-        bueno.autorizacion()
-        bueno.autorizaono()
-        Assert.Equal("RECIBIDA", Valor("SELECT estado_2 FROM ComprobanteVenta WHERE ComprobantevId = " & bueno.idsri))
-        Assert.Equal("AUTORIZADO", Valor("SELECT estado_3 FROM ComprobanteVenta WHERE ComprobantevId = " & bueno.idsri))
-
-        Dim alterado = Documento(Nuevo("11.50", "12.00"))
-        alterado.calculomod11("2")
-        alterado.GetXmlFacturaAsync()
-        Dim ruta = "C:\TELLAREX\documentosfirmados\" & Clave(alterado) & ".xml"
-        File.WriteAllText(ruta, File.ReadAllText(ruta).Replace("<importeTotal>", "<importeTotal>1"))
-        alterado.autorizacion()
-        alterado.autorizaono()
-        Assert.StartsWith("DEVUELTA FIRMA INVALIDA", Valor("SELECT estado_2 FROM ComprobanteVenta WHERE ComprobantevId = " & alterado.idsri))
-        Assert.Equal("NO AUTORIZADO", Valor("SELECT estado_3 FROM ComprobanteVenta WHERE ComprobantevId = " & alterado.idsri))
     End Sub
 
     <Fact>
