@@ -124,6 +124,8 @@ VALUES ('" & codigo & "', 'Producto " & codigo & "', 'act', 1, " & precio & ", "
             If Valor("SELECT ProductoId FROM Productos WHERE ProductoCod = '" & codigo & "'") Is Nothing Then Producto(codigo, "4.00", "0.00", 10)
             EscribirNueva(fac.DataGridView1, 0, codigo)
         Next
+        ' A user can tick SRI only where the licence and the SRI connection leave it enabled.
+        If sri Then Assert.True(fac.CheckBox2.Enabled)
         fac.CheckBox2.Checked = sri
         fac.CheckBox3.Checked = sri
         Clic(fac.IconButton7)
