@@ -274,7 +274,8 @@ Partial Public Class Crearfac
             TextBox5.Text = conexion.dr("ComprobantevIvatotal").ToString
             TextBox12.Text = conexion.dr("ComprobantevDescuento").ToString
             TextBox11.Text = conexion.dr("ComprobantevTotal").ToString
-            DateTimePicker1.Text = conexion.dr("ComprobantevFecha").ToString
+            ' The date goes in as a date: Mono's picker reads Text only in its own display format.
+            DateTimePicker1.Value = conexion.dr("ComprobantevFecha")
             If Form1.RadioButton8.Checked = True Or Form1.RadioButton9.Checked = True Then
                 MetroTextBox1.Text = conexion.dr("estado_4").ToString
             End If

@@ -95,10 +95,11 @@ Partial Public Class Crearfac
         DataGridView1.CurrentCell = Nothing
         DataGridView1.AllowUserToAddRows = False
         Dim secuencia As String = ""
-        If Form1.RadioButton5.Checked Then
+        If Form1.RadioButton5.Checked OrElse Form1.RadioButton10.Checked Then
             guardadofac1("ComprobanteVenta")
             guardadofact2("DetalleVenta")
-            restainventario()
+            ' A nota de venta turned into an invoice (RadioButton10) took its stock when it was saved.
+            If Form1.RadioButton5.Checked Then restainventario()
             secuencia = "Secuencials"
         ElseIf Form1.RadioButton2.Checked Then
             guardadofac1("ComprobanteNota")
@@ -123,7 +124,7 @@ Partial Public Class Crearfac
         DataGridView1.AllowUserToAddRows = True
         serial(secuencia)
         If Form1.RadioButton5.Checked OrElse Form1.RadioButton2.Checked Then impresionfac()
-        If Form1.RadioButton5.Checked AndAlso CheckBox2.Checked Then
+        If (Form1.RadioButton5.Checked OrElse Form1.RadioButton10.Checked) AndAlso CheckBox2.Checked Then
             enviarsri()
         End If
         Form1.IsModified = False

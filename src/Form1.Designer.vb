@@ -28,6 +28,7 @@ Partial Class Form1
         Me.CompraToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.NotaDebitoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.NotaCreditoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.NotaVentaAFacturaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ClientesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ProveedoresToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.InventarioToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -97,7 +98,7 @@ Partial Class Form1
         '
         'DocumentosToolStripMenuItem
         '
-        Me.DocumentosToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FacturaToolStripMenuItem, Me.NotaVentaToolStripMenuItem, Me.CompraToolStripMenuItem, Me.NotaDebitoToolStripMenuItem, Me.NotaCreditoToolStripMenuItem, Me.ReimprimirToolStripMenuItem})
+        Me.DocumentosToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FacturaToolStripMenuItem, Me.NotaVentaToolStripMenuItem, Me.CompraToolStripMenuItem, Me.NotaDebitoToolStripMenuItem, Me.NotaCreditoToolStripMenuItem, Me.NotaVentaAFacturaToolStripMenuItem, Me.ReimprimirToolStripMenuItem})
         Me.DocumentosToolStripMenuItem.Name = "DocumentosToolStripMenuItem"
         Me.DocumentosToolStripMenuItem.Text = "Documentos"
         '
@@ -125,6 +126,11 @@ Partial Class Form1
         '
         Me.NotaCreditoToolStripMenuItem.Name = "NotaCreditoToolStripMenuItem"
         Me.NotaCreditoToolStripMenuItem.Text = "Nota de crédito"
+        '
+        'NotaVentaAFacturaToolStripMenuItem
+        '
+        Me.NotaVentaAFacturaToolStripMenuItem.Name = "NotaVentaAFacturaToolStripMenuItem"
+        Me.NotaVentaAFacturaToolStripMenuItem.Text = "Nota de venta a factura..."
         '
         'ClientesToolStripMenuItem
         '
@@ -483,6 +489,7 @@ Partial Class Form1
     Friend WithEvents CompraToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents NotaDebitoToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents NotaCreditoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents NotaVentaAFacturaToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ClientesToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents ProveedoresToolStripMenuItem As ToolStripMenuItem
     Friend WithEvents InventarioToolStripMenuItem As ToolStripMenuItem

@@ -53,11 +53,11 @@ Public Class Form1
 
     Private formulario As New Formularios
 
-    ''' <summary>Opens the sales and purchase screen for the document type of that radio button.</summary>
-    Private Sub AbrirDocumento(tipo As RadioButton)
+    ''' <summary>Opens the sales and purchase screen (a new one unless given) for the document type of that radio button.</summary>
+    Private Sub AbrirDocumento(tipo As RadioButton, Optional documento As Crearfac = Nothing)
         tipo.Checked = True
         RadioButton4.Checked = False
-        formulario.OpenChildForm(New Crearfac)
+        formulario.OpenChildForm(If(documento, New Crearfac))
     End Sub
 
     Private Sub FacturaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FacturaToolStripMenuItem.Click
@@ -78,6 +78,29 @@ Public Class Form1
 
     Private Sub NotaCreditoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NotaCreditoToolStripMenuItem.Click
         AbrirDocumento(RadioButton9)
+    End Sub
+
+    ''' <summary>
+    ''' Loads the nota de venta of the number the user gives (Label33 its id, Label34 above zero keeps
+    ''' it editable) to save it as a sale invoice.
+    ''' </summary>
+    Private Sub NotaVentaAFacturaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NotaVentaAFacturaToolStripMenuItem.Click
+        Dim numero = InputBox("Número de la nota:", "Nota de venta a factura", "001-001-")
+        If numero.Trim() = "" Then Return
+        Dim conexion As New Conexion
+        conexion.conexion.Open()
+        Dim cmd As New SqlClient.SqlCommand("SELECT ComprobantevId FROM ComprobanteNota WHERE ComprobantevNumero = @numero", conexion.conexion)
+        cmd.Parameters.AddWithValue("@numero", numero.Trim())
+        Dim id As String = Convert.ToString(cmd.ExecuteScalar())
+        conexion.conexion.Close()
+        If id = "" Then
+            MessageBox.Show("No existe la nota de venta.")
+            Return
+        End If
+        Dim factura As New Crearfac
+        factura.Label33.Text = id
+        factura.Label34.Text = "1"
+        AbrirDocumento(RadioButton10, factura)
     End Sub
 
     Private Sub ClientesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClientesToolStripMenuItem.Click

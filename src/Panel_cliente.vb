@@ -181,8 +181,12 @@ Public Class Panel_cliente
         End If
     End Sub
 
+    ''' <summary>Eliminar marks the selected client 'eli', as Retirar marks it 'ina'.</summary>
     Private Sub IconButton4_Click(sender As Object, e As EventArgs) Handles IconButton4.Click
-
-
+        conexion.conexion.Open()
+        Dim cmd As New SqlClient.SqlCommand("UPDATE Clientes SET ClienteEstado = 'eli' WHERE ClienteId = @ClienteId", conexion.conexion)
+        cmd.Parameters.AddWithValue("@ClienteId", DataGridView1.CurrentRow.Cells(0).Value)
+        cmd.ExecuteNonQuery()
+        conexion.conexion.Close()
     End Sub
 End Class

@@ -42,6 +42,23 @@ Public Class CrearfacTests
     End Sub
 
     <Fact>
+    Public Sub BuscarProductoLoAgregaAlDocumento()
+        Dim codigo = "F" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Producto(codigo, "3.00", "0.00", 5)
+        Dim fac = Abrir(principal.FacturaToolStripMenuItem)
+        Clic(fac.IconButton5)
+        Dim busqueda = Application.OpenForms.OfType(Of PridaVik.Busqueda_produc)().Single()
+        busqueda.MetroTextBox1.Text = "ducto " & codigo
+        Assert.Equal(1, busqueda.DataGridView1.Rows.Count)
+        Clic(busqueda.IconButton1)
+        Assert.Equal(codigo, fac.DataGridView1.Rows(0).Cells(0).Value)
+        Assert.Equal(3.0, CDbl(fac.DataGridView1.Rows(0).Cells(3).Value), 2)
+        Assert.Equal("3,00", fac.TextBox11.Text)
+        Clic(busqueda.IconButton2)
+        Assert.Empty(Application.OpenForms.OfType(Of PridaVik.Busqueda_produc)())
+    End Sub
+
+    <Fact>
     Public Sub NotaDeDebitoSeGuardaSinImprimir()
         Dim codigo = "D" & Guid.NewGuid().ToString("N").Substring(0, 6)
         Producto(codigo, "3.00", "0.00", 5)
@@ -144,6 +161,18 @@ Public Class CrearfacTests
         Clic(edicion.IconButton1)
         Assert.Equal("CLIENTE EDITADO", Valor("SELECT ClienteNombre FROM Clientes WHERE ClienteId = " & id))
         Assert.Equal("1", Valor("SELECT COUNT(*) FROM Clientes WHERE ClienteCiruc = '" & cedula & "'"))
+    End Sub
+
+    <Fact>
+    Public Sub EliminarMarcaAlClienteInactivo()
+        Dim cedula = "17" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        cx.insertar("INSERT INTO Clientes (ClienteCiruc, ClienteNombre, ClienteEstado) VALUES ('" & cedula & "', 'CLIENTE RETIRADO', 'ina')")
+        principal.ClientesToolStripMenuItem.PerformClick()
+        Dim panel = CType(principal.PanelContenido.Tag, PridaVik.Panel_cliente)
+        panel.MetroComboBox1.Text = "Clientes Inactivos"
+        panel.DataGridView1.CurrentCell = panel.DataGridView1.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(1).Value) = cedula).Cells(1)
+        Clic(panel.IconButton4)
+        Assert.Equal("eli", Valor("SELECT ClienteEstado FROM Clientes WHERE ClienteCiruc = '" & cedula & "'"))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

@@ -83,6 +83,46 @@ Public Class SriTests
         Assert.Empty(dialogos.Textos)
     End Sub
 
+    <Fact>
+    Public Sub NotaDeVentaPasaAFacturaYSeEnviaAlSri()
+        Dim productos = {Nuevo("11.50", "12.00"), Nuevo("2.00", "0.00")}
+        principal.NotaVentaToolStripMenuItem.PerformClick()
+        Dim nota = CType(principal.PanelContenido.Tag, PridaVik.Crearfac)
+        Dim numeroNota = nota.Label16.Text
+        nota.MetroComboBox3.Text = "No imprimir"
+        nota.TextBox1.Text = "9999999999"
+        Tecla(nota.TextBox1, ChrW(Keys.Enter))
+        For Each codigo In productos
+            EscribirNueva(nota.DataGridView1, 0, codigo)
+        Next
+        Clic(nota.IconButton7)
+        Dim total = Valor("SELECT ComprobantevTotal FROM ComprobanteNota WHERE ComprobantevNumero = '" & numeroNota & "'")
+        principal.FacturaToolStripMenuItem.PerformClick()
+        Dim siguiente = CType(principal.PanelContenido.Tag, PridaVik.Crearfac).Label16.Text
+
+        dialogos.AlAbrir = Escribe("001-001-999999999")
+        principal.NotaVentaAFacturaToolStripMenuItem.PerformClick()
+        Assert.Equal({"No existe la nota de venta."}, dialogos.Textos)
+        dialogos.AlAbrir = Escribe(numeroNota)
+        principal.NotaVentaAFacturaToolStripMenuItem.PerformClick()
+        Dim fac = CType(principal.PanelContenido.Tag, PridaVik.Crearfac)
+        Assert.Equal(siguiente, fac.Label16.Text)
+        Assert.Equal("CONSUMIDOR FINAL", fac.TextBox2.Text)
+        Assert.Equal(productos, fac.DataGridView1.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+        Assert.True(fac.CheckBox2.Enabled)
+        fac.CheckBox2.Checked = True
+        Clic(fac.IconButton7)
+
+        Dim id = Valor("SELECT ComprobantevId FROM ComprobanteVenta WHERE ComprobantevNumero = '" & siguiente & "'")
+        Assert.Equal(total, Valor("SELECT ComprobantevTotal FROM ComprobanteVenta WHERE ComprobantevId = " & id))
+        Assert.Equal("2", Valor("SELECT COUNT(*) FROM DetalleVenta WHERE ComprobantevId = " & id))
+        Assert.Equal("AUTORIZADO", Valor("SELECT estado_3 FROM ComprobanteVenta WHERE ComprobantevId = " & id))
+        For Each codigo In productos
+            Assert.Equal("9.00", Valor("SELECT ProductoCantidad FROM Productos WHERE ProductoCod = '" & codigo & "'").Replace(",", "."))
+        Next
+        Assert.Single(dialogos.Textos)
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         dialogos.Dispose()
         principal.Close()
