@@ -63,6 +63,8 @@ Where SecuencialTipo = @sucursal AND FkEmpresa = @empresa Order By " & columna &
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            conexion.conexion.Close()
         End Try
     End Sub
 End Class

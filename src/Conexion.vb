@@ -131,6 +131,7 @@ Public Class Conexion
         comando = New SqlCommand(sql, conexion)
         comando.Parameters.AddWithValue("@foto", foto)
         Dim Num As Integer = comando.ExecuteNonQuery()
+        conexion.Close()
         If (Num > 0) Then
             Return True
         Else
@@ -145,6 +146,7 @@ Public Class Conexion
         Dim sql As String = "delete from " + tabla + " where " + condicion
         comando = New SqlCommand(sql, conexion)
         Dim Num As Integer = comando.ExecuteNonQuery()
+        conexion.Close()
         If (Num > 0) Then
             Return True
         Else
@@ -157,6 +159,7 @@ Public Class Conexion
         Dim sql As String = "update " + tabla + " set " + campos + " where " + condicion
         comando = New SqlCommand(sql, conexion)
         Dim Num As Integer = comando.ExecuteNonQuery()
+        conexion.Close()
         If (Num > 0) Then
             Return True
         Else
@@ -172,6 +175,7 @@ Public Class Conexion
         comando.Parameters.AddWithValue("@foto", foto)
 
         Dim num As Integer = comando.ExecuteNonQuery()
+        conexion.Close()
         If (num > 0) Then
 
             Return True

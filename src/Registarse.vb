@@ -28,8 +28,12 @@ Public Class Registarse
                 Dim conexion As New Conexion
                 Dim busquedagen As String
 
-                conexion.consultatext("Select * FROM CODIGOS where clave_gen = '" + MetroTextBox7.Text.Replace("'", "''") + "'")
-                busquedagen = conexion.dr.Item("clave_gen").ToString()
+                ' The key must be one mailed to the administrator chosen in ComboBox3; no row gives "".
+                conexion.conexion.Open()
+                conexion.comando = New SqlClient.SqlCommand("Select clave_gen FROM CODIGOS where clave_gen = @clave AND UsuarioId IN (Select UsuarioId FROM Usuarios where UsuarioNombre = @administrador)", conexion.conexion)
+                conexion.comando.Parameters.AddWithValue("@clave", MetroTextBox7.Text)
+                conexion.comando.Parameters.AddWithValue("@administrador", ComboBox3.Text)
+                busquedagen = Convert.ToString(conexion.comando.ExecuteScalar())
 
                 conexion.conexion.Close()
                 If busquedagen = MetroTextBox7.Text Then
@@ -85,6 +89,12 @@ Public Class Registarse
             If ComboBox2.Text = "Administrador" Then
                 conexion.insertar("INSERT INTO Parametros (UsuarioId, precio_factura, eniar_correo, envio_sri, impre_fac, visual_fac, impre_fac_load, visual_fac_load, producto_iva, mostrar_precio, mostrar_com_ven, empresa_parametro, acceso_parametro, producto_iva_crea) 
     VALUES ('" + Usuario_Id + "','1','1','1','1','1','1','1','1','1','1','1','1','1')")
+                conexion.conexion.Close()
+                ' A key registers one administrator only.
+                conexion.conexion.Open()
+                conexion.comando = New SqlClient.SqlCommand("DELETE FROM CODIGOS WHERE clave_gen = @clave", conexion.conexion)
+                conexion.comando.Parameters.AddWithValue("@clave", MetroTextBox7.Text)
+                conexion.comando.ExecuteNonQuery()
                 conexion.conexion.Close()
             Else
 
@@ -177,7 +187,7 @@ Public Class Registarse
         smtp.Host = "smtp.gmail.com"
         smtp.Port = 587
         smtp.EnableSsl = True
-        smtp.Credentials = New System.Net.NetworkCredential("registro@contable.example", "SMTP_PASSWORD")
+        smtp.Credentials = New System.Net.NetworkCredential("registro@contable.example", My.Settings.CorreoRegistroClave)
         smtp.Send(correo)
         MessageBox.Show("contactese con el administrador y proceda dar la clave de acceso")
 
@@ -190,7 +200,7 @@ Public Class Registarse
 
     End Sub
 
-    Private Sub MetroTextBox7_Click(sender As Object, e As EventArgs) Handles MetroTextBox7.Click
+    Private Sub MetroTextBox7_Click(sender As Object, e As EventArgs) Handles MetroTextBox7.Click, MetroTextBox7.TextChanged
         If MetroTextBox7.Text.Count = 6 Then
             IconButton1.Enabled = True
         End If
@@ -214,13 +224,18 @@ Public Class Registarse
             Dim dato_conexion4 = conexion_empres.dr.Item("user_especifica").ToString
             Dim dato_conexion_junta_completa = dato_conexion1 + dato_conexion2 + "\SQLEXPRESS;Initial Catalog=" + dato_conexion3 + ";" + dato_conexion4
             conexion_empres.conexion.Close()
-            My.Computer.FileSystem.DeleteFile("C:\" + conexion_empres.carpeta + "\VN_EM.txt")
+            If File.Exists("C:\" + conexion_empres.carpeta + "\VN_EM.txt") Then
+                My.Computer.FileSystem.DeleteFile("C:\" + conexion_empres.carpeta + "\VN_EM.txt")
+            End If
             Dim conn_empresa = "C:\" + conexion_empres.carpeta + "\VN_EM.txt"
             Dim fs As FileStream = File.Create(conn_empresa)
             Dim conn_emapresa_bytes As Byte() = New System.Text.UTF8Encoding(True).GetBytes(dato_conexion_junta_completa)
             fs.Write(conn_emapresa_bytes, 0, conn_emapresa_bytes.Length)
             fs.Close()
             isHandlingEvent = False
+            ' The administrators of the chosen company, who can be mailed a key.
+            Dim administradores As New Conexion
+            administradores.consultacombo("SELECT UsuarioNombre FROM Usuarios WHERE rol = 'Administrador'", ComboBox3, "UsuarioNombre")
         End If
     End Sub
 End Class

@@ -144,7 +144,7 @@ values(
         conect.Parameters.AddWithValue("@image", foto)
         conect.Parameters.AddWithValue("@is_featured", 0)
         conect.Parameters.AddWithValue("@is_public", 1)
-        conect.Parameters.AddWithValue("@created_at", "2022-11-22")
+        conect.Parameters.AddWithValue("@created_at", DateTime.Now)
         conect.Parameters.AddWithValue("@category_id", 1)
 
 

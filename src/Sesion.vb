@@ -72,7 +72,7 @@ Public Class Sesion
         If Not Directory.Exists(folderocal) Or Not Directory.Exists(folderocal8) Then
             ' Only actualizacion and catalogo\imagenes are checked. If both exist, the other
             ' folders are assumed present. CreateDirectory does nothing for a folder that already
-            ' exists, and the first failure skips the remaining creates silently.
+            ' exists, and the first failure skips the remaining creates and is shown.
             Try
                 Directory.CreateDirectory(folderocal)
                 Directory.CreateDirectory(folderocal2)
@@ -83,6 +83,7 @@ Public Class Sesion
                 Directory.CreateDirectory(folderocal7)
                 Directory.CreateDirectory(folderocal8)
             Catch ex As Exception
+                MessageBox.Show("No se pudieron crear las carpetas: " & ex.Message)
             End Try
         Else
         End If
@@ -412,10 +413,9 @@ Public Class Sesion
                             reader.Read()
                             empresaid = Convert.ToInt32(reader("EmpresaId"))
                             ivaempresa = reader("EmpresaActividadeconomica").ToString
-                            ' The comparison is numeric, so "0" and "0.00" both become "15". Empty
-                            ' or non-numeric text throws, lands in the Catch below, and no logo is
-                            ' loaded.
-                            If ivaempresa = 0 Then ivaempresa = "15"
+                            ' The comparison is numeric, so "0" and "0.00" both become "15", as do
+                            ' empty and non-numeric text.
+                            If Not IsNumeric(ivaempresa) OrElse ivaempresa = 0 Then ivaempresa = "15"
                         Else
                             MessageBox.Show("No se encontró la empresa seleccionada.")
                             isHandlingEvent = False
@@ -455,9 +455,8 @@ Public Class Sesion
                     End Using
 
                 Catch ex As Exception
-                    ' Errors here reach only the console. The user sees no message, and the
-                    ' VN_EM.txt file below is still rewritten.
-                    Console.WriteLine("Error: " & ex.Message)
+                    ' The user sees the error; the VN_EM.txt file below is still rewritten.
+                    MessageBox.Show("Error: " & ex.Message)
                 Finally
                     connection.Close()
                 End Try

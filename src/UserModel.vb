@@ -69,7 +69,7 @@ FROM Usuarios WHERE UsuarioNombre = @usuario OR Email = @usuario", conexion.cone
             smtp.Host = "smtp.gmail.com"
             smtp.Port = 587
             smtp.EnableSsl = True
-            smtp.Credentials = New System.Net.NetworkCredential("registro@contable.example", "SMTP_PASSWORD")
+            smtp.Credentials = New System.Net.NetworkCredential("registro@contable.example", My.Settings.CorreoRegistroClave)
             smtp.Send(correo)
             Return "Hola, " & nombre & ". Su contraseña fue enviada a su correo: " & email
         End Function

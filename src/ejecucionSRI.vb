@@ -781,7 +781,7 @@ Public Class ejecucionSRI
                 ' Port 587 with EnableSsl set uses STARTTLS before the credentials are sent.
                 smtp.Port = 587
                 smtp.EnableSsl = True
-                smtp.Credentials = New System.Net.NetworkCredential("facturacion@empresa.example", "SMTP_PASSWORD_PLACEHOLDER")
+                smtp.Credentials = New System.Net.NetworkCredential("facturacion@empresa.example", My.Settings.CorreoFacturacionClave)
                 smtp.Send(correoAuto)
             End If
         Catch ex As Exception

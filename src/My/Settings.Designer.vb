@@ -66,6 +66,24 @@ Namespace My
                 Return CType(Me("SriRecepcionPruebas"),String)
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public ReadOnly Property CorreoRegistroClave() As String
+            Get
+                Return CType(Me("CorreoRegistroClave"),String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public ReadOnly Property CorreoFacturacionClave() As String
+            Get
+                Return CType(Me("CorreoFacturacionClave"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

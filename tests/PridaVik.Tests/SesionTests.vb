@@ -75,27 +75,39 @@ Public Class SesionTests
         Assert.True(New UserModel().LOGIN(nombre, "secreta", "1"))
     End Sub
 
-    <Fact>
-    Public Sub AdministradorConCodigoErradoNoSeRegistra()
+    ''' <summary>Registers an administrator with the key typed into the form; returns the messages shown.</summary>
+    Private Shared Function RegistrarAdministrador(nombre As String, clave As String) As List(Of String)
         Dim registro As New PridaVik.Registarse
-        Dim nombre = "A" & Guid.NewGuid().ToString("N").Substring(0, 6)
         Using dialogos As New Dialogos
             registro.Show()
             registro.ComboBox1.SelectedIndex = registro.ComboBox1.FindStringExact("EMPRESA DEMO")
             registro.ComboBox2.SelectedItem = "Administrador"
+            registro.ComboBox3.SelectedIndex = registro.ComboBox3.FindStringExact("ADMIN")
             registro.MetroTextBox1.Text = nombre
             registro.MetroTextBox2.Text = "secreta"
             registro.MetroTextBox3.Text = "secreta"
             registro.MetroTextBox4.Text = nombre & "@correo.example"
             registro.MetroTextBox5.Text = "Administrador de prueba"
             registro.MetroTextBox6.Text = "1710034065"
-            registro.MetroTextBox7.Text = "000000"
-            Clic(registro.MetroTextBox7)
+            registro.MetroTextBox7.Text = clave
             Assert.True(registro.IconButton1.Enabled)
-            Assert.ThrowsAny(Of Exception)(Sub() Clic(registro.IconButton1))
+            Clic(registro.IconButton1)
+            registro.Close()
+            Return dialogos.Textos
         End Using
-        registro.Close()
+    End Function
+
+    <Fact>
+    Public Sub AdministradorSeRegistraUnaVezPorClave()
+        Dim nombre = "A" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Assert.Contains("clave no coincide", RegistrarAdministrador(nombre, "000000"))
         Assert.False(New UserModel().LOGIN(nombre, "secreta", "1"))
+
+        Dim clave = New Random().Next(100000, 999999).ToString()
+        Call New PridaVik.Conexion().insertar("INSERT INTO CODIGOS (clave_gen, UsuarioId) VALUES ('" & clave & "', 1)")
+        Assert.Contains("Usuario Registrado", RegistrarAdministrador(nombre, clave))
+        Assert.True(New UserModel().LOGIN(nombre, "secreta", "1"))
+        Assert.Contains("clave no coincide", RegistrarAdministrador(nombre & "B", clave))
     End Sub
 
     <Fact>
@@ -124,7 +136,10 @@ Public Class SesionTests
         Dim sesion As New PridaVik.Sesion
         Try
             sesion.cargaempres()
-            sesion.ComboBox1.SelectedIndex = sesion.ComboBox1.FindStringExact("EMPRESA SEGUNDA")
+            Using dialogos As New Dialogos
+                sesion.ComboBox1.SelectedIndex = sesion.ComboBox1.FindStringExact("EMPRESA SEGUNDA")
+                Assert.Contains("segunda_base", String.Join(" ", dialogos.Textos))
+            End Using
             Assert.Equal("Data Source=PC02\SQLEXPRESS;Initial Catalog=Segunda_base;Integrated Security=True", File.ReadAllText("C:\TELLAREX\VN_EM.txt"))
         Finally
             sesion.ComboBox1.SelectedIndex = sesion.ComboBox1.FindStringExact("EMPRESA DEMO")
