@@ -15,8 +15,8 @@ Public Class Busqueda_produc
     End Sub
 
     Private Sub MetroTextBox1_TextChanged(sender As Object, e As EventArgs) Handles MetroTextBox1.TextChanged
-        ' Apostrophes are doubled so the text cannot break the filter expression.
-        Me.conexion.dv.RowFilter = String.Format("ProductoCod Like '%{0}%' OR ProductoDescripcion Like '%{0}%'", MetroTextBox1.Text.Replace("'", "''"))
+        ' Apostrophes are doubled and brackets, * and % taken literally, so the text cannot break the filter expression.
+        Me.conexion.dv.RowFilter = String.Format("ProductoCod Like '%{0}%' OR ProductoDescripcion Like '%{0}%'", System.Text.RegularExpressions.Regex.Replace(MetroTextBox1.Text, "[\[\]*%]", "[$0]").Replace("'", "''"))
     End Sub
 
     ''' <summary>Adds the selected product to the open document; the window stays open for the next one.</summary>

@@ -13,11 +13,12 @@ Public Class Crea_bodega
         ' The main form stays disabled while this screen is open; Cancel enables it again.
         Form1.Enabled = False
         CARGA1()
-        conexion.consultacombo("SELECT TOP 1 Nombre_bodega FROM bodega", ComboBox1, "Nombre_bodega")
+        conexion.consultacombo("SELECT Nombre_bodega FROM bodega", ComboBox1, "Nombre_bodega")
         conexion.conexion.Close()
     End Sub
 
     Private Sub IconButton8_Click(sender As Object, e As EventArgs) Handles IconButton8.Click
+        Label10.Text = "id"
         MetroTextBox1.Enabled = True
         MetroTextBox2.Enabled = True
         MetroTextBox3.Enabled = True
@@ -43,13 +44,13 @@ Public Class Crea_bodega
         End If
 
         Dim consulta As String
-        ' Label10 holds the bodega_id loaded by the edit button and still reads "id" after a new
-        ' record is started, so IF EXISTS decides between UPDATE and INSERT.
-        consulta = "IF EXISTS (SELECT * FROM bodega where bodega_id = '" & Label10.Text.Replace("'", "''") & "')
+        ' Label10 holds the bodega_id loaded by the edit button and reads "id" (Val gives 0) for a
+        ' new record, so IF EXISTS decides between UPDATE and INSERT.
+        consulta = "IF EXISTS (SELECT * FROM bodega where bodega_id = " & Val(Label10.Text) & ")
 BEGIN
 UPDATE bodega
-SET codigo_bodega = '" & MetroTextBox1.Text.Replace("'", "''") & "', Nombre_bodega = '" & MetroTextBox2.Text.Replace("'", "''") & "', direccion = '" & MetroTextBox3.Text.Replace("'", "''") & "' , telefono = '" & MetroTextBox4.Text.Replace("'", "''") & "'
-WHERE bodega_id = " & Label10.Text & "
+SET codigo_bodega = '" & MetroTextBox1.Text.Replace("'", "''") & "', Nombre_bodega = '" & MetroTextBox2.Text.Replace("'", "''") & "', direccion = '" & MetroTextBox4.Text.Replace("'", "''") & "' , telefono = '" & MetroTextBox3.Text.Replace("'", "''") & "'
+WHERE bodega_id = " & Val(Label10.Text) & "
 END
 ELSE
 insert into bodega(codigo_bodega, Nombre_bodega, direccion, telefono)
@@ -81,12 +82,14 @@ values ('" & MetroTextBox1.Text.Replace("'", "''") & "','" & MetroTextBox2.Text.
     Private Sub IconButton7_Click(sender As Object, e As EventArgs) Handles IconButton7.Click
 
 
-        ' Needs a selected grid row; CurrentRow is Nothing on an empty grid.
+        ' Needs a selected grid row; CurrentRow is Nothing on an empty grid. MetroTextBox4 is the
+        ' address (cell 3) and MetroTextBox3 the phone (cell 4).
+        If DataGridView1.CurrentRow Is Nothing Then Return
         Label10.Text = DataGridView1.CurrentRow.Cells(0).Value.ToString
         MetroTextBox1.Text = DataGridView1.CurrentRow.Cells(1).Value.ToString
         MetroTextBox2.Text = DataGridView1.CurrentRow.Cells(2).Value.ToString
-        MetroTextBox3.Text = DataGridView1.CurrentRow.Cells(3).Value.ToString
-        MetroTextBox4.Text = DataGridView1.CurrentRow.Cells(4).Value.ToString
+        MetroTextBox4.Text = DataGridView1.CurrentRow.Cells(3).Value.ToString
+        MetroTextBox3.Text = DataGridView1.CurrentRow.Cells(4).Value.ToString
         MetroTextBox1.Enabled = True
         MetroTextBox2.Enabled = True
         MetroTextBox3.Enabled = True
@@ -111,24 +114,17 @@ values ('" & MetroTextBox1.Text.Replace("'", "''") & "','" & MetroTextBox2.Text.
         help = "DEMO.HLP"
         ctxt = 1000
 
+        If DataGridView1.CurrentRow Is Nothing Then Return
         response = MsgBox(msg, style, title)
         If response = vbYes Then
 
             mycontent = "Yes"
 
             Dim idp As String
-            ' The id is read before deleting, because the product move below still needs the old
-            ' bodega_id.
+            ' The products move to the chosen warehouse before the old one is deleted, so no
+            ' product is left pointing at a deleted warehouse.
             idp = DataGridView1.CurrentRow.Cells(0).Value.ToString
 
-
-            If conexion.eliminar("bodega", "bodega_id= '" & idp.Replace("'", "''") & "' ") Then
-                MessageBox.Show("Bodega eliminada exitosamente")
-                conexion.conexion.Close()
-            Else
-                MessageBox.Show("error al eliminar")
-            End If
-            conexion.conexion.Close()
             ' The destination id is looked up by the name shown in ComboBox1.
             conexion.consultatext("SELECT bodega_id FROM bodega where Nombre_bodega = '" & ComboBox1.Text.Replace("'", "''") & "'")
 
@@ -139,6 +135,14 @@ values ('" & MetroTextBox1.Text.Replace("'", "''") & "','" & MetroTextBox2.Text.
 
             conexion.Actualizar("Productos", "bodega_id = " & bodega_p + "", "bodega_id = " & idp + "")
 
+            conexion.conexion.Close()
+
+            If conexion.eliminar("bodega", "bodega_id= '" & idp.Replace("'", "''") & "' ") Then
+                MessageBox.Show("Bodega eliminada exitosamente")
+                conexion.conexion.Close()
+            Else
+                MessageBox.Show("error al eliminar")
+            End If
             conexion.conexion.Close()
             CARGA1()
 

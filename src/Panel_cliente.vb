@@ -94,8 +94,8 @@ Public Class Panel_cliente
 
     Private Sub MetroTextBox1_TextChanged(sender As Object, e As EventArgs) Handles MetroTextBox1.TextChanged
         ' Apostrophes are doubled so a name such as O'Neil does not break the filter expression.
-        ' The search matches name and ClienteCiruc only.
-        Me.conexion.dv.RowFilter = String.Format("ClienteNombre Like '%{0}%' OR ClienteCiruc Like '%{0}%'", MetroTextBox1.Text.Replace("'", "''"))
+        ' The search matches name and ClienteCiruc only. Brackets, * and % are taken literally.
+        Me.conexion.dv.RowFilter = String.Format("ClienteNombre Like '%{0}%' OR ClienteCiruc Like '%{0}%'", System.Text.RegularExpressions.Regex.Replace(MetroTextBox1.Text, "[\[\]*%]", "[$0]").Replace("'", "''"))
     End Sub
 
     Private Sub IconButton2_Click(sender As Object, e As EventArgs) Handles IconButton2.Click
@@ -108,6 +108,7 @@ Public Class Panel_cliente
 
         Dim s As New Crea_Clientes
         ' Needs a selected row. The ClienteId travels to the edit form through Label24.
+        If Me.DataGridView1.CurrentRow Is Nothing Then Return
         s.Label24.Text = Me.DataGridView1.CurrentRow.Cells(0).Value.ToString()
 
         formulario.OpenChildForm(s)
@@ -128,11 +129,11 @@ Public Class Panel_cliente
 
             ' Column 4 is ClienteEmail by the SELECT order. The first matching branch wins, so a
             ' row whose email is replaced here gets no colour, even if it is inactive.
-            If (DataGridView1.Rows(e.RowIndex).Cells(4).Value = "correo.generico@empresa.example" Or DataGridView1.Rows(e.RowIndex).Cells(4).Value.ToString() = Nothing) Then
+            If (DataGridView1.Rows(e.RowIndex).Cells(4).Value.ToString() = "correo.generico@empresa.example" Or DataGridView1.Rows(e.RowIndex).Cells(4).Value.ToString() = Nothing) Then
                 DataGridView1.Rows(e.RowIndex).Cells(4).Value = "sin correo"
             ElseIf (DataGridView1.Rows(e.RowIndex).Cells("ClienteEstado").Value.ToString() = Nothing) Then
 
-            ElseIf (DataGridView1.Rows(e.RowIndex).Cells("ClienteEstado").Value = "ina") Then
+            ElseIf (DataGridView1.Rows(e.RowIndex).Cells("ClienteEstado").Value.ToString() = "ina") Then
                 DataGridView1.Item(2, e.RowIndex).Style.BackColor = Color.IndianRed
 
             ElseIf DataGridView1.Rows(e.RowIndex).Cells(1).Value.ToString().Count < 10 Or DataGridView1.Rows(e.RowIndex).Cells(1).Value.ToString().Count = 11 Or DataGridView1.Rows(e.RowIndex).Cells(1).Value.ToString().Count = 12 Then
@@ -142,7 +143,7 @@ Public Class Panel_cliente
                 ' value turns yellow.
                 DataGridView1.Item(2, e.RowIndex).Style.BackColor = Color.Yellow
 
-            ElseIf DataGridView1.Rows(e.RowIndex).Cells("ClienteEstado").Value = "eli" Then
+            ElseIf DataGridView1.Rows(e.RowIndex).Cells("ClienteEstado").Value.ToString() = "eli" Then
                 DataGridView1.Item(2, e.RowIndex).Style.BackColor = Color.Red
 
             End If
@@ -165,10 +166,12 @@ Public Class Panel_cliente
 
     End Sub
     Private Sub IconButton3_Click(sender As Object, e As EventArgs) Handles IconButton3.Click
+        If DataGridView1.CurrentRow Is Nothing Then Return
         Dim sourceColumn = DataGridView1.CurrentRow.Cells(0).Value.ToString()
 
         ' The grid is not reloaded here, so the row stays visible until the list is loaded again.
-        conexion.Actualizar("Clientes", $"ClienteEstado = 'ina'", "ClienteId = " & sourceColumn & "")
+        ' The suppliers list (Form1.RadioButton4) marks the supplier.
+        conexion.Actualizar(If(Form1.RadioButton4.Checked, "proveedores", "Clientes"), $"ClienteEstado = 'ina'", "ClienteId = " & sourceColumn & "")
         conexion.conexion.Close()
     End Sub
 
@@ -181,10 +184,11 @@ Public Class Panel_cliente
         End If
     End Sub
 
-    ''' <summary>Eliminar marks the selected client 'eli', as Retirar marks it 'ina'.</summary>
+    ''' <summary>Eliminar marks the selected client or supplier 'eli', as Retirar marks it 'ina'.</summary>
     Private Sub IconButton4_Click(sender As Object, e As EventArgs) Handles IconButton4.Click
+        If DataGridView1.CurrentRow Is Nothing Then Return
         conexion.conexion.Open()
-        Dim cmd As New SqlClient.SqlCommand("UPDATE Clientes SET ClienteEstado = 'eli' WHERE ClienteId = @ClienteId", conexion.conexion)
+        Dim cmd As New SqlClient.SqlCommand("UPDATE " & If(Form1.RadioButton4.Checked, "proveedores", "Clientes") & " SET ClienteEstado = 'eli' WHERE ClienteId = @ClienteId", conexion.conexion)
         cmd.Parameters.AddWithValue("@ClienteId", DataGridView1.CurrentRow.Cells(0).Value)
         cmd.ExecuteNonQuery()
         conexion.conexion.Close()

@@ -26,9 +26,8 @@ Public Class Verificaciruc
         If identificacion.Length >= 10 Then
             Dim codigoProvincia As Integer
             cedulaSinVerificador = identificacion.Trim().ToCharArray()
-            ' Only index errors are caught. A 10-digit input that reaches the company or public
-            ' branch reads indexes 10-12 and lands here. A non-digit character makes Integer.Parse
-            ' throw FormatException out of this method.
+            ' A 10-digit input that reaches the company or public branch reads indexes 10-12 and
+            ' lands in the index error. A non-digit character is not a valid identification.
             Try
                 codigoProvincia = Integer.Parse(cedulaSinVerificador(0).ToString() & cedulaSinVerificador(1).ToString())
                 ' The first two digits must form a province code from 01 to 24.
@@ -74,6 +73,8 @@ Public Class Verificaciruc
             Catch ex As IndexOutOfRangeException
                 MessageBox.Show("Error: El RUC esta fuera de los límites de la matriz. Si desea continuar Marque seleccione el check que se muestra a la derecha del casillero de CI/RUC",
                     "Error de índice", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Catch ex As FormatException
+                tipoEmpresa = "Cédula no válida"
             End Try
         End If
         ' Empty when the input is too short, the province is out of range, the third digit is 7 or

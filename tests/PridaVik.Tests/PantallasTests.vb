@@ -24,14 +24,29 @@ Public Class PantallasTests
         bodegas.MetroTextBox4.Text = "Av. Norte"
         Clic(bodegas.IconButton5)
         Dim id = Valor("SELECT bodega_id FROM bodega WHERE codigo_bodega = '" & codigo & "'")
-        Assert.NotNull(id)
+        Assert.Equal("Av. Norte", Valor("SELECT direccion FROM bodega WHERE bodega_id = " & id).Trim())
 
         Elegir(bodegas.DataGridView1, 1, codigo)
         Clic(bodegas.IconButton7)
+        Assert.Equal("Av. Norte", bodegas.MetroTextBox4.Text.Trim())
         bodegas.MetroTextBox2.Text = "Bodega editada"
         Clic(bodegas.IconButton5)
         Assert.Equal("Bodega editada", Valor("SELECT Nombre_bodega FROM bodega WHERE bodega_id = " & id).Trim())
+        Assert.Equal("Av. Norte", Valor("SELECT direccion FROM bodega WHERE bodega_id = " & id).Trim())
         Assert.Equal("1", Valor("SELECT COUNT(*) FROM bodega WHERE codigo_bodega = '" & codigo & "'"))
+
+        Elegir(bodegas.DataGridView1, 1, codigo)
+        Clic(bodegas.IconButton7)
+        Clic(bodegas.IconButton8)
+        bodegas.MetroTextBox1.Text = "N" & codigo
+        bodegas.MetroTextBox2.Text = "Bodega nueva"
+        bodegas.MetroTextBox4.Text = "Av. Sur"
+        Clic(bodegas.IconButton5)
+        Assert.Equal("Bodega editada", Valor("SELECT Nombre_bodega FROM bodega WHERE bodega_id = " & id).Trim())
+        Assert.Equal("1", Valor("SELECT COUNT(*) FROM bodega WHERE codigo_bodega = 'N" & codigo & "'"))
+        principal.BodegasToolStripMenuItem.PerformClick()
+        bodegas = Application.OpenForms.OfType(Of PridaVik.Crea_bodega)().Last()
+        Assert.Equal(Valor("SELECT COUNT(*) FROM bodega"), bodegas.ComboBox1.Items.Count.ToString())
 
         Producto("P" & codigo, "1", "0.00", 1)
         cx.insertar("UPDATE Productos SET bodega_id = " & id & " WHERE ProductoCod = 'P" & codigo & "'")
@@ -58,6 +73,8 @@ Public Class PantallasTests
         Clic(unidades.IconButton5)
         Assert.Equal("1", Valor("SELECT COUNT(*) FROM comp_ven_producto WHERE unidad_comp_vent_cod = '" & codigo & "'"))
 
+        unidades.DataGridView1.CurrentCell = Nothing
+        Clic(unidades.IconButton6)
         Elegir(unidades.DataGridView1, 1, codigo)
         Clic(unidades.IconButton6)
         Assert.Contains("Unidad de medida eliminado correctamente", dialogos.Textos)
@@ -67,15 +84,15 @@ Public Class PantallasTests
 
     <Fact>
     Public Sub CantidadDelProductoDesdeElMenu()
-        Dim codigo = "Q" & Guid.NewGuid().ToString("N").Substring(0, 6)
-        Producto(codigo, "1", "0.00", 3)
+        Dim codigo = "Q'" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Producto(codigo.Replace("'", "''"), "1", "0.00", 3)
         dialogos.AlAbrir = Escribe(codigo)
         principal.CantidadProductoToolStripMenuItem.PerformClick()
         Dim cantidad = Application.OpenForms.OfType(Of PridaVik.prodagotadoono)().Single()
         Assert.Equal(codigo, cantidad.Label2.Text)
         cantidad.TextBox1.Text = "7"
         Clic(cantidad.IconButton1)
-        Assert.Equal("7.00", Valor("SELECT ProductoCantidad FROM Productos WHERE ProductoCod = '" & codigo & "'").Replace(",", "."))
+        Assert.Equal("7.00", Valor("SELECT ProductoCantidad FROM Productos WHERE ProductoCod = '" & codigo.Replace("'", "''") & "'").Replace(",", "."))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

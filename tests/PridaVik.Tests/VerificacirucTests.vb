@@ -23,6 +23,11 @@ Public Class VerificacirucTests
     End Sub
 
     <Fact>
+    Public Sub LetraEnLaCedulaNoEsValida()
+        Assert.Equal("Cédula no válida", PridaVik.Verificaciruc.VerificaIdentificacion("17100A4065"))
+    End Sub
+
+    <Fact>
     Public Sub EntradaCortaDevuelveVacio()
         Assert.Equal("", PridaVik.Verificaciruc.VerificaIdentificacion("171003"))
     End Sub
