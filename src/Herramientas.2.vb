@@ -195,6 +195,7 @@ Nombre_usuario = '" & Replace(MetroTextBox10.Text, "'", "''") & "', Cedula_usuar
     Private Sub IconButton4_Click(sender As Object, e As EventArgs) Handles IconButton4.Click
         OpenFileDialog1.InitialDirectory = ("C:\")
         If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            If Picture.Image IsNot Nothing Then Picture.Image.Dispose()
             Picture.Image = System.Drawing.Image.FromFile(OpenFileDialog1.FileName)
             MetroTextBox8.Text = OpenFileDialog1.FileName
         End If
@@ -205,7 +206,7 @@ Nombre_usuario = '" & Replace(MetroTextBox10.Text, "'", "''") & "', Cedula_usuar
     End Sub
 
     Private Sub IconButton5_Click(sender As Object, e As EventArgs) Handles IconButton5.Click
-        OpenFileDialog1.InitialDirectory = ("All Files (*.*)|*.*")
+        OpenFileDialog1.Filter = ("All Files (*.*)|*.*")
         If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             Dim spath As String = OpenFileDialog1.FileName
             MetroTextBox1.Text = spath

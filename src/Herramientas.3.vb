@@ -138,7 +138,7 @@ Partial Public Class Herramientas
         End If
 
 
-        If sucursalgenera = 1 Or sucursalgenera = "" Then
+        If sucursalgenera = "" OrElse sucursalgenera = 1 Then
             ComboBox14.Text = "Siempre"
         ElseIf sucursalgenera = 2 Then
             ComboBox14.Text = "Nunca"
@@ -222,7 +222,7 @@ Partial Public Class Herramientas
             Dim nuevoId As Integer = ObtenerProximoId(conn)
 
             ' Determinar el valor para user_yes_no y user_especifica
-            Dim userYesNoValue As String = ObtenerValorCampo(conn, "user_yes_no", CheckBox1.Checked, MetroTextBox6.Text)
+            Dim userYesNoValue As String = ObtenerValorCampo(conn, "user_yes_no", CheckBox1.Checked, My.Computer.Name)
             ' This value always comes from the row with the lowest empresa_id, whatever CheckBox1
             ' says. It is appended to every connection string for the new database.
             Dim userEspecificaValue As String = ObtenerPrimerValorCampo(conn, "user_especifica")
@@ -415,7 +415,7 @@ VALUES (@ProductoCod, @ProductoDescripcion, @ProductoEstado, @ProductoCosto, @Pr
         ' Si el checkbox está marcado, obtenemos el valor del campo desde el textbox
         If checkBoxMarcado Then
             ' When the box is checked, the caller's text is returned as it is and the database is
-            ' not read. The caller passes MetroTextBox6.Text.
+            ' not read. The caller passes this computer's name.
             Return texto
         Else
             ' Si el checkbox no está marcado, obtenemos el valor del campo desde la tabla Empresa
@@ -573,8 +573,6 @@ INSERT INTO bodega (codigo_bodega, Nombre_bodega, direccion, telefono) VALUES ('
 
 INSERT INTO Usuarios (UsuarioNombre, Email, Password, Nombre_usuario, UsuarioEstado, Cedula_usuario, id_parametros, EmpresaId, rol) 
 VALUES ('ADMIN','TEST@GMAIL.COM',ENCRYPTBYPASSPHRASE('password', 'ADMIN'),'ADMIN','act','1200000000',1,1,'Administrador')
-
-INSERT INTO bodega (codigo_bodega, Nombre_bodega, direccion, telefono) VALUES ('BOD1','BODEGA 1','Calle principal','0999999999')
 
 INSERT INTO Secuencials (SecuencialNumero, SecuencialTipo, FkEmpresa) VALUES ('001-001-000000001','1','1')
 INSERT INTO Secuencials (SecuencialNumero, SecuencialTipo, FkEmpresa) VALUES ('002-001-000000001','2','1')

@@ -471,8 +471,8 @@ SECUENCIAL nvarchar(max) null
                         ' Only the first matching row is used when several companies share the
                         ' same name.
                         If reader.Read() Then
-                            ' If no row is found, EmpresaId keeps the value from the previous
-                            ' selection, and the certificate query then runs with that id.
+                            ' If no row is found, EmpresaId is 0, so no company's certificate
+                            ' settings are read.
                             EmpresaId = reader("EmpresaId").ToString()
                             MetroTextBox3.Text = reader("EmpresaRuc").ToString()
                             MetroTextBox4.Text = reader("EmpresaPropietario").ToString()
@@ -480,6 +480,7 @@ SECUENCIAL nvarchar(max) null
                             MetroTextBox6.Text = reader("EmpresaNombre").ToString()
                             MetroTextBox7.Text = reader("EmpresaDireccion").ToString()
                         Else
+                            EmpresaId = "0"
                             MessageBox.Show("No se encontró ninguna empresa con el nombre especificado.")
                         End If
                     End Using
@@ -514,22 +515,29 @@ SECUENCIAL nvarchar(max) null
                             MetroTextBox2.Text = reader("Dfecontrasena").ToString()
                         Else
                             ' This is reached when other companies have settings but this one has
-                            ' none.
+                            ' none: the fields get the "no" placeholders.
+                            MetroTextBox1.Text = "no"
+                            MetroTextBox8.Text = "no"
+                            MetroTextBox2.Text = "no"
                             MessageBox.Show("No se encontró ninguna empresa con el nombre especificado.")
                         End If
                     End Using
                     connection.Close()
                 Catch ex As Exception
+                    MessageBox.Show("Error al consultar la base de datos: " + ex.Message)
                 End Try
             End Using
         End Using
-        ' "no" is the placeholder from query_2. Any other text is taken as an image file path. The
-        ' "no" branch leaves the previous company's logo on screen.
+        ' "no" is the placeholder from query_2 and clears the logo. Any other text is taken as an
+        ' image file path.
+        If Picture.Image IsNot Nothing Then Picture.Image.Dispose()
         If MetroTextBox8.Text = "no" Then
-        Else
-            ' The stored path must point to a readable image file. An empty, missing or non-image
-            ' path makes FromFile throw, and nothing here catches it.
+            Picture.Image = Nothing
+        ElseIf System.IO.File.Exists(MetroTextBox8.Text) Then
             Picture.Image = Image.FromFile(System.Convert.ToString(MetroTextBox8.Text))
+        Else
+            Picture.Image = Nothing
+            MessageBox.Show("La ruta de la imagen no existe: " & MetroTextBox8.Text)
         End If
     End Sub
     ''' <summary>
@@ -549,6 +557,7 @@ SECUENCIAL nvarchar(max) null
             LBLrespaldo.Text = mes1
             Label52.Text = mes2
             lblservercopi.Text = mes3
+            SubForm.Dispose()
             LBLrespaldo.Visible = True
             Label51.Visible = True
             Label52.Visible = True

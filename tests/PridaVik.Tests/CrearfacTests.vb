@@ -178,14 +178,14 @@ Public Class CrearfacTests
     <Fact>
     Public Sub RetirarEnProveedoresMarcaAlProveedor()
         Dim cedula = "17" & Guid.NewGuid().ToString("N").Substring(0, 8)
-        cx.insertar("INSERT INTO proveedores (ClienteCiruc, ClienteNombre, ClienteEstado) VALUES ('" & cedula & "', 'PROVEEDOR [A]', 'act')")
+        cx.insertar("INSERT INTO proveedores (ClienteCiruc, ClienteNombre, ClienteEstado) VALUES ('" & cedula & "', 'PROVEEDOR [" & cedula & "]', 'act')")
         principal.ProveedoresToolStripMenuItem.PerformClick()
         Dim panel = CType(principal.PanelContenido.Tag, PridaVik.Panel_cliente)
         panel.MetroTextBox1.Text = "[Z*"
         Assert.Equal(0, panel.DataGridView1.Rows.Count)
         Clic(panel.IconButton3)
         Clic(panel.IconButton2)
-        panel.MetroTextBox1.Text = "[A]"
+        panel.MetroTextBox1.Text = "[" & cedula & "]"
         Assert.Equal(cedula, CStr(panel.DataGridView1.Rows.Cast(Of DataGridViewRow)().Single().Cells(1).Value))
         panel.DataGridView1.CurrentCell = panel.DataGridView1.Rows(0).Cells(1)
         Clic(panel.IconButton3)

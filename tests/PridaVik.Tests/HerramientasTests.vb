@@ -21,8 +21,8 @@ Public Class HerramientasTests
         cx.insertar("INSERT INTO Usuarios (UsuarioNombre, Email, Password, Nombre_usuario, UsuarioEstado, Cedula_usuario, id_parametros, EmpresaId, rol)
 VALUES ('" & nombre & "', '" & nombre & "@correo.example', ENCRYPTBYPASSPHRASE('password', '" & clave & "'), 'Usuario " & nombre & "', 'act', '1710034065', 1, 1, 'Usuario')")
         Dim id = Valor("SELECT UsuarioId FROM Usuarios WHERE UsuarioNombre = '" & nombre & "'")
-        cx.insertar("INSERT INTO Parametros (UsuarioId, precio_factura, eniar_correo, envio_sri, impre_fac, visual_fac, impre_fac_load, visual_fac_load, producto_iva, mostrar_precio, mostrar_com_ven, empresa_parametro, acceso_parametro, producto_iva_crea)
-VALUES ('" & id & "','4','3','2','3','2','4','2','2','4','3','1','1','2')")
+        cx.insertar("INSERT INTO Parametros (UsuarioId, precio_factura, eniar_correo, envio_sri, impre_fac, visual_fac, impre_fac_load, visual_fac_load, producto_iva, mostrar_precio, mostrar_com_ven, empresa_parametro, acceso_parametro, producto_iva_crea, sucursalgenera)
+VALUES ('" & id & "','4','3','2','3','2','4','2','2','4','3','1','1','2','')")
         Return nombre
     End Function
 
@@ -36,6 +36,7 @@ VALUES ('" & id & "','4','3','2','3','2','4','2','2','4','3','1','1','2')")
         Assert.Equal("Precio 3", herramientas.ComboBox1.Text)
         Assert.Equal("Sin IVA", herramientas.ComboBox11.Text)
         Assert.Equal("Todos los Precios", herramientas.ComboBox6.Text)
+        Assert.Equal("Siempre", herramientas.ComboBox14.Text)
         herramientas.ComboBox14.Text = "Nunca"
         Clic(herramientas.IconButton1)
         Assert.Equal(antes, Valor("SELECT CONCAT_WS(',', " & campos & ") FROM Parametros WHERE UsuarioId = '" & id & "'"))
@@ -92,12 +93,17 @@ VALUES ('" & id & "','4','3','2','3','2','4','2','2','4','3','1','1','2')")
                                elegir.ComboBox1.SelectedIndex = elegir.ComboBox1.FindStringExact("EMPRESA DEMO")
                                Clic(elegir.IconButton1)
                            End Sub
+        herramientas.CheckBox1.Checked = True
         herramientas.CheckBox2.Checked = True
         Assert.Equal("Virtual_LORVITOR_1", herramientas.lblservercopi.Text)
         Clic(herramientas.btnagregaempresa)
         Assert.Contains("La empresa, fue creada exitosamente. El usuario y clave son ADMIN", dialogos.Textos)
         Clic(herramientas.btnagregaempresa)
         Assert.Contains("Esta empresa ya fue creada.", dialogos.Textos)
+        Dim empresas As New PridaVik.Conexion_empresa
+        empresas.consultatext("SELECT user_yes_no FROM Empresa WHERE Nombre_empresa = '" & nombre & "'")
+        Assert.Equal(Environment.MachineName, empresas.dr(0).ToString())
+        empresas.conexion.Close()
         principal.Close()
 
         Dim sesion = PridaVik.My.MyProject.Forms.Sesion
@@ -110,6 +116,36 @@ VALUES ('" & id & "','4','3','2','3','2','4','2','2','4','3','1','1','2')")
         Finally
             principal.Close()
             sesion.ComboBox1.SelectedIndex = sesion.ComboBox1.FindStringExact("EMPRESA DEMO")
+        End Try
+    End Sub
+
+    ''' <summary>Clicks the starter company in the company list, as the user does.</summary>
+    Private Shared Sub ElegirEmpresaDemo(herramientas As PridaVik.Herramientas)
+        Dim grid = herramientas.DataGridView1
+        grid.CurrentCell = grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = "EMPRESA DEMO").Cells(0)
+        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(0, grid.CurrentRow.Index)})
+    End Sub
+
+    <Fact>
+    Public Sub EmpresaElegidaMuestraSoloSusDatosDeFacturacion()
+        Dim logo = Valor("SELECT Dfeimagen FROM Tbdatosfacturacionelectronicas WHERE FkEmpresa = 1")
+        Dim herramientas = Abrir()
+        Try
+            ElegirEmpresaDemo(herramientas)
+            Assert.Equal(logo, herramientas.MetroTextBox8.Text)
+            Assert.NotNull(herramientas.Picture.Image)
+
+            cx.insertar("UPDATE Tbdatosfacturacionelectronicas SET Dfeimagen = 'C:\TELLAREX\no_existe.png' WHERE FkEmpresa = 1")
+            ElegirEmpresaDemo(herramientas)
+            Assert.Contains("La ruta de la imagen no existe: C:\TELLAREX\no_existe.png", dialogos.Textos)
+            Assert.Null(herramientas.Picture.Image)
+
+            cx.insertar("UPDATE Tbdatosfacturacionelectronicas SET FkEmpresa = 99 WHERE FkEmpresa = 1")
+            ElegirEmpresaDemo(herramientas)
+            Assert.Equal("no", herramientas.MetroTextBox8.Text)
+            Assert.Equal("no", herramientas.MetroTextBox1.Text)
+        Finally
+            cx.insertar("UPDATE Tbdatosfacturacionelectronicas SET FkEmpresa = 1, Dfeimagen = '" & logo & "' WHERE FkEmpresa IN (1, 99)")
         End Try
     End Sub
 
