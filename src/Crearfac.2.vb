@@ -95,6 +95,7 @@ Partial Public Class Crearfac
             ' box.
             rs = DirectCast(req.GetResponse(), HttpWebResponse)
             rescode = rs.StatusCode
+            rs.Close()
 
             If rescode = HttpStatusCode.OK Then
                 CheckBox2.Checked = True
@@ -211,7 +212,7 @@ Partial Public Class Crearfac
             mostrardatos("ComprobanteNotaCredito", "ComprobantevId", "DetalleCredito", "Clientes")
             Label30.Text = "Codigo cliente"
         ElseIf Form1.RadioButton5.Checked = True And Label36.Text = 1 Then
-            mostrardatos("ComprobanteCompras", "ComprobantecId", "DetalleCompra", "proveedores")
+            mostrardatos("ComprobanteVenta", "ComprobantevId", "DetalleVenta", "Clientes")
             cargasri()
         ElseIf Form1.RadioButton2.Checked = True And Label36.Text = 1 Then
             mostrardatos("ComprobanteNota", "ComprobantevId", "DetalleNota", "Clientes")

@@ -128,6 +128,7 @@ Partial Public Class Crearfac
     Private Sub DataGridView1_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles DataGridView1.EditingControlShowing
         Dim tb As TextBox = CType(e.Control, TextBox)
         'set Handler
+        RemoveHandler tb.KeyPress, AddressOf validar_Keypress
         AddHandler tb.KeyPress, AddressOf validar_Keypress
         Dim txtCodigo, txtDescripcion As TextBox
 
@@ -198,9 +199,9 @@ Partial Public Class Crearfac
             ' other modes. Column 8 is what the second loop sums in RadioButton6 mode.
             If Form1.RadioButton6.Checked = True And Label34.Text = 0 Then
                 c = 8
-            ElseIf Form1.RadioButton6.Checked = True And Label34.Text > 1 Then
+            ElseIf Form1.RadioButton6.Checked = True Then
                 c = 8
-            ElseIf Form1.RadioButton5.Checked = True Or Form1.RadioButton2.Checked = True Or Form1.RadioButton8.Checked = True Or Form1.RadioButton9.Checked = True Or Form1.RadioButton10.Checked = True Then
+            Else
                 c = 5
             End If
 
@@ -335,24 +336,24 @@ Partial Public Class Crearfac
             End If
             If Form1.RadioButton6.Checked = True Then
                 If DataGridView1.Item(3, i).Value = Nothing Then
-                ElseIf DataGridView1.Item(3, i).Value = -1 Then
+                ElseIf DataGridView1.Item(3, i).Value.ToString().IndexOf(".") <> -1 Then
                     Dim any1 As String = DataGridView1.Item(3, i).Value.ToString().Replace(".", ",")
                     DataGridView1.Item(3, i).Value = any1
                 End If
                 If DataGridView1.Item(4, i).Value = Nothing Then
-                ElseIf DataGridView1.Item(4, i).Value = -1 Then
+                ElseIf DataGridView1.Item(4, i).Value.ToString().IndexOf(".") <> -1 Then
                     Dim any1 As String = DataGridView1.Item(4, i).Value.ToString().Replace(".", ",")
                     DataGridView1.Item(4, i).Value = any1
                 End If
 
                 If DataGridView1.Item(5, i).Value = Nothing Then
-                ElseIf DataGridView1.Item(5, i).Value = -1 Then
+                ElseIf DataGridView1.Item(5, i).Value.ToString().IndexOf(".") <> -1 Then
                     Dim any As String = DataGridView1.Item(5, i).Value.ToString().Replace(".", ",")
                     DataGridView1.Item(5, i).Value = any
                 End If
 
                 If DataGridView1.Item(7, i).Value = Nothing Then
-                ElseIf DataGridView1.Item(7, i).Value = -1 Then
+                ElseIf DataGridView1.Item(7, i).Value.ToString().IndexOf(".") <> -1 Then
                     Dim any As String = DataGridView1.Item(7, i).Value.ToString().Replace(".", ",")
                     DataGridView1.Item(7, i).Value = any
                 End If
@@ -360,12 +361,12 @@ Partial Public Class Crearfac
             ElseIf Form1.RadioButton5.Checked = True Or Form1.RadioButton8.Checked = True Or Form1.RadioButton9.Checked = True Or Form1.RadioButton10.Checked = True Then
 
                 If DataGridView1.Item(3, i).Value = Nothing Then
-                ElseIf DataGridView1.Item(3, i).Value = -1 Then
+                ElseIf DataGridView1.Item(3, i).Value.ToString().IndexOf(".") <> -1 Then
                     Dim any As String = DataGridView1.Item(3, i).Value.ToString().Replace(".", ",")
                     DataGridView1.Item(3, i).Value = any
                 End If
                 If DataGridView1.Item(4, i).Value = Nothing Then
-                ElseIf DataGridView1.Item(4, i).Value = -1 Then
+                ElseIf DataGridView1.Item(4, i).Value.ToString().IndexOf(".") <> -1 Then
                     Dim any As String = DataGridView1.Item(4, i).Value.ToString().Replace(".", ",")
                     DataGridView1.Item(4, i).Value = any
                 End If
@@ -387,9 +388,10 @@ Partial Public Class Crearfac
 
         Dim A As New Panel_cliente
         Me.AddOwnedForm(A)
-        A.ShowDialog()
-
+        A.StartPosition = FormStartPosition.Manual
         A.Location = Me.Location
+        A.ShowDialog()
+        A.Dispose()
 
     End Sub
 

@@ -369,9 +369,8 @@ values (@ClienteId, @UsuarioActual, @ComprobantecNumerocompleto, @ComprobantecFe
             Dim cmd As New SqlCommand(insert, conexion.conexion)
             cmd.Parameters.AddWithValue("@ComprobantecNumerocompleto", If(Label16.Text, ""))
             cmd.Parameters.AddWithValue("@ClienteId", If(clienteid, ""))
-            ' This date uses the current culture's default format, unlike the fixed format used
-            ' for sales.
-            cmd.Parameters.AddWithValue("@ComprobantecFecha", DateTimePicker1.Value.ToString())
+            ' The same fixed format as for sales, whatever the culture.
+            cmd.Parameters.AddWithValue("@ComprobantecFecha", DateTimePicker1.Value.ToString("yyyy/MM/dd HH:mm:ss"))
             cmd.Parameters.AddWithValue("@Subtotal0", TextBox8.Text.Trim().Replace(",", "."))
             cmd.Parameters.AddWithValue("@Subtotal12", TextBox9.Text.Trim().Replace(",", "."))
             cmd.Parameters.AddWithValue("@Descuento", TextBox12.Text.Trim().Replace(",", "."))

@@ -145,7 +145,8 @@ Partial Public Class Crearfac
             conexion.conexion.Close()
         End Try
         sri.calculomod11("2")
-        sri.GetXmlFacturaAsync()
+        ' No XML (a buyer identification of another length) sends nothing.
+        If sri.GetXmlFacturaAsync() Is Nothing Then Return
         sri.autorizacion()
         sri.autorizaono()
         sri.generapdf()

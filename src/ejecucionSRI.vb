@@ -240,7 +240,7 @@ Public Class ejecucionSRI
                 identificacionC = ClienteCiruc
             Else
                 MessageBox.Show("el numero de cedula o ruc son incorrectos")
-
+                Return Nothing
             End If
             Dim infofactura = New XElement(xmlinfofactura,
               New XElement("fechaEmision", ComprobantevFecha),
@@ -364,9 +364,9 @@ Public Class ejecucionSRI
                 detalle.Add(New XElement("descuento", Replace(conexion.dv(conteo).Row(3).ToString, ",", ".")))
 
                 ' The line total uses the unrounded preciototal, not the two-decimal
-                ' precioUnitario. For example 8.69565 × 3 = 26.087 becomes "26.09", while 8.70 × 3
-                ' would be 26.10.
-                Dim truncatedValue2 = String.Format(CultureInfo.InvariantCulture, "{0:0.00}", preciototal * cantidad)
+                ' precioUnitario, less the line's discount. For example 8.69565 × 3 = 26.087
+                ' becomes "26.09", while 8.70 × 3 would be 26.10.
+                Dim truncatedValue2 = String.Format(CultureInfo.InvariantCulture, "{0:0.00}", preciototal * cantidad - conexion.dv(conteo).Row(3))
                 detalle.Add(New XElement("precioTotalSinImpuesto", Replace(truncatedValue2, ",", ".")))
 
                 Dim impuestos As New XElement("impuestos")
@@ -378,7 +378,7 @@ Public Class ejecucionSRI
                 If ProductoIva.Equals("0.00") Then
                     impuesto.Add(New XElement("codigoPorcentaje", "0"))
                     impuesto.Add(New XElement("tarifa", "0"))
-                    impuesto.Add(New XElement("baseImponible", "0.00"))
+                    impuesto.Add(New XElement("baseImponible", Replace(truncatedValue2, ",", ".")))
                     impuesto.Add(New XElement("valor", "0.00"))
                 Else
                     impuesto.Add(New XElement("codigoPorcentaje", "4")) ' este valor es para identificar si
@@ -531,6 +531,9 @@ Public Class ejecucionSRI
         Dim dgv As New DataGridView
         conexion.consulta("SELECT ProductoId, DetallevCantidad, DetallevValor, DetallevDescuento, DetallevTotal FROM " & tabladetall & " where ComprobantevId = " & idsri & "")
 
+        ' A grid on no form gets its rows only with a binding context of its own, and no new row.
+        dgv.BindingContext = New BindingContext()
+        dgv.AllowUserToAddRows = False
         dgv.DataSource = conexion.dv
         For Each row As DataGridViewRow In dgv.Rows
             Dim ProductoId As String = row.Cells(0).Value.ToString
@@ -553,7 +556,7 @@ Public Class ejecucionSRI
             If ProductoIva.Equals("0.00") Then
                 impuesto.Add(New XElement("codigoPorcentaje", "0"))
                 impuesto.Add(New XElement("tarifa", "0"))
-                impuesto.Add(New XElement("baseImponible", "0.00"))
+                impuesto.Add(New XElement("baseImponible", Replace(row.Cells(4).Value.ToString, ",", ".")))
                 impuesto.Add(New XElement("valor", "0.00"))
             Else
                 impuesto.Add(New XElement("codigoPorcentaje", "4"))
@@ -678,9 +681,9 @@ Public Class ejecucionSRI
         ElseIf respuestas.Estado.Equals("EN PROCESAMIENTO") Then
             estado1 = 3
         End If
-        ' The status is written to ComprobanteVenta by idsri. Single quotes in the message are
+        ' The status is written to the document's own table by idsri. Single quotes in the message are
         ' doubled for the SQL literal.
-        vf.Actualizar("ComprobanteVenta", "estado_1 ='" & estado1 & "', estado_2 ='" & Replace(estado2, "'", "''") & "'", "ComprobantevId = " & idsri & "")
+        vf.Actualizar(tabla, "estado_1 ='" & estado1 & "', estado_2 ='" & Replace(estado2, "'", "''") & "'", "ComprobantevId = " & idsri & "")
         vf.conexion.Close()
     End Sub
     ''' <summary>
@@ -725,7 +728,7 @@ Public Class ejecucionSRI
             estado4 = responsefact.Comprobantes(0).Mensajes(0).mensajes.ToString
 
         End If
-        vf.Actualizar("ComprobanteVenta", "estado_3 ='" & Replace(estado3, "'", "''") & "', estado_4 ='" & Replace(estado4, "'", "''") & "'", "ComprobantevId = " & idsri & "")
+        vf.Actualizar(tabla, "estado_3 ='" & Replace(estado3, "'", "''") & "', estado_4 ='" & Replace(estado4, "'", "''") & "'", "ComprobantevId = " & idsri & "")
         vf.conexion.Close()
     End Sub
     ''' <summary>

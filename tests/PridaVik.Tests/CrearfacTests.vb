@@ -101,13 +101,14 @@ Public Class CrearfacTests
             Escribir(compra.DataGridView1, 0, 0, codigo)
             Escribir(compra.DataGridView1, 0, 1, "Compra " & codigo)
             Escribir(compra.DataGridView1, 0, 2, cantidad)
-            Escribir(compra.DataGridView1, 0, 3, "4")
+            Escribir(compra.DataGridView1, 0, 3, "4.00")
             Escribir(compra.DataGridView1, 0, 4, "6")
             Escribir(compra.DataGridView1, 0, 5, "7")
             Escribir(compra.DataGridView1, 0, 7, "8")
             Clic(compra.IconButton7)
             Dim total = CInt(cantidad) * 4
             Assert.Equal(CStr(total) & ".00", Valor("SELECT DetallevTotal FROM DetalleCompra D INNER JOIN ComprobanteCompras C ON D.ComprobantevId = C.ComprobantecId WHERE C.ComprobantecNumerocompleto = '" & numero & "'").Replace(",", "."))
+            Assert.Equal(Date.Today, CDate(Valor("SELECT ComprobantecFecha FROM ComprobanteCompras WHERE ComprobantecNumerocompleto = '" & numero & "'")).Date)
         Next
         Assert.Equal("6.00", Valor("SELECT ProductoPrecio1 FROM Productos WHERE ProductoCod = '" & codigo & "'").Replace(",", "."))
         Assert.Equal("8.00", Valor("SELECT ProductoPrecio3 FROM Productos WHERE ProductoCod = '" & codigo & "'").Replace(",", "."))

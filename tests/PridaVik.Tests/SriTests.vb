@@ -62,6 +62,54 @@ Public Class SriTests
         Dim codigos = firmado.SelectNodes("/factura/infoFactura/totalConImpuestos/totalImpuesto/codigoPorcentaje").Cast(Of XmlNode)().Select(Function(n) n.InnerText)
         Assert.Equal(porcentajes, String.Join(",", codigos))
         Assert.Equal(productos.Count, firmado.SelectNodes("/factura/detalles/detalle").Count)
+        For Each detalle As XmlNode In firmado.SelectNodes("/factura/detalles/detalle")
+            Assert.Equal(detalle("precioTotalSinImpuesto").InnerText, detalle.SelectSingleNode("impuestos/impuesto/baseImponible").InnerText)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub XmlConEncabezadoDadoLlevaSusDetalles()
+        Dim sri = Documento(Nuevo("2.00", "0.00"))
+        sri.calculomod11("2")
+        Dim p12 = Valor("SELECT Dfeubicacionarchivop12 FROM Tbdatosfacturacionelectronicas WHERE FkEmpresa = 1")
+        Dim contrasena = Valor("SELECT Dfecontrasena FROM Tbdatosfacturacionelectronicas WHERE FkEmpresa = 1")
+        Dim xml = sri.GenerarXmlFactura("001-001-000000001", "01", "15/12/2026", "2.00", "0.00", "2.00", "0.00", "2.00", "DUEÑO", "EMPRESA DEMO", "Quito", "SI",
+                                        "9999999999", "CONSUMIDOR FINAL", "Quito", "", Clave(sri), sri.idsri, "DetalleVenta", p12, contrasena)
+        Dim detalle = xml.SelectSingleNode("/factura/detalles/detalle")
+        Assert.Equal("2.00", detalle("precioTotalSinImpuesto").InnerText.Replace(",", "."))
+        Assert.Equal(detalle("precioTotalSinImpuesto").InnerText, detalle.SelectSingleNode("impuestos/impuesto/baseImponible").InnerText)
+    End Sub
+
+    <Fact>
+    Public Sub IdentificacionDeOtroLargoNoSeFirma()
+        Dim sri = Documento(Nuevo("2.00", "0.00"))
+        Dim cx As New PridaVik.Conexion
+        cx.insertar("INSERT INTO Clientes (ClienteCiruc, ClienteNombre, ClienteEstado) VALUES ('A1234567', 'CLIENTE EXTRANJERO', 'act')")
+        cx.insertar("UPDATE ComprobanteVenta SET ClienteId = " & Valor("SELECT MAX(ClienteId) FROM Clientes WHERE ClienteCiruc = 'A1234567'") & " WHERE ComprobantevId = " & sri.idsri)
+        sri.calculomod11("2")
+        Assert.Null(sri.GetXmlFacturaAsync())
+        Assert.Contains("el numero de cedula o ruc son incorrectos", dialogos.Textos)
+        Assert.False(File.Exists("C:\TELLAREX\documentosfirmados\" & Clave(sri) & ".xml"))
+    End Sub
+
+    <Fact>
+    Public Sub NotaDeDebitoAutorizadaQuedaEnSuTabla()
+        Dim codigo = Nuevo("3.00", "0.00")
+        principal.NotaDebitoToolStripMenuItem.PerformClick()
+        Dim nota = CType(principal.PanelContenido.Tag, PridaVik.Crearfac)
+        Dim numero = nota.Label16.Text
+        nota.MetroComboBox3.Text = "No imprimir"
+        nota.TextBox1.Text = "9999999999"
+        Tecla(nota.TextBox1, ChrW(Keys.Enter))
+        EscribirNueva(nota.DataGridView1, 0, codigo)
+        Clic(nota.IconButton7)
+        Dim sri As New PridaVik.ejecucionSRI With {.idsri = CInt(Valor("SELECT ComprobantevId FROM ComprobanteNotaDebito WHERE ComprobantevNumero = '" & numero & "'"))}
+        sri.calculomod11("2")
+        sri.GetXmlFacturaAsync()
+        sri.autorizacion()
+        sri.autorizaono()
+        Assert.Equal("RECIBIDA", Valor("SELECT estado_2 FROM ComprobanteNotaDebito WHERE ComprobantevId = " & sri.idsri))
+        Assert.Equal("AUTORIZADO", Valor("SELECT estado_3 FROM ComprobanteNotaDebito WHERE ComprobantevId = " & sri.idsri))
     End Sub
 
     <Fact>
