@@ -31,6 +31,8 @@ Public Class ImpresionEtiqueta
         If etiquetaToPrint.PictureBoxImage IsNot Nothing Then
             graphics.DrawImage(etiquetaToPrint.PictureBoxImage, 10, 33, 130, 30)
         End If
+        font.Dispose()
+        font2.Dispose()
     End Sub
 End Class
 

@@ -8,6 +8,8 @@ Public Class PDF58mm
     Public dato, datocolumna, datotabla As String
     Public Detalle_v_n, det_fac_not As String
     Dim sucursalgenera As String
+    ' The first detail line of the next page; back to 0 after the last page.
+    Dim Y As Integer = 0
 
     Dim printDoc As New PrintDocument()
     Dim currentPage As Integer = 0
@@ -107,7 +109,6 @@ Public Class PDF58mm
         conexion.conexion.Close()
 
 
-        Dim Y As Integer = 0
         Dim Y2 As Integer = 1
         Dim Yy3 As Integer = 0
         Dim sf As New StringFormat(StringFormatFlags.DirectionRightToLeft)
@@ -129,6 +130,7 @@ Public Class PDF58mm
                 Dim URL = Convert.ToString(conexion.dr.Item("Dfeimagen"))
                 Dim imagen = Image.FromFile(URL)
                 e.Graphics.DrawImage(imagen, 10, 0, 160, 160)
+                imagen.Dispose()
             End If
         ElseIf sucursalgenera = 2 Then
             Col3 = Col3 - 150
@@ -261,7 +263,7 @@ Public Class PDF58mm
         Col3 = Col3 + 20
         x = x + 20
         e.Graphics.DrawString(".", New Font("Arial", 7, FontStyle.Regular), Brushes.Black, x, Col3, sf)
-        e.HasMorePages = False
+        If Not e.HasMorePages Then Y = 0
     End Sub
 
 End Class

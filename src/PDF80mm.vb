@@ -20,6 +20,8 @@ Public Class PDF80mm
 
     Private printDoc As New PrintDocument()
     Private currentPage As Integer = 0
+    ' The first detail line of the next page; back to 0 after the last page.
+    Private item As Integer = 0
     Private itemsPerPage As Integer = 10
     Private totalItems As Integer = 0
     Private preview As New PrintPreviewDialog()
@@ -111,7 +113,6 @@ Public Class PDF80mm
     End Sub
     Private Sub print_PrintPage(sender As Object, e As PrintPageEventArgs)
         '------------variables de posicion datagrid-----------
-        Dim item As Integer = 0
         Dim suma As Integer = 1
         Dim nup As Integer = 0 'numero de productos en la factura 
         ' Right-to-left format makes the x given to DrawString the right edge of the text, so
@@ -173,6 +174,7 @@ Public Class PDF80mm
             Else
                 Dim objImage = Image.FromFile(System.Convert.ToString(conexion.dr.Item("Dfeimagen")))
                 e.Graphics.DrawImage(objImage, 30, 0, 175, 175)
+                objImage.Dispose()
             End If
         ElseIf sucursalgenera = 2 Then ''Para la sucursal extra
             py = py - 170
@@ -345,8 +347,8 @@ Public Class PDF80mm
         e.Graphics.DrawString(".", New Font("Arial", 7, FontStyle.Regular), Brushes.Black, px, py, formato)
 
 
-        ' Ends the document after this page.
-        e.HasMorePages = False
+        ' After the last page the next print starts again from the first line.
+        If Not e.HasMorePages Then item = 0
 
     End Sub
 

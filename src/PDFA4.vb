@@ -117,6 +117,7 @@ Public Class PDFA4
             Dim imgcliente As Image
             imgcliente = Image.FromFile(Convert.ToString(conexion.dr.Item("Dfeimagen")))
             e.Graphics.DrawImage(imgcliente, 110, 0, 190, 190)
+            imgcliente.Dispose()
         End If
 
 
@@ -206,9 +207,10 @@ Public Class PDFA4
 
         Dim contador_max As Integer = conexion.dv.Count.ToString
         For i = filaInicio To (conexion.dv.Count.ToString - 1)
-            ' At most 41 rows fit on a page. Row 42 is not drawn here; it becomes filaInicio for
-            ' the next page. For example, 100 rows print as 0-40, 41-81 and 82-99.
-            If contador = 41 Then
+            ' At most 32 rows fit in the item box (y 420 to 975). Row 33 is not drawn here; it
+            ' becomes filaInicio for the next page. For example, 70 rows print as 0-31, 32-63 and
+            ' 64-69.
+            If contador = 32 Then
                 contador = 0
                 numPag = numPag + 1
                 e.HasMorePages = True

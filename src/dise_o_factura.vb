@@ -103,12 +103,12 @@ Public Class diseño_factura
             End Using
 
             MessageBox.Show("Documento PDF modificado correctamente.", "Éxito", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            ' Only a stamped file is opened.
+            System.Diagnostics.Process.Start(outputFile)
 
         Catch ex As Exception
             MessageBox.Show($"Error al modificar el PDF: {ex.Message}", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
-        ' This runs after the Catch as well, so it also executes when stamping failed.
-        System.Diagnostics.Process.Start(outputFile)
 
     End Sub
     Private Sub IconPictureBox4_Click(sender As Object, e As EventArgs) Handles IconPictureBox4.Click
@@ -160,8 +160,17 @@ Public Class diseño_factura
             ' In the Button6 layout, cell 0 holds the row number, so thumbnails are named
             ' 0001.jpg, 0002.jpg and so on.
             Dim codigoArticulo As String = row.Cells(0).Value.ToString()
-            ' The cast needs raw bytes in cell 5, which is where Button6 places the imagen column.
-            Dim imagenBytes As Byte() = DirectCast(row.Cells(5).Value, Byte())
+            ' Cell 5 is where Button6 places the imagen column: raw bytes, or the placeholder Image
+            ' that Button6 puts in rows without a picture, which is written out as PNG.
+            Dim imagenBytes As Byte()
+            If TypeOf row.Cells(5).Value Is System.Drawing.Image Then
+                Using png As New MemoryStream()
+                    DirectCast(row.Cells(5).Value, System.Drawing.Image).Save(png, System.Drawing.Imaging.ImageFormat.Png)
+                    imagenBytes = png.ToArray()
+                End Using
+            Else
+                imagenBytes = DirectCast(row.Cells(5).Value, Byte())
+            End If
             Using ms As New MemoryStream(imagenBytes)
                 Using originalImagen As System.Drawing.Image = System.Drawing.Image.FromStream(ms)
                     Dim newWidth As Integer = 200

@@ -10,6 +10,7 @@ Public Class visualimpresionfact
 
         If ComboBox1.Text Is vbNullString Or ComboBox1.Text = "" Then
             MessageBox.Show("Seleccione un formato de hoja")
+            Return
         Else
             If Form1.RadioButton5.Checked = True Then
                 pdfcon.dato = Label3.Text

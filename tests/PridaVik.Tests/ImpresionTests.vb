@@ -10,11 +10,18 @@ Public Class ImpresionTests
     Private ReadOnly codigo As String = "I" & Guid.NewGuid().ToString("N").Substring(0, 4)
 
     <Theory>
-    <InlineData(GetType(PridaVik.PDF58mm))>
-    <InlineData(GetType(PridaVik.PDF80mm))>
-    <InlineData(GetType(PridaVik.PDFA4))>
-    Public Sub CadaFormatoDibujaLaFactura(formato As Type)
+    <InlineData(GetType(PridaVik.PDF58mm), 2)>
+    <InlineData(GetType(PridaVik.PDF80mm), 2)>
+    <InlineData(GetType(PridaVik.PDFA4), 3)>
+    Public Sub CadaFormatoDibujaLaFacturaEnSusPaginas(formato As Type, esperadas As Integer)
         Dim numero = Vender(principal, "No imprimir", codigo)
+        ' 82 lines: two pages of 41 on the receipts, and 32 + 32 + 18 in A4's item box.
+        Dim cx As New PridaVik.Conexion
+        Dim id = Valor("SELECT ComprobantevId FROM ComprobanteVenta WHERE ComprobantevNumero = '" & numero & "'")
+        For i = 2 To 82
+            cx.insertar("INSERT INTO DetalleVenta (ProductoId, ComprobantevId, DetallevCantidad, DetallevValor, DetallevEstado, DetallevDescuento, DetallevTotal, DetallevDescuentoporc)
+SELECT TOP 1 ProductoId, ComprobantevId, DetallevCantidad, DetallevValor, DetallevEstado, DetallevDescuento, DetallevTotal, DetallevDescuentoporc FROM DetalleVenta WHERE ComprobantevId = " & id)
+        Next
         Dim pagina = Activator.CreateInstance(formato)
         formato.GetField("dato").SetValue(pagina, numero)
         formato.GetField("datocolumna").SetValue(pagina, "ComprobantevNumero")
@@ -25,9 +32,9 @@ Public Class ImpresionTests
         AddHandler documento.PrintPage, DirectCast([Delegate].CreateDelegate(GetType(PrintPageEventHandler), pagina, dibujar), PrintPageEventHandler)
         documento.Print()
         Dim paginas = CType(documento.PrintController, PreviewPrintController).GetPreviewPageInfo()
-        Assert.NotEmpty(paginas)
+        Assert.Equal(esperadas, paginas.Length)
         Dim lineas = CType(formato.GetField("conexion", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(pagina), PridaVik.Conexion).dv
-        Assert.Equal(1, lineas.Count)
+        Assert.Equal(82, lineas.Count)
         Assert.Equal(Valor("SELECT ProductoId FROM Productos WHERE ProductoCod = '" & codigo & "'"), lineas(0).Row(0).ToString())
         Assert.Empty(dialogos.Textos)
     End Sub
@@ -49,6 +56,11 @@ Public Class ImpresionTests
         principal.ReimprimirToolStripMenuItem.PerformClick()
         Assert.True(principal.RadioButton5.Checked)
         Dim impresion = Application.OpenForms.OfType(Of PridaVik.visualimpresionfact)().Single()
+        impresion.ComboBox1.Text = ""
+        Clic(impresion.IconButton1)
+        Assert.Equal({"Seleccione un formato de hoja"}, dialogos.Textos)
+        Assert.False(impresion.IsDisposed)
+        dialogos.Textos.Clear()
         impresion.ComboBox1.Text = "Formato A4"
         impresion.CheckBox1.Checked = False
         Assert.Contains(numero, Impreso(Sub() Clic(impresion.IconButton1)))
