@@ -21,6 +21,21 @@ Public Class SriTests
         Return sri
     End Function
 
+    ''' <summary>Saves the document of that menu item to CONSUMIDOR FINAL, without printing; returns its number.</summary>
+    Private Function Guardar(menu As ToolStripMenuItem, ParamArray productos As String()) As String
+        menu.PerformClick()
+        Dim documento = CType(principal.PanelContenido.Tag, PridaVik.Crearfac)
+        Dim numero = documento.Label16.Text
+        documento.MetroComboBox3.Text = "No imprimir"
+        documento.TextBox1.Text = "9999999999"
+        Tecla(documento.TextBox1, ChrW(Keys.Enter))
+        For Each codigo In productos
+            EscribirNueva(documento.DataGridView1, 0, codigo)
+        Next
+        Clic(documento.IconButton7)
+        Return numero
+    End Function
+
     Private Function Clave(sri As PridaVik.ejecucionSRI) As String
         Return Valor("SELECT Docsri FROM ComprobanteVenta WHERE ComprobantevId = " & sri.idsri)
     End Function
@@ -94,15 +109,7 @@ Public Class SriTests
 
     <Fact>
     Public Sub NotaDeDebitoAutorizadaQuedaEnSuTabla()
-        Dim codigo = Nuevo("3.00", "0.00")
-        principal.NotaDebitoToolStripMenuItem.PerformClick()
-        Dim nota = CType(principal.PanelContenido.Tag, PridaVik.Crearfac)
-        Dim numero = nota.Label16.Text
-        nota.MetroComboBox3.Text = "No imprimir"
-        nota.TextBox1.Text = "9999999999"
-        Tecla(nota.TextBox1, ChrW(Keys.Enter))
-        EscribirNueva(nota.DataGridView1, 0, codigo)
-        Clic(nota.IconButton7)
+        Dim numero = Guardar(principal.NotaDebitoToolStripMenuItem, Nuevo("3.00", "0.00"))
         Dim sri As New PridaVik.ejecucionSRI With {.idsri = CInt(Valor("SELECT ComprobantevId FROM ComprobanteNotaDebito WHERE ComprobantevNumero = '" & numero & "'"))}
         sri.calculomod11("2")
         sri.GetXmlFacturaAsync()
@@ -134,16 +141,7 @@ Public Class SriTests
     <Fact>
     Public Sub NotaDeVentaPasaAFacturaYSeEnviaAlSri()
         Dim productos = {Nuevo("11.50", "12.00"), Nuevo("2.00", "0.00")}
-        principal.NotaVentaToolStripMenuItem.PerformClick()
-        Dim nota = CType(principal.PanelContenido.Tag, PridaVik.Crearfac)
-        Dim numeroNota = nota.Label16.Text
-        nota.MetroComboBox3.Text = "No imprimir"
-        nota.TextBox1.Text = "9999999999"
-        Tecla(nota.TextBox1, ChrW(Keys.Enter))
-        For Each codigo In productos
-            EscribirNueva(nota.DataGridView1, 0, codigo)
-        Next
-        Clic(nota.IconButton7)
+        Dim numeroNota = Guardar(principal.NotaVentaToolStripMenuItem, productos)
         Dim total = Valor("SELECT ComprobantevTotal FROM ComprobanteNota WHERE ComprobantevNumero = '" & numeroNota & "'")
         principal.FacturaToolStripMenuItem.PerformClick()
         Dim siguiente = CType(principal.PanelContenido.Tag, PridaVik.Crearfac).Label16.Text
