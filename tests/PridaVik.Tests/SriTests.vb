@@ -70,6 +70,7 @@ Public Class SriTests
         If gravado IsNot Nothing Then productos.Add(Nuevo("11.50", gravado))
         If cero IsNot Nothing Then productos.Add(Nuevo("2.00", cero))
         Dim sri = Documento(productos.ToArray())
+        Call New PridaVik.Conexion().insertar("UPDATE DetalleVenta SET DetallevDescuento = 0.50 WHERE ComprobantevId = " & sri.idsri)
         sri.calculomod11("2")
         sri.GetXmlFacturaAsync()
         Dim firmado As New XmlDocument
@@ -78,6 +79,8 @@ Public Class SriTests
         Assert.Equal(porcentajes, String.Join(",", codigos))
         Assert.Equal(productos.Count, firmado.SelectNodes("/factura/detalles/detalle").Count)
         For Each detalle As XmlNode In firmado.SelectNodes("/factura/detalles/detalle")
+            Dim valor = Function(nombre As String) Decimal.Parse(detalle(nombre).InnerText, Globalization.CultureInfo.InvariantCulture)
+            Assert.Equal(valor("cantidad") * valor("precioUnitario") - valor("descuento"), valor("precioTotalSinImpuesto"), 2)
             Assert.Equal(detalle("precioTotalSinImpuesto").InnerText, detalle.SelectSingleNode("impuestos/impuesto/baseImponible").InnerText)
         Next
     End Sub
