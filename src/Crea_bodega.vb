@@ -135,8 +135,6 @@ values ('" & MetroTextBox1.Text.Replace("'", "''") & "','" & MetroTextBox2.Text.
 
             conexion.Actualizar("Productos", "bodega_id = " & bodega_p + "", "bodega_id = " & idp + "")
 
-            conexion.conexion.Close()
-
             If conexion.eliminar("bodega", "bodega_id= '" & idp.Replace("'", "''") & "' ") Then
                 MessageBox.Show("Bodega eliminada exitosamente")
                 conexion.conexion.Close()

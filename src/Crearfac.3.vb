@@ -197,9 +197,7 @@ Partial Public Class Crearfac
 
             ' c is the column that receives the line total: 8 in RadioButton6 mode and 5 in the
             ' other modes. Column 8 is what the second loop sums in RadioButton6 mode.
-            If Form1.RadioButton6.Checked = True And Label34.Text = 0 Then
-                c = 8
-            ElseIf Form1.RadioButton6.Checked = True Then
+            If Form1.RadioButton6.Checked = True Then
                 c = 8
             Else
                 c = 5

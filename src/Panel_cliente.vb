@@ -1,6 +1,13 @@
 Public Class Panel_cliente
     Dim conexion As New Conexion
     Dim formulario As New Formularios
+
+    ''' <summary>The table of the list on show: suppliers when Form1.RadioButton4 is checked, clients otherwise.</summary>
+    Private ReadOnly Property Tabla As String
+        Get
+            Return If(Form1.RadioButton4.Checked, "proveedores", "Clientes")
+        End Get
+    End Property
     Private Sub IconButton1_Click(sender As Object, e As EventArgs) Handles IconButton1.Click
         ' Both branches open Crea_Clientes. This panel also closes only when "Crearfac" is open.
         Dim nuevoformulario As Form = Application.OpenForms("Crearfac")
@@ -170,8 +177,7 @@ Public Class Panel_cliente
         Dim sourceColumn = DataGridView1.CurrentRow.Cells(0).Value.ToString()
 
         ' The grid is not reloaded here, so the row stays visible until the list is loaded again.
-        ' The suppliers list (Form1.RadioButton4) marks the supplier.
-        conexion.Actualizar(If(Form1.RadioButton4.Checked, "proveedores", "Clientes"), $"ClienteEstado = 'ina'", "ClienteId = " & sourceColumn & "")
+        conexion.Actualizar(Tabla, $"ClienteEstado = 'ina'", "ClienteId = " & sourceColumn & "")
         conexion.conexion.Close()
     End Sub
 
@@ -188,7 +194,7 @@ Public Class Panel_cliente
     Private Sub IconButton4_Click(sender As Object, e As EventArgs) Handles IconButton4.Click
         If DataGridView1.CurrentRow Is Nothing Then Return
         conexion.conexion.Open()
-        Dim cmd As New SqlClient.SqlCommand("UPDATE " & If(Form1.RadioButton4.Checked, "proveedores", "Clientes") & " SET ClienteEstado = 'eli' WHERE ClienteId = @ClienteId", conexion.conexion)
+        Dim cmd As New SqlClient.SqlCommand("UPDATE " & Tabla & " SET ClienteEstado = 'eli' WHERE ClienteId = @ClienteId", conexion.conexion)
         cmd.Parameters.AddWithValue("@ClienteId", DataGridView1.CurrentRow.Cells(0).Value)
         cmd.ExecuteNonQuery()
         conexion.conexion.Close()
