@@ -118,11 +118,11 @@ Partial Public Class Crearfac
         Idempresac = conexion.dr("EmpresaId").ToString
         conexion.conexion.Close()
         TextBox6.Text = Form1.Label1.Text
-        Dim crn As New Compruebaserie
+        Dim serie As New Compruebaserie
         If Form1.RadioButton6.Checked = True Then
-            getDataclieteoproveedorn(DataCollection, "proveedores")
+            getDataClienteOProveedor(DataCollection, "proveedores")
         Else
-            getDataclieteoproveedorn(DataCollection, "Clientes")
+            getDataClienteOProveedor(DataCollection, "Clientes")
             ' Purchases skip the user defaults because their branch below replaces the
             ' MetroComboBox2 and MetroComboBox3 items.
             iniciousuarioparametrofactura()
@@ -130,11 +130,11 @@ Partial Public Class Crearfac
         If Form1.RadioButton10.Checked = True Then
             MetroComboBox1.Text = "Efectivo"
             mostrardatos("ComprobanteNota", "ComprobantevId", "DetalleNota", "Clientes")
-            crn.correlativo(Label16, "SecuencialNumero", "Secuencials", Form1.Label17.Text, Idempresac)
+            serie.correlativo(Label16, "SecuencialNumero", "Secuencials", Form1.Label17.Text, Idempresac)
             cargasri()
         ElseIf Form1.RadioButton5.Checked = True Then
             MetroComboBox1.Text = "Efectivo"
-            crn.correlativo(Label16, "SecuencialNumero", "Secuencials", Form1.Label17.Text, Idempresac)
+            serie.correlativo(Label16, "SecuencialNumero", "Secuencials", Form1.Label17.Text, Idempresac)
             Label30.Text = "Codigo cliente"
             MetroTextBox1.WaterMark = "Ejem. JO001D"
             cargasri()
@@ -164,7 +164,7 @@ Partial Public Class Crearfac
             DataGridView1.Columns(5).ReadOnly = False
             DataGridView1.Columns.Add("Precio3", "Precio 3")
             DataGridView1.Columns.Add("TOTAl", "TOTAL")
-            crn.correlativo(Label16, "SecuencialNumero", "Secuencials3", Form1.Label17.Text, Idempresac)
+            serie.correlativo(Label16, "SecuencialNumero", "Secuencials3", Form1.Label17.Text, Idempresac)
             IconButton1.Text = "Buscar o Crear Prov."
             DataGridView1.Columns(1).Width = 350
             If (Me.DataGridView1.Columns.Count > 0) Then
@@ -173,21 +173,21 @@ Partial Public Class Crearfac
                 Me.DataGridView1.Columns.RemoveAt(Me.DataGridView1.Columns.Count - 3)
             End If
         ElseIf (Form1.RadioButton2.Checked = True And Label33.Text = "0") Or (Form1.RadioButton2.Checked = True And Label36.Text = 1) Then
-            crn.correlativo(Label16, "SecuencialNumero", "Secuencials2", Form1.Label17.Text, Idempresac)
+            serie.correlativo(Label16, "SecuencialNumero", "Secuencials2", Form1.Label17.Text, Idempresac)
             MetroTextBox1.WaterMark = "Ejem. JO001D"
             Label30.Text = "Codigo cliente"
             MetroComboBox1.Text = "Efectivo"
             CheckBox2.Checked = False
             CheckBox2.Visible = False
         ElseIf (Form1.RadioButton8.Checked = True And Label33.Text = "0") Then
-            crn.correlativo(Label16, "SecuencialNumero", "Secuencials4", Form1.Label17.Text, Idempresac)
+            serie.correlativo(Label16, "SecuencialNumero", "Secuencials4", Form1.Label17.Text, Idempresac)
             MetroTextBox1.WaterMark = "001-001-000000001"
             IconButton4.Visible = True
             IconPictureBox5.Visible = True
             Label31.Visible = True
             MetroComboBox1.Text = "Efectivo"
         ElseIf (Form1.RadioButton9.Checked = True And Label33.Text = "0") Then
-            crn.correlativo(Label16, "SecuencialNumero", "Secuencials5", Form1.Label17.Text, Idempresac)
+            serie.correlativo(Label16, "SecuencialNumero", "Secuencials5", Form1.Label17.Text, Idempresac)
             MetroTextBox1.WaterMark = "001-001-000000001"
             IconButton4.Visible = True
             IconPictureBox5.Visible = True
@@ -241,9 +241,9 @@ Partial Public Class Crearfac
     ''' Table and column names are joined into the SQL unquoted; only values are escaped, so only
     ''' the fixed names from Load are passed.
     ''' </summary>
-    Public Sub mostrardatos(ByVal tabal1 As String, ByVal busqueda As String, ByVal tabala2 As String, ByVal cliente As String)
+    Public Sub mostrardatos(ByVal tablaComprobante As String, ByVal columnaId As String, ByVal tablaDetalle As String, ByVal tablaCliente As String)
         'muestra datos de la factura
-        conexion.consultatext("SELECT * FROM " & tabal1 & " where " & busqueda & " = '" & Replace(Label33.Text, "'", "''") & "'") 'muestra las facturas
+        conexion.consultatext("SELECT * FROM " & tablaComprobante & " where " & columnaId & " = '" & Replace(Label33.Text, "'", "''") & "'") 'muestra las facturas
 
         If Form1.RadioButton6.Checked = True Then
             Label16.Text = conexion.dr("ComprobantecNumerocompleto").ToString
@@ -253,11 +253,11 @@ Partial Public Class Crearfac
             Label16.Text = conexion.dr("ComprobantevNumero").ToString
         End If
 
-        Dim clid As String = conexion.dr("ClienteId").ToString
-        Dim fact, forpa As String
+        Dim clienteId As String = conexion.dr("ClienteId").ToString
+        Dim comprobanteId, formaPago As String
         If Form1.RadioButton6.Checked = True Then
-            fact = conexion.dr("ComprobantecId").ToString
-            forpa = conexion.dr("ComprobantecFormapago").ToString
+            comprobanteId = conexion.dr("ComprobantecId").ToString
+            formaPago = conexion.dr("ComprobantecFormapago").ToString
             TextBox8.Text = conexion.dr("ComprobantecSubtotal0").ToString
             TextBox9.Text = conexion.dr("ComprobantecSubtotal12").ToString
             TextBox10.Text = conexion.dr("ComprobantecSubtotal").ToString
@@ -267,8 +267,8 @@ Partial Public Class Crearfac
             MetroTextBox1.Text = conexion.dr("ComprobantecDetalle").ToString
             DateTimePicker1.Text = conexion.dr("ComprobantecFecha")
         ElseIf Form1.RadioButton6.Checked <> True Then
-            fact = conexion.dr("ComprobantevId").ToString
-            forpa = conexion.dr("ComprobantevFormapago").ToString
+            comprobanteId = conexion.dr("ComprobantevId").ToString
+            formaPago = conexion.dr("ComprobantevFormapago").ToString
             TextBox8.Text = conexion.dr("ComprobantevSubtotal0").ToString
             TextBox9.Text = conexion.dr("ComprobantevSubtotal12").ToString
             TextBox10.Text = conexion.dr("ComprobantevSubtotal").ToString
@@ -282,13 +282,13 @@ Partial Public Class Crearfac
             End If
         End If
         ' Only payment code "01" is mapped; other codes leave the combo as Load set it.
-        If forpa = "01" Then
+        If formaPago = "01" Then
             MetroComboBox1.Text = "Efectivo"
         End If
         conexion.conexion.Close()
         ' Suppliers are read with the same ClienteId and Cliente* column names, so the proveedores
         ' table must share that layout.
-        conexion.consultatext("SELECT * FROM " & cliente & " where ClienteId = '" & Replace(clid, "'", "''") & "'") 'muestra clinete
+        conexion.consultatext("SELECT * FROM " & tablaCliente & " where ClienteId = '" & Replace(clienteId, "'", "''") & "'") 'muestra clinete
         TextBox1.Text = conexion.dr("ClienteCiruc").ToString
         TextBox2.Text = conexion.dr("ClienteNombre").ToString
         TextBox3.Text = conexion.dr("ClienteTelefono").ToString
@@ -301,25 +301,25 @@ Partial Public Class Crearfac
         End If
 
         conexion.conexion.Close()
-        Dim select1, select3, selectt3 As String
+        Dim columnas, columnasPrecios, columnasConsulta As String
         ' Column order fixes the Row indexes below: 0 code, 1 description, 2 quantity, 3 value, 4
         ' discount, 5 total, 6 IVA, and for purchases 7 to 9 the three prices.
-        select1 = "O.ProductoCod, O.ProductoDescripcion, C.DetallevCantidad, C.DetallevValor, C.DetallevDescuento, C.DetallevTotal, O.ProductoIva"
-        select3 = ", O.ProductoPrecio1, O.ProductoPrecio2, O.ProductoPrecio3"
-        selectt3 = ""
+        columnas = "O.ProductoCod, O.ProductoDescripcion, C.DetallevCantidad, C.DetallevValor, C.DetallevDescuento, C.DetallevTotal, O.ProductoIva"
+        columnasPrecios = ", O.ProductoPrecio1, O.ProductoPrecio2, O.ProductoPrecio3"
+        columnasConsulta = ""
         If Form1.RadioButton6.Checked = True Then
-            selectt3 = select1 & select3
+            columnasConsulta = columnas & columnasPrecios
         Else
-            selectt3 = select1
+            columnasConsulta = columnas
         End If
 
         ' Detail rows are always matched on C.ComprobantevId and read Detallev* columns, so
         ' DetalleCompra must use those same column names as the sale and note detail tables.
-        conexion.consulta("SELECT " & selectt3 & vbCrLf & "FROM " & tabala2 & " C INNER JOIN Productos O ON C.ProductoId = O.ProductoId WHERE C.ComprobantevId = '" & Replace(fact, "'", "''") & "'") 'detalle de factura
+        conexion.consulta("SELECT " & columnasConsulta & vbCrLf & "FROM " & tablaDetalle & " C INNER JOIN Productos O ON C.ProductoId = O.ProductoId WHERE C.ComprobantevId = '" & Replace(comprobanteId, "'", "''") & "'") 'detalle de factura
 
         ' Zero detail rows gives a range of 0 To -1, so nothing is added; quantities must be
         ' numeric, and CInt rounds "2.5" to 2.
-        For i As Integer = 0 To conexion.dv.Count.ToString - 1
+        For i As Integer = 0 To conexion.dv.Count - 1
             'muestra detalle de factura
             If Form1.RadioButton6.Checked = True Then
 

@@ -2,18 +2,15 @@ Imports System.Windows
 Imports Domain
 Imports MetroFramework
 Imports MySql.Data.MySqlClient
-Imports PridaVik.Formas_de_pago
 
 Partial Public Class Crearfac
     Inherits System.Windows.Forms.Form
 
     Sub rellenarFila(ByVal valor As String, ByVal indiceFila As Integer)
-        Dim p1 As String = "1"
-        Dim nobonifi As String = "0"
         ' Column order is fixed: 0 code, 1 description, 2 the literal quantity "1", 3 to 5 the
         ' three prices, 6 the literal discount "0", 7 the tax rate, 8 the cost. Every index below
         ' depends on this order.
-        conexion.consulta("SELECT ProductoCod, ProductoDescripcion, '" & p1 & "', ProductoPrecio1, ProductoPrecio2, ProductoPrecio3, '" & nobonifi & "', ProductoIva, ProductoCosto FROM Productos WHERE ProductoCod = '" & MySqlHelper.EscapeString(valor) & "'")
+        conexion.consulta("SELECT ProductoCod, ProductoDescripcion, '1', ProductoPrecio1, ProductoPrecio2, ProductoPrecio3, '0', ProductoIva, ProductoCosto FROM Productos WHERE ProductoCod = '" & MySqlHelper.EscapeString(valor) & "'")
         conexion.ds = New DataSet
         Try
 
@@ -69,10 +66,7 @@ Partial Public Class Crearfac
     End Sub
 
     Sub rellenarFila2(ByVal valor As String, ByVal indiceFila As Integer)
-
-        Dim p1 As String = "1"
-        Dim nobonifi As String = "0"
-        conexion.consulta("SELECT ProductoCod, ProductoDescripcion, '" & p1 & "', ProductoPrecio1, ProductoPrecio2, ProductoPrecio3, '" & nobonifi & "', ProductoIva, ProductoCosto FROM Productos WHERE ProductoDescripcion = '" & MySqlHelper.EscapeString(valor) & "'")
+        conexion.consulta("SELECT ProductoCod, ProductoDescripcion, '1', ProductoPrecio1, ProductoPrecio2, ProductoPrecio3, '0', ProductoIva, ProductoCosto FROM Productos WHERE ProductoDescripcion = '" & MySqlHelper.EscapeString(valor) & "'")
         conexion.ds = New DataSet
         Try
 
@@ -130,30 +124,26 @@ Partial Public Class Crearfac
         'set Handler
         RemoveHandler tb.KeyPress, AddressOf validar_Keypress
         AddHandler tb.KeyPress, AddressOf validar_Keypress
-        Dim txtCodigo, txtDescripcion As TextBox
 
         Dim index As Integer = DataGridView1.CurrentCell.ColumnIndex
-
-        txtCodigo = CType(e.Control, TextBox)
-        txtDescripcion = CType(e.Control, TextBox)
 
         ' The grid reuses one editing TextBox for every cell, so settings from column 0 or 1 would
         ' carry over. That is why other columns switch autocomplete off.
         If index = 0 Then
 
-            txtCodigo.AutoCompleteCustomSource = autocompletar()
-            txtCodigo.AutoCompleteSource = AutoCompleteSource.CustomSource
-            txtCodigo.AutoCompleteMode = AutoCompleteMode.Suggest
+            tb.AutoCompleteCustomSource = autocompletar()
+            tb.AutoCompleteSource = AutoCompleteSource.CustomSource
+            tb.AutoCompleteMode = AutoCompleteMode.Suggest
 
         Else
             If index = 1 Then
 
-                txtDescripcion.AutoCompleteMode = AutoCompleteMode.Suggest
-                txtDescripcion.AutoCompleteCustomSource = autocompletar2()
-                txtDescripcion.AutoCompleteSource = AutoCompleteSource.CustomSource
+                tb.AutoCompleteMode = AutoCompleteMode.Suggest
+                tb.AutoCompleteCustomSource = autocompletar2()
+                tb.AutoCompleteSource = AutoCompleteSource.CustomSource
             Else
 
-                txtCodigo.AutoCompleteMode = AutoCompleteMode.None
+                tb.AutoCompleteMode = AutoCompleteMode.None
             End If
 
         End If
@@ -184,9 +174,9 @@ Partial Public Class Crearfac
         Dim subtotal As Decimal
 
         Dim valor As Double
-        Dim row, c As Integer
+        Dim row, columnaTotal As Integer
 
-        Dim p1, p2, totalIva, bonifi, tiva As Decimal
+        Dim baseIva, baseCero, totalIva, descuentoCero, descuentoIva As Decimal
 
         ' The last grid row is the uncommitted new row, so the loop stops before it.
         For row = 0 To filas
@@ -195,12 +185,12 @@ Partial Public Class Crearfac
                 Exit For
             End If
 
-            ' c is the column that receives the line total: 8 in RadioButton6 mode and 5 in the
-            ' other modes. Column 8 is what the second loop sums in RadioButton6 mode.
+            ' columnaTotal is the column that receives the line total: 8 in RadioButton6 mode and 5
+            ' in the other modes. Column 8 is what the second loop sums in RadioButton6 mode.
             If Form1.RadioButton6.Checked = True Then
-                c = 8
+                columnaTotal = 8
             Else
-                c = 5
+                columnaTotal = 5
             End If
 
             If Form1.RadioButton6.Checked = True Then
@@ -211,8 +201,7 @@ Partial Public Class Crearfac
                 Else
                     ' The dot is swapped for a comma so that CDbl, which parses with the current
                     ' culture, reads the discount as a decimal.
-                    Dim any1 As String = DataGridView1.Item(4, row).Value.ToString().Replace(".", ",")
-                    DataGridView1.Item(4, row).Value = any1
+                    DataGridView1.Item(4, row).Value = DataGridView1.Item(4, row).Value.ToString().Replace(".", ",")
                 End If
 
                 ' Quantity times price minus discount. For example, 2 × 3.50 − 0.50 = 6.50,
@@ -220,32 +209,32 @@ Partial Public Class Crearfac
                 valor = CDbl(DataGridView1.Item(2, row).Value) * CDbl(DataGridView1.Item(3, row).Value) - CDbl(DataGridView1.Item(4, row).Value)
             End If
             total += valor
-            DataGridView1.Item(c, row).Value = valor.ToString("F")
+            DataGridView1.Item(columnaTotal, row).Value = valor.ToString("F")
 
         Next
-        p1 = 0
-        p2 = 0
+        baseIva = 0
+        baseCero = 0
         totalIva = 0
-        bonifi = 0
-        tiva = 0
+        descuentoCero = 0
+        descuentoIva = 0
         subtotal = 0
 
         For Each fila As DataGridViewRow In DataGridView1.Rows
             If Form1.RadioButton6.Checked = True Then
 
 
-                ' In this mode the combo text picks one bucket for every row. "IVA" zeroes p2 and
-                ' "Sin IVA" zeroes p1 and the tax on each row, so only one bucket ends nonzero.
-                ' Any other text leaves all three at zero.
+                ' In this mode the combo text picks one bucket for every row. "IVA" zeroes baseCero
+                ' and "Sin IVA" zeroes baseIva and the tax on each row, so only one bucket ends
+                ' nonzero. Any other text leaves all three at zero.
                 If MetroComboBox2.Text = "IVA" Then
-                    p1 += Convert.ToDecimal(fila.Cells(8).Value)
+                    baseIva += Convert.ToDecimal(fila.Cells(8).Value)
                     totalIva += Convert.ToDecimal(fila.Cells(8).Value) * Form1.ivalbl.Text
-                    p2 = 0
+                    baseCero = 0
 
                 Else
                     If MetroComboBox2.Text = "Sin IVA" Then
-                        p2 += Convert.ToDecimal(fila.Cells(8).Value)
-                        p1 = 0
+                        baseCero += Convert.ToDecimal(fila.Cells(8).Value)
+                        baseIva = 0
                         totalIva = 0
                     End If
 
@@ -255,57 +244,55 @@ Partial Public Class Crearfac
                 ' Rates are matched as exact strings. Only "0.00" and "12.00" count, so a rate
                 ' stored as "12" or "12.0" adds nothing to any total.
                 If (fila.Cells(6).Value = "0.00") Then
-                    p2 += Convert.ToDecimal(fila.Cells(5).Value)
-                    bonifi += Convert.ToDecimal(fila.Cells(4).Value)
+                    baseCero += Convert.ToDecimal(fila.Cells(5).Value)
+                    descuentoCero += Convert.ToDecimal(fila.Cells(4).Value)
                 ElseIf (fila.Cells(6).Value = "12.00") Then
                     'divido para el iva
-                    p1 += Convert.ToDecimal((fila.Cells(5).Value) / Form1.lblivasubido.Text)
+                    baseIva += Convert.ToDecimal((fila.Cells(5).Value) / Form1.lblivasubido.Text)
 
                     totalIva += Convert.ToDecimal(fila.Cells(5).Value / Form1.lblivasubido.Text) * Form1.ivalbl.Text
-                    tiva += Convert.ToDecimal(fila.Cells(4).Value)
+                    descuentoIva += Convert.ToDecimal(fila.Cells(4).Value)
                 End If
 
             End If
 
         Next
 
-        TextBox8.Text = p2.ToString("F")
-        TextBox9.Text = p1.ToString("F")
+        TextBox8.Text = baseCero.ToString("F")
+        TextBox9.Text = baseIva.ToString("F")
         TextBox5.Text = totalIva.ToString("F")
         ' Zero-rated plus taxed base. For example, 20 + 100 = 120, and with tax of 12 the total is
         ' 132.
-        subtotal = p2 + p1
+        subtotal = baseCero + baseIva
         TextBox10.Text = subtotal.ToString("F")
         TextBox11.Text = ((subtotal) + totalIva).ToString("F")
 
         ' Discounts from both rate groups are shown together.
-        TextBox12.Text = (bonifi + tiva).ToString("F")
+        TextBox12.Text = (descuentoCero + descuentoIva).ToString("F")
 
     End Sub
 
     Private Sub DataGridView1_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
         Form1.IsModified = True
         If e.ColumnIndex = 0 Then
-            Dim str1 As String = Convert.ToString(DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value)
-            Dim res() As String = str1.Split(" "c)
+            Dim texto As String = Convert.ToString(DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value)
+            Dim palabras() As String = texto.Split(" "c)
 
             ' Only the text before the first space is kept as the code, so anything typed after a
             ' space is dropped before the lookup.
-            DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = res(0)
-            rellenarFila(res(0).Trim(), e.RowIndex)
+            DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = palabras(0)
+            rellenarFila(palabras(0).Trim(), e.RowIndex)
         Else
             ' Every column other than 0 is looked up as a description, and the row changes only
             ' when exactly one product matches.
-            Dim str2 As String = Convert.ToString(DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value)
-            rellenarFila2(str2, e.RowIndex)
+            Dim descripcion As String = Convert.ToString(DataGridView1.Rows(e.RowIndex).Cells(e.ColumnIndex).Value)
+            rellenarFila2(descripcion, e.RowIndex)
         End If
 
         If Form1.RadioButton5.Checked = True Or Form1.RadioButton2.Checked = True Or Form1.RadioButton8.Checked = True Or Form1.RadioButton9.Checked = True Or Form1.RadioButton10.Checked = True Or Label33.Text > 0 Then
             If DataGridView1.Rows.Count > 0 Then
 
                 For Each row As DataGridViewRow In DataGridView1.Rows.Cast(Of DataGridViewRow)().ToList()
-
-                    'PROBANDO BORRAR FILA VACIA
 
                     If row.Cells(0).Value = Nothing Or row.Cells(1).Value = Nothing Then
                         ' The new row is never removed. When Label33 is above zero, rows with no
@@ -335,38 +322,32 @@ Partial Public Class Crearfac
             If Form1.RadioButton6.Checked = True Then
                 If DataGridView1.Item(3, i).Value = Nothing Then
                 ElseIf DataGridView1.Item(3, i).Value.ToString().IndexOf(".") <> -1 Then
-                    Dim any1 As String = DataGridView1.Item(3, i).Value.ToString().Replace(".", ",")
-                    DataGridView1.Item(3, i).Value = any1
+                    DataGridView1.Item(3, i).Value = DataGridView1.Item(3, i).Value.ToString().Replace(".", ",")
                 End If
                 If DataGridView1.Item(4, i).Value = Nothing Then
                 ElseIf DataGridView1.Item(4, i).Value.ToString().IndexOf(".") <> -1 Then
-                    Dim any1 As String = DataGridView1.Item(4, i).Value.ToString().Replace(".", ",")
-                    DataGridView1.Item(4, i).Value = any1
+                    DataGridView1.Item(4, i).Value = DataGridView1.Item(4, i).Value.ToString().Replace(".", ",")
                 End If
 
                 If DataGridView1.Item(5, i).Value = Nothing Then
                 ElseIf DataGridView1.Item(5, i).Value.ToString().IndexOf(".") <> -1 Then
-                    Dim any As String = DataGridView1.Item(5, i).Value.ToString().Replace(".", ",")
-                    DataGridView1.Item(5, i).Value = any
+                    DataGridView1.Item(5, i).Value = DataGridView1.Item(5, i).Value.ToString().Replace(".", ",")
                 End If
 
                 If DataGridView1.Item(7, i).Value = Nothing Then
                 ElseIf DataGridView1.Item(7, i).Value.ToString().IndexOf(".") <> -1 Then
-                    Dim any As String = DataGridView1.Item(7, i).Value.ToString().Replace(".", ",")
-                    DataGridView1.Item(7, i).Value = any
+                    DataGridView1.Item(7, i).Value = DataGridView1.Item(7, i).Value.ToString().Replace(".", ",")
                 End If
 
             ElseIf Form1.RadioButton5.Checked = True Or Form1.RadioButton8.Checked = True Or Form1.RadioButton9.Checked = True Or Form1.RadioButton10.Checked = True Then
 
                 If DataGridView1.Item(3, i).Value = Nothing Then
                 ElseIf DataGridView1.Item(3, i).Value.ToString().IndexOf(".") <> -1 Then
-                    Dim any As String = DataGridView1.Item(3, i).Value.ToString().Replace(".", ",")
-                    DataGridView1.Item(3, i).Value = any
+                    DataGridView1.Item(3, i).Value = DataGridView1.Item(3, i).Value.ToString().Replace(".", ",")
                 End If
                 If DataGridView1.Item(4, i).Value = Nothing Then
                 ElseIf DataGridView1.Item(4, i).Value.ToString().IndexOf(".") <> -1 Then
-                    Dim any As String = DataGridView1.Item(4, i).Value.ToString().Replace(".", ",")
-                    DataGridView1.Item(4, i).Value = any
+                    DataGridView1.Item(4, i).Value = DataGridView1.Item(4, i).Value.ToString().Replace(".", ",")
                 End If
             End If
 
@@ -384,12 +365,12 @@ Partial Public Class Crearfac
             Form1.RadioButton4.Checked = True
         End If
 
-        Dim A As New Panel_cliente
-        Me.AddOwnedForm(A)
-        A.StartPosition = FormStartPosition.Manual
-        A.Location = Me.Location
-        A.ShowDialog()
-        A.Dispose()
+        Dim panel As New Panel_cliente
+        Me.AddOwnedForm(panel)
+        panel.StartPosition = FormStartPosition.Manual
+        panel.Location = Me.Location
+        panel.ShowDialog()
+        panel.Dispose()
 
     End Sub
 

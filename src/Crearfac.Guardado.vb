@@ -89,16 +89,16 @@ Partial Public Class Crearfac
 
         Dim tipo_pago As String
         Dim tp_doc As String = ""
-        Dim parte111 = ""
-        Dim parte222 As String
-        ' Only RadioButton5, 6 and 10 documents add the ID_PC_LC column. Elsewhere parte111 stays
-        ' "" and parte222 stays Nothing, which VB concatenates as an empty string, so the column
+        Dim columnaPc = ""
+        Dim valorPc As String
+        ' Only RadioButton5, 6 and 10 documents add the ID_PC_LC column. Elsewhere columnaPc stays
+        ' "" and valorPc stays Nothing, which VB concatenates as an empty string, so the column
         ' and value lists stay the same length.
         If (Form1.RadioButton5.Checked Or Form1.RadioButton6.Checked Or Form1.RadioButton10.Checked) Then
             tp_doc = "01"
             tipo_pago = 1
-            parte111 = ", ID_PC_LC"
-            parte222 = ", @ID_PC_LC"
+            columnaPc = ", ID_PC_LC"
+            valorPc = ", @ID_PC_LC"
         ElseIf Form1.RadioButton8.Checked Then
             tp_doc = "05"
             tipo_pago = MetroTextBox1.Text
@@ -129,8 +129,8 @@ WHERE ComprobantevNumero = @ComprobantevNumero
 END
 ELSE
 insert into " & tabla & " 
-    (ClienteId, ComprobantevFecha, ComprobantevTipo, ComprobantevNumero, ComprobantevFormapago, ComprobantevRemision, ComprobantevEstado, ComprobantevSubtotal0, ComprobantevSubtotal12, ComprobantevDescuento, ComprobantevSubtotal, ComprobantevIvatotal, UsuarioId, ComprobantevTotal,estado_1,estado_2,estado_3,estado_4" & parte111 & ") 
-    values (@ClienteId,@ComprobantevFecha,'" & tp_doc & "',@ComprobantevNumero,'01',0,'act',@Subtotal0,@Subtotal12,@Descuento,@Subtotal,@Ivatotal, @UsuarioId,@Total,0,0,0,@FormaPago " & parte222 & ")
+    (ClienteId, ComprobantevFecha, ComprobantevTipo, ComprobantevNumero, ComprobantevFormapago, ComprobantevRemision, ComprobantevEstado, ComprobantevSubtotal0, ComprobantevSubtotal12, ComprobantevDescuento, ComprobantevSubtotal, ComprobantevIvatotal, UsuarioId, ComprobantevTotal,estado_1,estado_2,estado_3,estado_4" & columnaPc & ") 
+    values (@ClienteId,@ComprobantevFecha,'" & tp_doc & "',@ComprobantevNumero,'01',0,'act',@Subtotal0,@Subtotal12,@Descuento,@Subtotal,@Ivatotal, @UsuarioId,@Total,0,0,0,@FormaPago " & valorPc & ")
 "
         conexion.conexion.Open()
         Try
@@ -161,39 +161,39 @@ insert into " & tabla & "
     End Sub
 
     Sub guardadofact2(ByVal tabla As String)
-        Dim condi_t_companydi As String = 0
-        Dim condi_n_companydi As String = 0
-        Dim consecutivo As String = 0
+        Dim tablaComprobante As String = "0"
+        Dim columnaNumero As String = "0"
+        Dim columnaId As String = "0"
 
         ' The header table and its number and id columns depend on the document type. The detail
         ' query resolves the header id through them.
         If Form1.RadioButton2.Checked Then
-            condi_t_companydi = "ComprobanteNota"
-            condi_n_companydi = "ComprobantevNumero"
-            consecutivo = "ComprobantevId"
+            tablaComprobante = "ComprobanteNota"
+            columnaNumero = "ComprobantevNumero"
+            columnaId = "ComprobantevId"
         ElseIf (Form1.RadioButton5.Checked Or Form1.RadioButton10.Checked) Then
-            condi_t_companydi = "ComprobanteVenta"
-            condi_n_companydi = "ComprobantevNumero"
-            consecutivo = "ComprobantevId"
+            tablaComprobante = "ComprobanteVenta"
+            columnaNumero = "ComprobantevNumero"
+            columnaId = "ComprobantevId"
         ElseIf Form1.RadioButton8.Checked Then
-            condi_t_companydi = "ComprobanteNotaDebito"
-            condi_n_companydi = "ComprobantevNumero"
-            consecutivo = "ComprobantevId"
+            tablaComprobante = "ComprobanteNotaDebito"
+            columnaNumero = "ComprobantevNumero"
+            columnaId = "ComprobantevId"
         ElseIf Form1.RadioButton9.Checked Then
-            condi_t_companydi = "ComprobanteNotaCredito"
-            condi_n_companydi = "ComprobantevNumero"
-            consecutivo = "ComprobantevId"
+            tablaComprobante = "ComprobanteNotaCredito"
+            columnaNumero = "ComprobantevNumero"
+            columnaId = "ComprobantevId"
         ElseIf Form1.RadioButton6.Checked Then
-            condi_t_companydi = "ComprobanteCompras"
-            condi_n_companydi = "ComprobantecNumerocompleto"
-            consecutivo = "ComprobantecId"
+            tablaComprobante = "ComprobanteCompras"
+            columnaNumero = "ComprobantecNumerocompleto"
+            columnaId = "ComprobantecId"
         End If
 
         ' Detail upsert keyed on the pair (header id found by document number, ProductoId). A
         ' second grid row with the same product code overwrites the first one's line instead of
         ' adding another.
         Dim insert2 As String = "
-            IF EXISTS (SELECT * FROM " & tabla & " where ComprobantevId = (SELECT " & consecutivo & " FROM " & condi_t_companydi & " WHERE " & condi_n_companydi & " = @ComprobanteNumero) AND ProductoId = @ProductoId)
+            IF EXISTS (SELECT * FROM " & tabla & " where ComprobantevId = (SELECT " & columnaId & " FROM " & tablaComprobante & " WHERE " & columnaNumero & " = @ComprobanteNumero) AND ProductoId = @ProductoId)
             BEGIN
             UPDATE " & tabla & " SET
             ProductoId = @ProductoId, 
@@ -203,11 +203,11 @@ insert into " & tabla & "
             DetallevEstado = @DetallevEstado,
             DetallevDescuento = @DetallevDescuento,
             DetallevTotal = @DetallevTotal,
-            DetallevDescuentoporc = @DetallevDescuentoporc WHERE ComprobantevId = (SELECT " & consecutivo & " FROM " & condi_t_companydi & "  WHERE " & condi_n_companydi & " = @ComprobanteNumero) AND ProductoId = @ProductoId
+            DetallevDescuentoporc = @DetallevDescuentoporc WHERE ComprobantevId = (SELECT " & columnaId & " FROM " & tablaComprobante & "  WHERE " & columnaNumero & " = @ComprobanteNumero) AND ProductoId = @ProductoId
             END 
             ELSE  
                BEGIN  
-                 IF NOT EXISTS(SELECT * FROM " & tabla & " where ComprobantevId = (SELECT " & consecutivo & " FROM " & condi_t_companydi & "  WHERE " & condi_n_companydi & " = @ComprobanteNumero) AND ProductoId = @ProductoId)  
+                 IF NOT EXISTS(SELECT * FROM " & tabla & " where ComprobantevId = (SELECT " & columnaId & " FROM " & tablaComprobante & "  WHERE " & columnaNumero & " = @ComprobanteNumero) AND ProductoId = @ProductoId)  
                     BEGIN  
                        INSERT INTO " & tabla & "(
             ProductoId,
@@ -234,12 +234,10 @@ insert into " & tabla & "
 
         conexion.conexion.Open()
         Dim cmd As New SqlCommand(insert2, conexion.conexion)
-        Dim row As New DataGridViewRow
 
         Try
-            For Each row In DataGridView1.Rows
+            For Each row As DataGridViewRow In DataGridView1.Rows
                 Dim codigo As String = row.Cells(0).Value
-                Dim nombre As String = row.Cells(1).Value
                 Dim cantidad As Double = row.Cells(2).Value
                 Dim precio As Double = row.Cells(3).Value
                 Dim descuento As Double
@@ -260,39 +258,37 @@ insert into " & tabla & "
                     descuento = row.Cells(4).Value
                 End If
 
-                Dim sql1 As String
-                sql1 = "SELECT ProductoId FROM Productos where ProductoCod = @codigo"
-                Dim cmd4 = New SqlCommand(sql1, conexion.conexion)
-                cmd4.Parameters.AddWithValue("@codigo", If(codigo, ""))
+                Dim cmdProducto = New SqlCommand("SELECT ProductoId FROM Productos where ProductoCod = @codigo", conexion.conexion)
+                cmdProducto.Parameters.AddWithValue("@codigo", If(codigo, ""))
                 ' An unknown product code likewise yields ProductoId 0 rather than an error.
-                Dim Id As Integer = Convert.ToInt32(cmd4.ExecuteScalar())
+                Dim productoId As Integer = Convert.ToInt32(cmdProducto.ExecuteScalar())
 
-                Dim sql2 As String = ""
+                Dim sqlComprobante As String = ""
                 If Form1.RadioButton6.Checked Then
-                    sql2 = "Select ComprobantecId From ComprobanteCompras Where ComprobantecNumerocompleto = @ComprobanteNumero"
+                    sqlComprobante = "Select ComprobantecId From ComprobanteCompras Where ComprobantecNumerocompleto = @ComprobanteNumero"
                 ElseIf Form1.RadioButton2.Checked Then
-                    sql2 = "Select ComprobantevId From ComprobanteNota Where ComprobantevNumero = @ComprobanteNumero"
+                    sqlComprobante = "Select ComprobantevId From ComprobanteNota Where ComprobantevNumero = @ComprobanteNumero"
                 ElseIf Form1.RadioButton8.Checked Then
-                    sql2 = "Select ComprobantevId From ComprobanteNotaDebito Where ComprobantevNumero = @ComprobanteNumero"
+                    sqlComprobante = "Select ComprobantevId From ComprobanteNotaDebito Where ComprobantevNumero = @ComprobanteNumero"
                 ElseIf Form1.RadioButton9.Checked Then
-                    sql2 = "Select ComprobantevId From ComprobanteNotaCredito Where ComprobantevNumero = @ComprobanteNumero"
+                    sqlComprobante = "Select ComprobantevId From ComprobanteNotaCredito Where ComprobantevNumero = @ComprobanteNumero"
                 ElseIf (Form1.RadioButton5.Checked Or Form1.RadioButton10.Checked) Then
-                    sql2 = "Select ComprobantevId From ComprobanteVenta Where ComprobantevNumero = @ComprobanteNumero"
+                    sqlComprobante = "Select ComprobantevId From ComprobanteVenta Where ComprobantevNumero = @ComprobanteNumero"
                 End If
 
-                Dim cmd5 = New SqlCommand(sql2, conexion.conexion)
-                cmd5.Parameters.AddWithValue("@ComprobanteNumero", Label16.Text)
+                Dim cmdComprobante = New SqlCommand(sqlComprobante, conexion.conexion)
+                cmdComprobante.Parameters.AddWithValue("@ComprobanteNumero", Label16.Text)
                 ' The header must already be saved. If the number is not found, ExecuteScalar
                 ' returns Nothing and Convert.ToInt32 turns it into 0, so the detail gets header
                 ' id 0.
-                Dim Id2 As Integer = Convert.ToInt32(cmd5.ExecuteScalar())
+                Dim comprobanteId As Integer = Convert.ToInt32(cmdComprobante.ExecuteScalar())
 
                 ' The same command is reused for every row, so the previous row's parameters are
                 ' removed before this row's are added.
                 cmd.Parameters.Clear()
                 cmd.Parameters.AddWithValue("@ComprobanteNumero", Label16.Text)
 
-                cmd.Parameters.AddWithValue("@ProductoId", Id)
+                cmd.Parameters.AddWithValue("@ProductoId", productoId)
                 ' For purchases with Label33 above zero, the detail is linked to the id in Label33
                 ' and its discount is forced to 0. The existence check in the query still finds
                 ' the header by number.
@@ -301,7 +297,7 @@ insert into " & tabla & "
                     cmd.Parameters.AddWithValue("@DetallevDescuento", 0)
                     cmd.Parameters.AddWithValue("@DetallevCantidad", cantidad)
                 Else
-                    cmd.Parameters.AddWithValue("@ComprobantevId", Id2)
+                    cmd.Parameters.AddWithValue("@ComprobantevId", comprobanteId)
                     cmd.Parameters.AddWithValue("@DetallevDescuento", descuento)
                     cmd.Parameters.AddWithValue("@DetallevCantidad", cantidad)
                 End If
@@ -401,9 +397,8 @@ WHERE ProductoCod = @codigo_producto
 "
         conexion.conexion.Open()
         Dim cmd As New SqlCommand(insert2, conexion.conexion)
-        Dim row As New DataGridViewRow
         Try
-            For Each row In DataGridView1.Rows
+            For Each row As DataGridViewRow In DataGridView1.Rows
                 Dim codigo As String = row.Cells(0).Value
                 Dim cantidad As Double = row.Cells(2).Value
 
@@ -434,19 +429,20 @@ WHERE ProductoCod = @codigo_producto
         Dim categoria_id As Integer = conexion.dr("categoria_id").ToString()
         conexion.conexion.Close()
         ' categoria_id is an Integer, so only its digits are placed into this query text.
-        conexion.consultatext("Select Top 1 * From sub_categoria_producto where categoria_id = " & categoria_id.ToString & "")
+        conexion.consultatext("Select Top 1 * From sub_categoria_producto where categoria_id = " & categoria_id.ToString)
         Dim sub_categoria_id As Integer = conexion.dr("sub_categoria_id").ToString()
         conexion.conexion.Close()
         conexion.consultatext("Select Top 1 * From bodega Order By bodega_id ASC")
         Dim bodega_id As Integer = conexion.dr("bodega_id").ToString()
         conexion.conexion.Close()
 
-        Dim iva_ As String
-        ' Any other combo text leaves iva_ as Nothing, and then neither price branch below runs.
+        Dim ivaProducto As String
+        ' Any other combo text leaves ivaProducto as Nothing, and then neither price branch below
+        ' runs.
         If MetroComboBox2.Text = "Sin IVA" Then
-            iva_ = "0.00"
+            ivaProducto = "0.00"
         ElseIf MetroComboBox2.Text = "IVA" Then
-            iva_ = "12.00"
+            ivaProducto = "12.00"
         End If
         ' New codes are inserted with the defaults looked up above. Existing codes get
         ' description, cost and state replaced and the purchased quantity added, for example stock
@@ -491,28 +487,27 @@ END
 "
         conexion.conexion.Open()
         Dim cmd As New SqlCommand(insert, conexion.conexion)
-        Dim row As New DataGridViewRow()
 
         Try
-            For Each row In DataGridView1.Rows
+            For Each row As DataGridViewRow In DataGridView1.Rows
                 Dim codigo_producto As String = row.Cells(0).Value
                 Dim nombre_producto As String = row.Cells(1).Value
                 Dim cant_producto As Double = row.Cells(2).Value
                 Dim costo_producto As Double = row.Cells(3).Value
-                Dim precio1_ As Double
-                Dim precio2_ As Double
-                Dim precio3_ As Double
+                Dim precio1 As Double
+                Dim precio2 As Double
+                Dim precio3 As Double
 
                 ' Prices are read only when Label33 is exactly "0"; otherwise they stay 0. Both
                 ' branches read columns 4, 5 and 7, and column 6 is not used.
-                If iva_ = "12.00" And Label33.Text = "0" Then
-                    precio1_ = row.Cells(4).Value
-                    precio2_ = row.Cells(5).Value
-                    precio3_ = row.Cells(7).Value
-                ElseIf iva_ = "0.00" And Label33.Text = "0" Then
-                    precio1_ = row.Cells(4).Value
-                    precio2_ = row.Cells(5).Value
-                    precio3_ = row.Cells(7).Value
+                If ivaProducto = "12.00" And Label33.Text = "0" Then
+                    precio1 = row.Cells(4).Value
+                    precio2 = row.Cells(5).Value
+                    precio3 = row.Cells(7).Value
+                ElseIf ivaProducto = "0.00" And Label33.Text = "0" Then
+                    precio1 = row.Cells(4).Value
+                    precio2 = row.Cells(5).Value
+                    precio3 = row.Cells(7).Value
                 End If
 
                 cmd.Parameters.Clear()
@@ -521,10 +516,10 @@ END
                 cmd.Parameters.AddWithValue("@descrip_producto", nombre_producto)
                 cmd.Parameters.AddWithValue("@costo", costo_producto)
                 cmd.Parameters.AddWithValue("@ProductoCantidad", cant_producto)
-                cmd.Parameters.AddWithValue("@precio1", precio1_)
-                cmd.Parameters.AddWithValue("@precio2", precio2_)
-                cmd.Parameters.AddWithValue("@precio3", precio3_)
-                cmd.Parameters.AddWithValue("@ProductoIva", iva_)
+                cmd.Parameters.AddWithValue("@precio1", precio1)
+                cmd.Parameters.AddWithValue("@precio2", precio2)
+                cmd.Parameters.AddWithValue("@precio3", precio3)
+                cmd.Parameters.AddWithValue("@ProductoIva", ivaProducto)
                 cmd.Parameters.AddWithValue("@imagen_id", 0)
                 cmd.Parameters.AddWithValue("@ProductoEstado", "act")
                 cmd.Parameters.AddWithValue("@ProductoTipo", 0)
@@ -597,9 +592,9 @@ END
     ''' Loads up to 1000 ids for autocomplete. Any error is swallowed, leaving the collection with
     ''' whatever was already added.
     ''' </summary>
-    Private Sub getDataclieteoproveedorn(ByVal dataCollection As AutoCompleteStringCollection, ByVal tabla As String)
+    Private Sub getDataClienteOProveedor(ByVal dataCollection As AutoCompleteStringCollection, ByVal tabla As String)
         Try
-            conexion.consulta("Select top 1000 ClienteCiruc FROM " & tabla & "")
+            conexion.consulta("Select top 1000 ClienteCiruc FROM " & tabla)
             conexion.dt = New DataTable
             conexion.da.Fill(conexion.dt)
             If conexion.dt.Rows.Count > 0 Then
