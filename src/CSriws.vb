@@ -14,11 +14,11 @@ Public Class CSriws
         Return Recepcion(My.Settings.SriRecepcionPruebas, xmlBase64)
     End Function
 
-    Public Function RecepcionComprobanteooffline(xmlBase64 As String) As CRespuestaRecepcion
+    Public Function RecepcionComprobanteOffline(xmlBase64 As String) As CRespuestaRecepcion
         Return Recepcion(My.Settings.SriRecepcion, xmlBase64)
     End Function
 
-    Public Function AutorizacionComprobanteoffline(claveAcceso As String) As CRespuestaAutorizacion
+    Public Function AutorizacionComprobanteOffline(claveAcceso As String) As CRespuestaAutorizacion
         Dim cuerpo = "<ec:autorizacionComprobante><claveAccesoComprobante>" & claveAcceso & "</claveAccesoComprobante></ec:autorizacionComprobante>"
         Return Leer(Of CRespuestaAutorizacion)(Llamar(My.Settings.SriAutorizacion, "http://ec.gob.sri.ws.autorizacion", cuerpo), "RespuestaAutorizacionComprobante")
     End Function

@@ -128,8 +128,8 @@ Partial Public Class Crearfac
             enviarsri()
         End If
         Form1.IsModified = False
-        Dim crn As New Compruebaserie
-        crn.correlativo(Label16, "SecuencialNumero", secuencia, Form1.Label17.Text, Idempresac)
+        Dim serie As New Compruebaserie
+        serie.correlativo(Label16, "SecuencialNumero", secuencia, Form1.Label17.Text, Idempresac)
     End Sub
 
     ''' <summary>
@@ -146,7 +146,7 @@ Partial Public Class Crearfac
         End Try
         sri.calculomod11("2")
         ' No XML (a buyer identification of another length) sends nothing.
-        If sri.GetXmlFacturaAsync() Is Nothing Then Return
+        If sri.GetXmlFactura() Is Nothing Then Return
         sri.autorizacion()
         sri.autorizaono()
         sri.generapdf()

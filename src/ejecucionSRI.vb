@@ -136,7 +136,7 @@ Public Class ejecucionSRI
         Dim rnd As New Random
         ' An eight-digit value drawn anew on every call, zero-padded by "D8" so 42 becomes
         ' "00000042". Calling this twice yields two different keys.
-        Dim ptoEmision As String = rnd.Next(0, 100000000).ToString("D8")
+        Dim codigoNumerico As String = rnd.Next(0, 100000000).ToString("D8")
 
         Dim removerdiagonal As New System.Text.RegularExpressions.Regex("/")
         Dim removerguion As New System.Text.RegularExpressions.Regex("-")
@@ -148,28 +148,28 @@ Public Class ejecucionSRI
         ComprobantevNumero = removerguion.Replace(ComprobantevNumero, "")
 
 
-        Dim aux As Integer = 0
-        Dim cont As Integer = 7
+        Dim suma As Integer = 0
+        Dim factor As Integer = 7
 
         ' The parts are ddMMyyyy (8), type (2 here), RUC (13), ambiente (1), the number without
         ' dashes (15), the eight-digit code and "1". That gives 8+2+13+1+15+8+1 = 48 digits, and
-        ' the check digit makes 49. GetXmlFacturaAsync requires exactly 49.
-        Dim clave As String = ComprobantevFecha & ComprobantevTipo & Form1.Label5.Text & ambiente & ComprobantevNumero & ptoEmision & "1" ' enviar como string
-        Dim listanumero As Char() = clave.ToCharArray
+        ' the check digit makes 49. GetXmlFactura requires exactly 49.
+        Dim clave As String = ComprobantevFecha & ComprobantevTipo & Form1.Label5.Text & ambiente & ComprobantevNumero & codigoNumerico & "1" ' enviar como string
+        Dim digitos As Char() = clave.ToCharArray
 
         ' Weights run 7,6,5,4,3,2 from the leftmost digit and then start again at 7. Resetting
-        ' when cont reaches 1 keeps 1 out of the cycle.
-        For Each caracter In listanumero
-            aux = aux + Convert.ToInt32(caracter.ToString) * cont
-            cont = cont - 1
-            If cont = 1 Then
-                cont = 7
+        ' when factor reaches 1 keeps 1 out of the cycle.
+        For Each caracter In digitos
+            suma = suma + Convert.ToInt32(caracter.ToString) * factor
+            factor = factor - 1
+            If factor = 1 Then
+                factor = 7
             End If
         Next
         ' The check digit is 11 minus (sum mod 11). A sum of 105 gives 105 mod 11 = 6, so the
         ' digit is 5. A sum of 110 gives 11, which becomes 0. A sum of 100 gives 10, which becomes
         ' 1. The result is always a single digit.
-        Dim mod11 As Integer = aux Mod 11
+        Dim mod11 As Integer = suma Mod 11
         mod11 = 11 - mod11
         If mod11 = 11 Then
             mod11 = 0
@@ -188,13 +188,11 @@ Public Class ejecucionSRI
     ''' sets EmpresaId for firma. firma supplies the certificate path and password used when
     ''' signing.
     ''' </summary>
-    Public Function GetXmlFacturaAsync() As XmlDocument
+    Public Function GetXmlFactura() As XmlDocument
         parametros()
         propietario()
         cliente()
         firma()
-        Dim xmlfac = "factura"
-        Dim xmlinfofactura = "infoFactura"
         Dim document As XDocument = New XDocument(New XDeclaration("1.0", "UTF-8", "yes"), Nothing)
 
         Dim ambiente As String = "2" 'este es la factura de produccion y que nos debe generar 
@@ -211,7 +209,7 @@ Public Class ejecucionSRI
         ' passes Nothing on, and GetXmlDocument then returns Nothing without saving or signing.
         If Me.Docsri.Length = 49 Then
 
-            Dim factura = New XElement(xmlfac, New XAttribute("version", "1.1.0"), New XAttribute("id", "comprobante"))
+            Dim factura = New XElement("factura", New XAttribute("version", "1.1.0"), New XAttribute("id", "comprobante"))
 
 
 
@@ -242,7 +240,7 @@ Public Class ejecucionSRI
                 MessageBox.Show("el numero de cedula o ruc son incorrectos")
                 Return Nothing
             End If
-            Dim infofactura = New XElement(xmlinfofactura,
+            Dim infofactura = New XElement("infoFactura",
               New XElement("fechaEmision", ComprobantevFecha),
               New XElement("dirEstablecimiento", EmpresaDireccion),
               New XElement("obligadoContabilidad", EmpresaOlc),
@@ -258,7 +256,6 @@ Public Class ejecucionSRI
             If ComprobantevSubtotal12 > "0.00" AndAlso ComprobantevIvatotal > "0.00" AndAlso ComprobantevSubtotal0 = "0.00" Then
                 Dim totalconimpuestos = New XElement("totalConImpuestos")
                 Dim totalimpuesto = New XElement("totalImpuesto")
-                totalimpuesto = New XElement("totalImpuesto")
                 totalimpuesto.Add(New XElement("codigo", "2"))
                 totalimpuesto.Add(New XElement("codigoPorcentaje", "4"))
                 totalimpuesto.Add(New XElement("baseImponible", ComprobantevSubtotal12))
@@ -274,7 +271,6 @@ Public Class ejecucionSRI
 
                 Dim totalconimpuestos = New XElement("totalConImpuestos")
                 Dim totalimpuesto = New XElement("totalImpuesto")
-                totalimpuesto = New XElement("totalImpuesto")
                 totalimpuesto.Add(New XElement("codigo", "2"))
                 totalimpuesto.Add(New XElement("codigoPorcentaje", "0"))
                 totalimpuesto.Add(New XElement("baseImponible", ComprobantevSubtotal0))
@@ -290,7 +286,6 @@ Public Class ejecucionSRI
 
                 Dim totalconimpuestos = New XElement("totalConImpuestos")
                 Dim totalimpuesto = New XElement("totalImpuesto")
-                totalimpuesto = New XElement("totalImpuesto")
                 totalimpuesto.Add(New XElement("codigo", "2"))
                 totalimpuesto.Add(New XElement("codigoPorcentaje", "0"))
                 totalimpuesto.Add(New XElement("baseImponible", ComprobantevSubtotal0))
@@ -314,7 +309,6 @@ Public Class ejecucionSRI
             infofactura.Add(New XElement("moneda", "DÓLAR"))
             Dim pagos = New XElement("pagos")
             Dim pago = New XElement("pago")
-            pago = New XElement("pago")
             pago.Add(New XElement("formaPago", "01"))
             pago.Add(New XElement("total", Me.ComprobantevTotal))
 
@@ -325,25 +319,21 @@ Public Class ejecucionSRI
             factura.Add(infofactura)
 
             Dim detalles = New XElement("detalles")
-            Dim detalle = New XElement("detalle")
-            Dim dgv As New DataGridView
+            Dim detalle As XElement
             Dim preciototal As String
 
             Dim cantidad As String
-            Dim subt As String
             Dim conteo As Integer
 
             conexion.consulta("SELECT ProductoId, DetallevCantidad, DetallevValor, DetallevDescuento, DetallevTotal FROM " & tabladetall & " where ComprobantevId = " & idsri & "")
-            dgv.DataSource = conexion.dv
             preciototal = 0
-            subt = 0
             cantidad = 0
             conteo = 0
 
             ' One detalle is built per detail row. productos() overwrites ProductoCod,
             ' ProductoDescripcion and ProductoIva, so it must run before those fields are read for
             ' the row.
-            For conteo = 0 To conexion.dv.Count.ToString - 1
+            For conteo = 0 To conexion.dv.Count - 1
 
                 Me.ProductoId = conexion.dv(conteo).Row(0).ToString
 
@@ -359,31 +349,30 @@ Public Class ejecucionSRI
                 preciototal = conexion.dv(conteo).Row(2) / Form1.lblivasubido.Text
                 ' InvariantCulture already gives a dot. The Replace only matters if the culture
                 ' handling changes.
-                Dim truncatedValue = String.Format(CultureInfo.InvariantCulture, "{0:0.00}", (conexion.dv(conteo).Row(2) / Form1.lblivasubido.Text))
-                detalle.Add(New XElement("precioUnitario", Replace(truncatedValue, ",", ".")))
+                Dim precioUnitario = String.Format(CultureInfo.InvariantCulture, "{0:0.00}", (conexion.dv(conteo).Row(2) / Form1.lblivasubido.Text))
+                detalle.Add(New XElement("precioUnitario", Replace(precioUnitario, ",", ".")))
                 detalle.Add(New XElement("descuento", Replace(conexion.dv(conteo).Row(3).ToString, ",", ".")))
 
                 ' The line total uses the unrounded preciototal, not the two-decimal
                 ' precioUnitario, less the line's discount. For example 8.69565 × 3 = 26.087
                 ' becomes "26.09", while 8.70 × 3 would be 26.10.
-                Dim truncatedValue2 = String.Format(CultureInfo.InvariantCulture, "{0:0.00}", preciototal * cantidad - conexion.dv(conteo).Row(3))
-                detalle.Add(New XElement("precioTotalSinImpuesto", Replace(truncatedValue2, ",", ".")))
+                Dim totalSinImpuesto = String.Format(CultureInfo.InvariantCulture, "{0:0.00}", preciototal * cantidad - conexion.dv(conteo).Row(3))
+                detalle.Add(New XElement("precioTotalSinImpuesto", Replace(totalSinImpuesto, ",", ".")))
 
                 Dim impuestos As New XElement("impuestos")
                 Dim impuesto As New XElement("impuesto")
-                impuesto = New XElement("impuesto")
                 impuesto.Add(New XElement("codigo", "2"))
                 ' Only the exact text "0.00" selects the zero rate. "0", "0,00" or an empty value
                 ' all fall into the 15 % branch.
                 If ProductoIva.Equals("0.00") Then
                     impuesto.Add(New XElement("codigoPorcentaje", "0"))
                     impuesto.Add(New XElement("tarifa", "0"))
-                    impuesto.Add(New XElement("baseImponible", Replace(truncatedValue2, ",", ".")))
+                    impuesto.Add(New XElement("baseImponible", Replace(totalSinImpuesto, ",", ".")))
                     impuesto.Add(New XElement("valor", "0.00"))
                 Else
                     impuesto.Add(New XElement("codigoPorcentaje", "4")) ' este valor es para identificar si
                     impuesto.Add(New XElement("tarifa", "15"))
-                    impuesto.Add(New XElement("baseImponible", Replace(truncatedValue2, ",", ".")))
+                    impuesto.Add(New XElement("baseImponible", Replace(totalSinImpuesto, ",", ".")))
                     ' The tax is 15 % of the unrounded line amount. For 26.087 × 0.15 = 3.913 this
                     ' writes "3.91".
                     impuesto.Add(New XElement("valor", String.Format(CultureInfo.InvariantCulture, "{0:0.00}", preciototal * cantidad * 0.15)))
@@ -400,11 +389,7 @@ Public Class ejecucionSRI
             Dim infoadicional = New XElement("infoAdicional")
             Dim campoadicional = New XElement("campoAdicional")
             campoadicional.Add(New XAttribute("nombre", "Email"))
-            If Not String.IsNullOrEmpty("correo") Then
-                campoadicional.Value = ClienteEmail
-            Else
-                campoadicional.Value = ClienteEmail
-            End If
+            campoadicional.Value = ClienteEmail
 
             infoadicional.Add(campoadicional)
 
@@ -421,7 +406,7 @@ Public Class ejecucionSRI
     End Function
 
     ''' <summary>
-    ''' Same invoice structure as GetXmlFacturaAsync, but the header values come in as parameters.
+    ''' Same invoice structure as GetXmlFactura, but the header values come in as parameters.
     ''' Form1.Label5 and the product lookup are still read from this instance. The detail prices and
     ''' totals here are taken from DetallevValor and DetallevTotal as stored, without dividing.
     ''' </summary>
@@ -439,10 +424,8 @@ Public Class ejecucionSRI
         Dim establecimiento As String = Mid(ComprobantevNumero, 1, 3)
         Dim ptoEmision As String = Mid(ComprobantevNumero, 5, 3)
         Dim secuencial As String = Mid(ComprobantevNumero, 9, 9)
-        Dim xmlfac = "factura"
-        Dim xmlinfofactura = "infoFactura"
 
-        Dim factura = New XElement(xmlfac, New XAttribute("version", "1.1.0"), New XAttribute("id", "comprobante"))
+        Dim factura = New XElement("factura", New XAttribute("version", "1.1.0"), New XAttribute("id", "comprobante"))
 
 
         '#Inico Cabecera de Factura
@@ -473,7 +456,7 @@ Public Class ejecucionSRI
             ' file is written or signed.
             Return Nothing
         End If
-        Dim infofactura = New XElement(xmlinfofactura,
+        Dim infofactura = New XElement("infoFactura",
           New XElement("fechaEmision", ComprobantevFecha),
           New XElement("dirEstablecimiento", EmpresaDireccion),
           New XElement("obligadoContabilidad", EmpresaOlc),
@@ -616,14 +599,14 @@ Public Class ejecucionSRI
                 xmlDocument.Save("C:\" & carpeta.carpeta & "\facturaelectronicaprocesados\" & lbl & ".xml")
 
                 ' The signer reads the file saved just above, so the save must come first.
-                facturaRutaG(lbl, Dfeubicacionarchivop12, Dfecontrasena)
+                firmarFactura(lbl, Dfeubicacionarchivop12, Dfecontrasena)
             End If
 
             Return xmlDocument
         End Using
     End Function
 
-    Private Shared Function facturaRutaG(ByVal cadena As String, Dfeubicacionarchivop12 As String, Dfecontrasena As String)
+    Private Shared Sub firmarFactura(ByVal cadena As String, Dfeubicacionarchivop12 As String, Dfecontrasena As String)
         Dim signer As New Signer()
         Dim carpeta As New Conexion_empresa
 
@@ -631,7 +614,7 @@ Public Class ejecucionSRI
         ' The unsigned and signed files share the access key as their name. Later steps find the
         ' signed file by Docsri alone.
         signer.Sign("C:\" & carpeta.carpeta & "\facturaelectronicaprocesados\" & cadena & ".xml", "C:\" & carpeta.carpeta & "\documentosfirmados\" & cadena & ".xml", Dfeubicacionarchivop12, Dfecontrasena)
-    End Function
+    End Sub
 
 
     ''' <summary>
@@ -640,22 +623,14 @@ Public Class ejecucionSRI
     ''' </summary>
     Public Function RecepcionComprobantePrueba(path As String) As CRespuestaRecepcion
 
-        Dim _Wsdl As New CSriws
-        Dim FileContent = System.IO.File.ReadAllBytes(path)
-
-        Dim s = Convert.ToBase64String(FileContent)
-        Dim _result = _Wsdl.RecepcionComprobantePrueba(s)
-        Return _result
+        Dim sriws As New CSriws
+        Return sriws.RecepcionComprobantePrueba(Convert.ToBase64String(System.IO.File.ReadAllBytes(path)))
     End Function
 
-    Public Function RecepcionComprobanteooffline(path As String) As CRespuestaRecepcion
+    Public Function RecepcionComprobanteOffline(path As String) As CRespuestaRecepcion
 
-        Dim _Wsdl As New CSriws
-        Dim FileContent = System.IO.File.ReadAllBytes(path)
-
-        Dim s = Convert.ToBase64String(FileContent)
-        Dim _result = _Wsdl.RecepcionComprobanteooffline(s)
-        Return _result
+        Dim sriws As New CSriws
+        Return sriws.RecepcionComprobanteOffline(Convert.ToBase64String(System.IO.File.ReadAllBytes(path)))
     End Function
 
     ''' <summary>
@@ -664,11 +639,11 @@ Public Class ejecucionSRI
     ''' state leaves "0" in both columns, and EN PROCESAMIENTO leaves estado_2 as "0".
     ''' </summary>
     Public Sub autorizacion()
-        Dim rpt = "C:\" & carpet.carpeta & "\documentosfirmados\" & Docsri & ".xml"
-        Dim vf = New Conexion
+        Dim firmado = "C:\" & carpet.carpeta & "\documentosfirmados\" & Docsri & ".xml"
+        Dim conexionEstado = New Conexion
         Dim estado1 As String = 0
         Dim estado2 As String = 0
-        Dim respuestas As CRespuestaRecepcion = RecepcionComprobanteooffline(rpt)
+        Dim respuestas As CRespuestaRecepcion = RecepcionComprobanteOffline(firmado)
         If respuestas.Estado.Equals("RECIBIDA") Then 'si llego un mensaje decir RECIBIDA o lina cadena en base 64
             estado1 = 1
             estado2 = "RECIBIDA"
@@ -683,15 +658,15 @@ Public Class ejecucionSRI
         End If
         ' The status is written to the document's own table by idsri. Single quotes in the message are
         ' doubled for the SQL literal.
-        vf.Actualizar(tabla, "estado_1 ='" & estado1 & "', estado_2 ='" & Replace(estado2, "'", "''") & "'", "ComprobantevId = " & idsri & "")
-        vf.conexion.Close()
+        conexionEstado.Actualizar(tabla, "estado_1 ='" & estado1 & "', estado_2 ='" & Replace(estado2, "'", "''") & "'", "ComprobantevId = " & idsri & "")
+        conexionEstado.conexion.Close()
     End Sub
     ''' <summary>
     ''' Docsri and Dfeimagen must be loaded first, the latter by firma(). The signed XML and the
     ''' logo bytes are handed to CGenerarRide with the pdf folder as the target.
     ''' </summary>
     Public Sub generapdf()
-        Dim comprobarrutapdf = "C:\" & carpet.carpeta & "\pdf"
+        Dim carpetaPdf = "C:\" & carpet.carpeta & "\pdf"
 
         Dim generar As New CGenerarRide
         Dim dataAutorizado As XDocument = XDocument.Load("C:\" & carpet.carpeta & "\documentosfirmados\" & Docsri & ".xml")
@@ -699,7 +674,7 @@ Public Class ejecucionSRI
         Dim imageBytes As Byte() = File.ReadAllBytes(Dfeimagen)
         Dim imageStream As Stream = New MemoryStream(imageBytes)
 
-        Dim pdf_ = generar.GeneracionRideFactura(comprobarrutapdf, dataAutorizado, imageStream)
+        generar.GeneracionRideFactura(carpetaPdf, dataAutorizado, imageStream)
     End Sub
     ''' <summary>
     ''' parametros runs first so the key queried is the one stored in the table, including one just
@@ -707,12 +682,12 @@ Public Class ejecucionSRI
     ''' </summary>
     Public Sub autorizaono()
         parametros()
-        Dim vf = New Conexion
+        Dim conexionEstado = New Conexion
 
         Dim estado3 As String = 0
         Dim estado4 As String = 0
         Dim sriws As New CSriws
-        Dim responsefact As CRespuestaAutorizacion = sriws.AutorizacionComprobanteoffline(Docsri)
+        Dim responsefact As CRespuestaAutorizacion = sriws.AutorizacionComprobanteOffline(Docsri)
 
         ' When the reply holds no comprobante, both columns are written as "0".
         If responsefact.Comprobantes.Count = 0 Then
@@ -721,15 +696,15 @@ Public Class ejecucionSRI
         ElseIf responsefact.Comprobantes(0).Estado.Equals("AUTORIZADO") Then
             ' AUTORIZADO stores the state text in estado_3 and "1" in estado_4. NO AUTORIZADO
             ' stores the first message in estado_4.
-            estado3 = responsefact.Comprobantes(0).Estado.ToString
+            estado3 = responsefact.Comprobantes(0).Estado
             estado4 = 1
         ElseIf responsefact.Comprobantes(0).Estado.Equals("NO AUTORIZADO") Then
-            estado3 = responsefact.Comprobantes(0).Estado.ToString
+            estado3 = responsefact.Comprobantes(0).Estado
             estado4 = responsefact.Comprobantes(0).Mensajes(0).mensajes.ToString
 
         End If
-        vf.Actualizar(tabla, "estado_3 ='" & Replace(estado3, "'", "''") & "', estado_4 ='" & Replace(estado4, "'", "''") & "'", "ComprobantevId = " & idsri & "")
-        vf.conexion.Close()
+        conexionEstado.Actualizar(tabla, "estado_3 ='" & Replace(estado3, "'", "''") & "', estado_4 ='" & Replace(estado4, "'", "''") & "'", "ComprobantevId = " & idsri & "")
+        conexionEstado.conexion.Close()
     End Sub
     ''' <summary>
     ''' Looks up the voucher's key and the customer's e-mail, then mails the PDF and the signed XML
@@ -739,18 +714,14 @@ Public Class ejecucionSRI
     Public Sub enviapdf(idcompro As String)
         Try
 
-            conexion.consultatext("SELECT * FROM ComprobanteVenta where ComprobantevId = '" & Replace(idcompro.ToString, "'", "''") & "'")
-            Dim ClieId As String = conexion.dr("ClienteId")
-            Dim DocSries As String = conexion.dr("Docsri").ToString
+            conexion.consultatext("SELECT * FROM ComprobanteVenta where ComprobantevId = '" & Replace(idcompro, "'", "''") & "'")
+            Dim idCliente As String = conexion.dr("ClienteId")
+            Dim claveAcceso As String = conexion.dr("Docsri").ToString
 
             conexion.conexion.Close()
 
-            conexion.consultatext("SELECT * FROM Clientes where ClienteId = '" & Replace(ClieId, "'", "''") & "'")
-            Dim correo As String = ""
-            If conexion.dr("ClienteEmail").ToString Is Nothing Then
-            Else
-                correo = conexion.dr("ClienteEmail").ToString
-            End If
+            conexion.consultatext("SELECT * FROM Clientes where ClienteId = '" & Replace(idCliente, "'", "''") & "'")
+            Dim correo As String = conexion.dr("ClienteEmail").ToString
 
             conexion.conexion.Close()
 
@@ -762,11 +733,11 @@ Public Class ejecucionSRI
             Else
 
 
-                Dim archivoPDF As String = "C:\" & carpet.carpeta & "\pdf\" & DocSries & ".pdf"
-                Dim archivoXML As String = "C:\" & carpet.carpeta & "\documentosfirmados\" & DocSries & ".xml"
+                Dim archivoPDF As String = "C:\" & carpet.carpeta & "\pdf\" & claveAcceso & ".pdf"
+                Dim archivoXML As String = "C:\" & carpet.carpeta & "\documentosfirmados\" & claveAcceso & ".xml"
                 ' Adjuntar los archivos
-                Dim pdfAttachment As New System.Net.Mail.Attachment(If(archivoPDF, ""))
-                Dim xmlAttachment As New System.Net.Mail.Attachment(If(archivoXML, ""))
+                Dim pdfAttachment As New System.Net.Mail.Attachment(archivoPDF)
+                Dim xmlAttachment As New System.Net.Mail.Attachment(archivoXML)
 
 
                 ' Configurar y enviar el correo electrónico

@@ -72,7 +72,7 @@ Public Class SriTests
         Dim sri = Documento(productos.ToArray())
         Call New PridaVik.Conexion().insertar("UPDATE DetalleVenta SET DetallevDescuento = 0.50 WHERE ComprobantevId = " & sri.idsri)
         sri.calculomod11("2")
-        sri.GetXmlFacturaAsync()
+        sri.GetXmlFactura()
         Dim firmado As New XmlDocument
         firmado.Load("C:\TELLAREX\documentosfirmados\" & Clave(sri) & ".xml")
         Dim codigos = firmado.SelectNodes("/factura/infoFactura/totalConImpuestos/totalImpuesto/codigoPorcentaje").Cast(Of XmlNode)().Select(Function(n) n.InnerText)
@@ -105,7 +105,7 @@ Public Class SriTests
         cx.insertar("INSERT INTO Clientes (ClienteCiruc, ClienteNombre, ClienteEstado) VALUES ('A1234567', 'CLIENTE EXTRANJERO', 'act')")
         cx.insertar("UPDATE ComprobanteVenta SET ClienteId = " & Valor("SELECT MAX(ClienteId) FROM Clientes WHERE ClienteCiruc = 'A1234567'") & " WHERE ComprobantevId = " & sri.idsri)
         sri.calculomod11("2")
-        Assert.Null(sri.GetXmlFacturaAsync())
+        Assert.Null(sri.GetXmlFactura())
         Assert.Contains("el numero de cedula o ruc son incorrectos", dialogos.Textos)
         Assert.False(File.Exists("C:\TELLAREX\documentosfirmados\" & Clave(sri) & ".xml"))
     End Sub
@@ -115,7 +115,7 @@ Public Class SriTests
         Dim numero = Guardar(principal.NotaDebitoToolStripMenuItem, Nuevo("3.00", "0.00"))
         Dim sri As New PridaVik.ejecucionSRI With {.idsri = CInt(Valor("SELECT ComprobantevId FROM ComprobanteNotaDebito WHERE ComprobantevNumero = '" & numero & "'"))}
         sri.calculomod11("2")
-        sri.GetXmlFacturaAsync()
+        sri.GetXmlFactura()
         sri.autorizacion()
         sri.autorizaono()
         Assert.Equal("RECIBIDA", Valor("SELECT estado_2 FROM ComprobanteNotaDebito WHERE ComprobantevId = " & sri.idsri))
