@@ -188,9 +188,7 @@ Partial Public Class Herramientas
 
     End Sub
 
-    Private Sub IconButton12_Click(sender As Object, e As EventArgs) Handles btnagregaempresa.Click
-
-        Dim con As String = conexion_empres.sqlarchivo
+    Private Sub btnagregaempresa_Click(sender As Object, e As EventArgs) Handles btnagregaempresa.Click
 
         ' Obtener el nombre de la empresa del textbox
         Dim nombreEmpresa As String = MetroTextBox6.Text
@@ -202,7 +200,7 @@ Partial Public Class Herramientas
         End If
 
         ' Conectarse al servidor de SQL Server usando la cadena de conexión leída
-        Using conn As New SqlConnection(con)
+        Using conn As New SqlConnection(conexion_empres.sqlarchivo)
             conn.Open()
 
             ' Verificar si la empresa ya existe
@@ -227,16 +225,16 @@ Partial Public Class Herramientas
             ' says. It is appended to every connection string for the new database.
             Dim userEspecificaValue As String = ObtenerPrimerValorCampo(conn, "user_especifica")
 
-            Dim seradministradordb As String = ""
+            Dim servidorDestino As String = ""
 
-            ' seradministradordb becomes the destination server in CopiarTablaProductos. It is
+            ' servidorDestino becomes the destination server in CopiarTablaProductos. It is
             ' this computer's name when the box is checked, otherwise the same value passed as the
             ' source server.
             If CheckBox1.Checked Then
-                seradministradordb = My.Computer.Name
+                servidorDestino = My.Computer.Name
 
             ElseIf CheckBox1.Checked = False Then
-                seradministradordb = userYesNoValue
+                servidorDestino = userYesNoValue
 
             End If
 
@@ -263,7 +261,7 @@ Partial Public Class Herramientas
             ' The product copy runs after the success message, so an error here surfaces after the
             ' user was told creation succeeded. It runs only when CheckBox2 is checked.
             If CheckBox2.Checked Then
-                CopiarTablaProductos(lblservercopi.Text, databaseName, userYesNoValue, seradministradordb, userEspecificaValue)
+                CopiarTablaProductos(lblservercopi.Text, databaseName, userYesNoValue, servidorDestino, userEspecificaValue)
             End If
 
 
@@ -276,7 +274,7 @@ Partial Public Class Herramientas
 
     ''' <summary>
     ''' Parameter order matters. The caller passes lblservercopi.Text as the source database,
-    ''' userYesNoValue as the source server and seradministradordb as the destination server. Both
+    ''' userYesNoValue as the source server and servidorDestino as the destination server. Both
     ''' connection strings append the same userEspecifica fragment, so one set of connection options
     ''' must open both servers.
     ''' </summary>
@@ -532,8 +530,6 @@ VALUES (@ProductoCod, @ProductoDescripcion, @ProductoEstado, @ProductoCosto, @Pr
                 ' therefore written back as "no", and the user sees that change on the form.
                 If MetroTextBox8.Text = Nothing Then
                     MetroTextBox8.Text = "no"
-                Else
-                    MetroTextBox8.Text = MetroTextBox8.Text
                 End If
 
                 cmd.Parameters.AddWithValue("@Dfeimagen", MetroTextBox8.Text)

@@ -447,24 +447,24 @@ SECUENCIAL nvarchar(max) null
     ''' Runs in two steps. The registry row supplies the server, database and credentials. The
     ''' details and certificate settings then come from that company's own database.
     ''' </summary>
-    Private Sub Consultarempresa(codigo As String)
+    Private Sub Consultarempresa(nombreEmpresa As String)
         ' Doubling single quotes keeps a name that contains an apostrophe inside the string
         ' literal.
-        conexion_empres.consultatext($"SELECT * FROM Empresa where Nombre_empresa = '{codigo.Replace("'", "''")}'")
+        conexion_empres.consultatext($"SELECT * FROM Empresa where Nombre_empresa = '{nombreEmpresa.Replace("'", "''")}'")
         ' The value of user_yes_no becomes the host part of Data Source below.
-        Dim usuario_serve As String = conexion_empres.dr.Item("user_yes_no").ToString
-        Dim base As String = conexion_empres.dr.Item("base_de_datos").ToString
-        Dim userespecifica As String = conexion_empres.dr.Item("user_especifica").ToString
+        Dim servidor As String = conexion_empres.dr.Item("user_yes_no").ToString
+        Dim baseDatos As String = conexion_empres.dr.Item("base_de_datos").ToString
+        Dim userEspecifica As String = conexion_empres.dr.Item("user_especifica").ToString
         ' "\SQLEXPRESS" is always appended, so only that named instance is reached. Example:
         ' "PC01", "emp1", "Integrated Security=True" give "Data Source=PC01\SQLEXPRESS;Initial
         ' Catalog=emp1;Integrated Security=True".
-        Dim connectionString As String = $"Data Source={usuario_serve}\SQLEXPRESS;Initial Catalog={base};{userespecifica}"
+        Dim connectionString As String = $"Data Source={servidor}\SQLEXPRESS;Initial Catalog={baseDatos};{userEspecifica}"
         ' The registry connection is closed only after its three values have been copied out.
         conexion_empres.conexion.Close()
         Using connection As New SqlClient.SqlConnection(connectionString)
-            Dim query As String = $"SELECT * FROM Empresas WHERE EmpresaNombre = @EmpresaNombre"
+            Dim query As String = "SELECT * FROM Empresas WHERE EmpresaNombre = @EmpresaNombre"
             Using command As SqlClient.SqlCommand = New SqlCommand(query, connection)
-                command.Parameters.AddWithValue("@EmpresaNombre", codigo)
+                command.Parameters.AddWithValue("@EmpresaNombre", nombreEmpresa)
                 Try
                     connection.Open()
                     Using reader As SqlClient.SqlDataReader = command.ExecuteReader()
@@ -534,7 +534,7 @@ SECUENCIAL nvarchar(max) null
         If MetroTextBox8.Text = "no" Then
             Picture.Image = Nothing
         ElseIf System.IO.File.Exists(MetroTextBox8.Text) Then
-            Picture.Image = Image.FromFile(System.Convert.ToString(MetroTextBox8.Text))
+            Picture.Image = Image.FromFile(MetroTextBox8.Text)
         Else
             Picture.Image = Nothing
             MessageBox.Show("La ruta de la imagen no existe: " & MetroTextBox8.Text)
@@ -546,18 +546,14 @@ SECUENCIAL nvarchar(max) null
     ''' </summary>
     Private Sub CheckBox2_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox2.CheckedChanged
         If CheckBox2.Checked = True Then
-            Dim SubForm As Respaldoempresa
-            SubForm = New Respaldoempresa
-            SubForm.ShowDialog(Me)
+            Dim respaldo As New Respaldoempresa
+            respaldo.ShowDialog(Me)
             ' The labels are read after ShowDialog returns. They therefore hold whatever the
             ' dialog left in them, however it was closed.
-            Dim mes1 As String = SubForm.Label2.Text
-            Dim mes2 As String = SubForm.Label3.Text
-            Dim mes3 As String = SubForm.Label4.Text
-            LBLrespaldo.Text = mes1
-            Label52.Text = mes2
-            lblservercopi.Text = mes3
-            SubForm.Dispose()
+            LBLrespaldo.Text = respaldo.Label2.Text
+            Label52.Text = respaldo.Label3.Text
+            lblservercopi.Text = respaldo.Label4.Text
+            respaldo.Dispose()
             LBLrespaldo.Visible = True
             Label51.Visible = True
             Label52.Visible = True

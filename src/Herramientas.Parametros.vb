@@ -208,8 +208,7 @@ Nombre_usuario = '" & Replace(MetroTextBox10.Text, "'", "''") & "', Cedula_usuar
     Private Sub IconButton5_Click(sender As Object, e As EventArgs) Handles IconButton5.Click
         OpenFileDialog1.Filter = ("All Files (*.*)|*.*")
         If OpenFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-            Dim spath As String = OpenFileDialog1.FileName
-            MetroTextBox1.Text = spath
+            MetroTextBox1.Text = OpenFileDialog1.FileName
         End If
     End Sub
 End Class
