@@ -106,36 +106,32 @@ values ('" & MetroTextBox1.Text.Replace("'", "''") & "','" & MetroTextBox2.Text.
             ComboBox1.Visible = True
             Return
         End If
-        Dim msg, style, title, help, ctxt, response, mycontent As Object
+        Dim msg, style, title, response As Object
         msg = "Al eliminar una bodega los productos pasaran a otra Bodega que seleccione"
         ' vbDefaultButton2 makes No the default, so pressing Enter does not delete.
         style = vbYesNo + vbCritical + vbDefaultButton2
         title = "Eliminacion de Bodega"
-        help = "DEMO.HLP"
-        ctxt = 1000
 
         If DataGridView1.CurrentRow Is Nothing Then Return
         response = MsgBox(msg, style, title)
         If response = vbYes Then
 
-            mycontent = "Yes"
-
-            Dim idp As String
+            Dim bodegaId As String
             ' The products move to the chosen warehouse before the old one is deleted, so no
             ' product is left pointing at a deleted warehouse.
-            idp = DataGridView1.CurrentRow.Cells(0).Value.ToString
+            bodegaId = DataGridView1.CurrentRow.Cells(0).Value.ToString
 
             ' The destination id is looked up by the name shown in ComboBox1.
             conexion.consultatext("SELECT bodega_id FROM bodega where Nombre_bodega = '" & ComboBox1.Text.Replace("'", "''") & "'")
 
-            Dim bodega_p As String
+            Dim bodegaDestino As String
 
-            bodega_p = conexion.dr.Item("bodega_id").ToString
+            bodegaDestino = conexion.dr.Item("bodega_id").ToString
             conexion.conexion.Close()
 
-            conexion.Actualizar("Productos", "bodega_id = " & bodega_p + "", "bodega_id = " & idp + "")
+            conexion.Actualizar("Productos", "bodega_id = " & bodegaDestino, "bodega_id = " & bodegaId)
 
-            If conexion.eliminar("bodega", "bodega_id= '" & idp.Replace("'", "''") & "' ") Then
+            If conexion.eliminar("bodega", "bodega_id= '" & bodegaId.Replace("'", "''") & "' ") Then
                 MessageBox.Show("Bodega eliminada exitosamente")
                 conexion.conexion.Close()
             Else

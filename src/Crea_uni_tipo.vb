@@ -49,9 +49,9 @@ Public Class Crea_uni_tipo
 
     Private Sub IconButton6_Click(sender As Object, e As EventArgs) Handles IconButton6.Click
         If DataGridView1.CurrentRow Is Nothing Then Return
-        Dim id_selecionado = DataGridView1.CurrentRow.Cells(0).Value.ToString
+        Dim idSeleccionado = DataGridView1.CurrentRow.Cells(0).Value.ToString
         ' Single quotes are doubled so a value containing one stays inside its SQL string literal.
-        If conexion.eliminar("comp_ven_producto", "comp_ven_id= '" & id_selecionado.Replace("'", "''") & "' ") Then
+        If conexion.eliminar("comp_ven_producto", "comp_ven_id= '" & idSeleccionado.Replace("'", "''") & "' ") Then
             System.Windows.Forms.MessageBox.Show("Unidad de medida eliminado correctamente")
             conexion.conexion.Close()
             Call CARGA1()

@@ -10,8 +10,8 @@ Public Class Panel_cliente
     End Property
     Private Sub IconButton1_Click(sender As Object, e As EventArgs) Handles IconButton1.Click
         ' Both branches open Crea_Clientes. This panel also closes only when "Crearfac" is open.
-        Dim nuevoformulario As Form = Application.OpenForms("Crearfac")
-        If nuevoformulario Is Nothing Then
+        Dim documento As Form = Application.OpenForms("Crearfac")
+        If documento Is Nothing Then
             formulario.OpenChildForm(New Crea_Clientes)
         Else
             formulario.OpenChildForm(New Crea_Clientes)
@@ -62,21 +62,21 @@ Public Class Panel_cliente
 
     Public Sub cargacli()
 
-        Dim combo As String = ""
+        Dim filtro As String = ""
         If MetroComboBox1.Text = "Clientes activos" Then
             ' Rows with no state count as active.
-            combo = " WHERE ClienteEstado = 'act' or ClienteEstado IS NULL "
+            filtro = " WHERE ClienteEstado = 'act' or ClienteEstado IS NULL "
             ' Eliminar is shown only for the inactive and all lists.
             IconButton4.Visible = False
         ElseIf MetroComboBox1.Text = "Clientes Inactivos" Then
-            combo = " WHERE ClienteEstado = 'ina' "
+            filtro = " WHERE ClienteEstado = 'ina' "
             IconButton4.Visible = True
         ElseIf MetroComboBox1.Text = "Todos" Then
-            combo = ""
+            filtro = ""
             IconButton4.Visible = True
         End If
 
-        conexion.consulta("select ClienteId, ClienteCiruc, ClienteNombre, ClienteDireccion, ClienteEmail, ClienteTelefono, ClienteCodigo, ClienteEstado from Clientes " & combo & " ORDER BY ClienteNombre ASC")
+        conexion.consulta("select ClienteId, ClienteCiruc, ClienteNombre, ClienteDireccion, ClienteEmail, ClienteTelefono, ClienteCodigo, ClienteEstado from Clientes " & filtro & " ORDER BY ClienteNombre ASC")
         DataGridView1.DataSource = conexion.dv
         conexion.conexion.Close()
         Me.IconButton1.Text = "Crear Cliente"
@@ -113,12 +113,12 @@ Public Class Panel_cliente
             Form1.RadioButton3.Checked = True
         End If
 
-        Dim s As New Crea_Clientes
+        Dim edicion As New Crea_Clientes
         ' Needs a selected row. The ClienteId travels to the edit form through Label24.
         If Me.DataGridView1.CurrentRow Is Nothing Then Return
-        s.Label24.Text = Me.DataGridView1.CurrentRow.Cells(0).Value.ToString()
+        edicion.Label24.Text = Me.DataGridView1.CurrentRow.Cells(0).Value.ToString()
 
-        formulario.OpenChildForm(s)
+        formulario.OpenChildForm(edicion)
         Me.Close()
     End Sub
 
@@ -174,10 +174,10 @@ Public Class Panel_cliente
     End Sub
     Private Sub IconButton3_Click(sender As Object, e As EventArgs) Handles IconButton3.Click
         If DataGridView1.CurrentRow Is Nothing Then Return
-        Dim sourceColumn = DataGridView1.CurrentRow.Cells(0).Value.ToString()
+        Dim clienteId = DataGridView1.CurrentRow.Cells(0).Value.ToString()
 
         ' The grid is not reloaded here, so the row stays visible until the list is loaded again.
-        conexion.Actualizar(Tabla, $"ClienteEstado = 'ina'", "ClienteId = " & sourceColumn & "")
+        conexion.Actualizar(Tabla, "ClienteEstado = 'ina'", "ClienteId = " & clienteId)
         conexion.conexion.Close()
     End Sub
 

@@ -17,27 +17,25 @@ Public Class Verificaciruc
     ''' <returns></returns>
     Public Shared Function VerificaIdentificacion(identificacion As String) As String
         Dim identificacionValida As Boolean = False
-        ' This 13-slot array is replaced by the trimmed input before it is read, so its length
-        ' does not protect any later index.
-        Dim cedulaSinVerificador As Char() = New Char(12) {}
+        Dim digitos As Char()
         Dim tipoEmpresa As String = String.Empty
         ' Inputs shorter than 10 characters skip every check and return an empty string. The
         ' length is measured before trimming.
         If identificacion.Length >= 10 Then
             Dim codigoProvincia As Integer
-            cedulaSinVerificador = identificacion.Trim().ToCharArray()
+            digitos = identificacion.Trim().ToCharArray()
             ' A 10-digit input that reaches the company or public branch reads indexes 10-12 and
             ' lands in the index error. A non-digit character is not a valid identification.
             Try
-                codigoProvincia = Integer.Parse(cedulaSinVerificador(0).ToString() & cedulaSinVerificador(1).ToString())
+                codigoProvincia = Integer.Parse(digitos(0).ToString() & digitos(1).ToString())
                 ' The first two digits must form a province code from 01 to 24.
                 If codigoProvincia > 0 AndAlso codigoProvincia < 25 Then
                     ' Third digit 0-5 is a natural person, 6 is a public body and 9 is a company.
                     ' A 7 or 8 matches no branch and leaves the result empty.
-                    If Integer.Parse(cedulaSinVerificador(2).ToString()) < 6 Then
+                    If Integer.Parse(digitos(2).ToString()) < 6 Then
 
                         '/*METODO PARA VERIFICAR CEDULA*/
-                        identificacionValida = VerificaCedula(cedulaSinVerificador)
+                        identificacionValida = VerificaCedula(digitos)
                         If identificacionValida = True Then
                             tipoEmpresa = "Persona natural"
                         Else
@@ -45,10 +43,10 @@ Public Class Verificaciruc
                         End If
                         '------------------------------------
 
-                    ElseIf Integer.Parse(cedulaSinVerificador(2).ToString()) = 6 Then
+                    ElseIf Integer.Parse(digitos(2).ToString()) = 6 Then
 
                         '/*METODO PARA VERIFICAR SECTOR PÚBLICO*/
-                        identificacionValida = VerificaSectorPublico(cedulaSinVerificador)
+                        identificacionValida = VerificaSectorPublico(digitos)
                         If identificacionValida = True Then
                             tipoEmpresa = "Persona Pública"
                         Else
@@ -56,10 +54,10 @@ Public Class Verificaciruc
                         End If
                         '-------------------------------------
 
-                    ElseIf Integer.Parse(cedulaSinVerificador(2).ToString()) = 9 Then
+                    ElseIf Integer.Parse(digitos(2).ToString()) = 9 Then
 
                         '/*METODO PARA VERIFICAR PERSONAS JURÍDICAS*/
-                        identificacionValida = VerificaPersonaJuridica(cedulaSinVerificador)
+                        identificacionValida = VerificaPersonaJuridica(digitos)
                         If identificacionValida = True Then
                             tipoEmpresa = "Sector Jurídico"
                         Else
