@@ -23,8 +23,7 @@ Public Class DBApi
         Next
 
         ' Only the body text is returned; the caller never sees the status code.
-        Dim respone As String = client.Execute(request).Content.ToString
-        Return respone
+        Return client.Execute(request).Content.ToString
     End Function
 
     Public Function Post(url As String, headers As List(Of Parametro), param_encode As List(Of Parametro), _json As Object) As String
@@ -50,8 +49,7 @@ Public Class DBApi
         End If
 
 
-        Dim respone As String = client.Execute(request).Content.ToString
-        Return respone
+        Return client.Execute(request).Content.ToString
     End Function
 
 End Class

@@ -5,12 +5,12 @@ Public Class Codigos
     ''' Draws Codabar, not Code 128; a Height of 0 keeps the default bar height.
     ''' </summary>
     Public Shared Function codigo128(_code As String, Optional vertexto As Boolean = False, Optional Height As Single = 0.0F)
-        Dim barcodeReact As New BarcodeCodabar()
-        barcodeReact.StartStopText = True
-        If Height <> 0.0F Then barcodeReact.BarHeight = Height
-        barcodeReact.Code = _code
+        Dim barcode As New BarcodeCodabar()
+        barcode.StartStopText = True
+        If Height <> 0.0F Then barcode.BarHeight = Height
+        barcode.Code = _code
         Try
-            Dim bm As Bitmap = New Bitmap(barcodeReact.CreateDrawingImage(Color.Black, Color.White))
+            Dim bm As Bitmap = New Bitmap(barcode.CreateDrawingImage(Color.Black, Color.White))
             If vertexto Then
                 ' 14 extra pixels hold the caption drawn below the bars.
                 Dim b As Image = New Bitmap(bm.Width, bm.Height + 14)
@@ -18,17 +18,15 @@ Public Class Codigos
                 g.FillRectangle(New SolidBrush(Color.White), 0, 0, bm.Width, bm.Height + 14)
                 Dim font As New Font("Arial", 8)
                 Dim brush As New SolidBrush(Color.Black)
-                Dim size As New SizeF
-                size = g.MeasureString(_code, font)
+                Dim size As SizeF = g.MeasureString(_code, font)
                 Dim x As Single = (bm.Width - size.Width) / 2
-                Dim w As Single = x
                 Dim y As Single = bm.Height
                 Dim format As New StringFormat
                 format.FormatFlags = StringFormatFlags.NoWrap
                 g.DrawImage(bm, 0, 0)
                 ' Strips the start/stop characters; codes under two characters throw here.
                 Dim impCode As String = _code.Substring(1, _code.Length - 2)
-                g.DrawString(impCode, font, brush, w, y, format)
+                g.DrawString(impCode, font, brush, x, y, format)
                 Return b
             Else
                 Return bm

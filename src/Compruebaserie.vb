@@ -3,7 +3,7 @@ Public Class Compruebaserie
     ' instancia de clase de conexion a base de datos
     Dim conexion As New Conexion
 
-    Public Sub correlativo(cajatexto As Label, columna As String, tabla As String, sucursal As String, EMPRESA As String)
+    Public Sub correlativo(etiqueta As Label, columna As String, tabla As String, sucursal As String, empresa As String)
         Dim num_factura As String
         Dim prefijo1 As String
         Dim prefijo2 As String
@@ -14,7 +14,7 @@ Where SecuencialTipo = @sucursal AND FkEmpresa = @empresa Order By " & columna &
             conexion.conexion.Open()
             conexion.comando = New SqlCommand(sql, conexion.conexion)
             conexion.comando.Parameters.AddWithValue("@sucursal", sucursal)
-            conexion.comando.Parameters.AddWithValue("@empresa", EMPRESA)
+            conexion.comando.Parameters.AddWithValue("@empresa", empresa)
             conexion.dr = conexion.comando.ExecuteReader()
             If conexion.dr.Read() Then
                 num_factura = conexion.dr(columna).ToString()
@@ -45,7 +45,7 @@ Where SecuencialTipo = @sucursal AND FkEmpresa = @empresa Order By " & columna &
                     If Len(cadena) = 6 Then cadena = "000" & cadena
                     If Len(cadena) = 7 Then cadena = "00" & cadena
                     If Len(cadena) = 8 Then cadena = "0" & cadena
-                    cajatexto.Text = prefijo1 & "-" & prefijo2 & "-" & cadena
+                    etiqueta.Text = prefijo1 & "-" & prefijo2 & "-" & cadena
                 Else
                     cadena = cadena + 1
                     If Len(cadena) = 1 Then cadena = "00000000" & cadena
@@ -56,10 +56,10 @@ Where SecuencialTipo = @sucursal AND FkEmpresa = @empresa Order By " & columna &
                     If Len(cadena) = 6 Then cadena = "000" & cadena
                     If Len(cadena) = 7 Then cadena = "00" & cadena
                     If Len(cadena) = 8 Then cadena = "0" & cadena
-                    cajatexto.Text = prefijo1 & "-" & prefijo2 & "-" & cadena
+                    etiqueta.Text = prefijo1 & "-" & prefijo2 & "-" & cadena
                 End If
             Else
-                cajatexto.Text = "001-001-000000001"
+                etiqueta.Text = "001-001-000000001"
             End If
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -45,7 +45,7 @@ Public Class Conexion
         End Try
     End Sub
 
-    Public Sub consultacombo(ByVal sql As String, ByVal Cmb_Folio As ComboBox, ByVal nombre As String)
+    Public Sub consultacombo(ByVal sql As String, ByVal combo As ComboBox, ByVal nombre As String)
         conexion.Open()
         Dim comando As New SqlCommand(sql, conexion)
         Dim da As New SqlDataAdapter(comando)
@@ -53,9 +53,9 @@ Public Class Conexion
 
         da.Fill(dt)
 
-        Cmb_Folio.DisplayMember = nombre
-        Cmb_Folio.ValueMember = nombre
-        Cmb_Folio.DataSource = dt
+        combo.DisplayMember = nombre
+        combo.ValueMember = nombre
+        combo.DataSource = dt
 
         conexion.Close()
     End Sub

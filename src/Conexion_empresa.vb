@@ -16,7 +16,7 @@ Public Class Conexion_empresa
     Public misProductos As New List(Of Conexion.Producto)
     Public serverna As String
 
-    Public Sub consultacombo(ByVal sql As String, ByVal Cmb_Folio As ComboBox, ByVal nombre As String)
+    Public Sub consultacombo(ByVal sql As String, ByVal combo As ComboBox, ByVal nombre As String)
         Try
             Dim comando As New SqlCommand(sql, conexion)
             Dim da As New SqlDataAdapter(comando)
@@ -31,9 +31,9 @@ Public Class Conexion_empresa
 
             ' Verificar que la columna nombre existe en el DataTable
             If dt.Columns.Contains(nombre) Then
-                Cmb_Folio.DisplayMember = nombre
-                Cmb_Folio.ValueMember = nombre
-                Cmb_Folio.DataSource = dt
+                combo.DisplayMember = nombre
+                combo.ValueMember = nombre
+                combo.DataSource = dt
             Else
                 MessageBox.Show("La columna " & nombre & " no existe en el resultado de la consulta.")
             End If

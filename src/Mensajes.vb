@@ -4,7 +4,7 @@ Public Class Mensajes
     Public Property Identificador As String
 
     <XmlElement("mensaje")>
-    Public Property mensajes As String
+    Public Property Mensaje As String
 
     <XmlElement("informacionAdicional")>
     Public Property InformacionAdicional As String

@@ -26,17 +26,17 @@ Public Class Registarse
 
             If ComboBox2.Text = "Administrador" Then
                 Dim conexion As New Conexion
-                Dim busquedagen As String
+                Dim claveGuardada As String
 
                 ' The key must be one mailed to the administrator chosen in ComboBox3; no row gives "".
                 conexion.conexion.Open()
                 conexion.comando = New SqlClient.SqlCommand("Select clave_gen FROM CODIGOS where clave_gen = @clave AND UsuarioId IN (Select UsuarioId FROM Usuarios where UsuarioNombre = @administrador)", conexion.conexion)
                 conexion.comando.Parameters.AddWithValue("@clave", MetroTextBox7.Text)
                 conexion.comando.Parameters.AddWithValue("@administrador", ComboBox3.Text)
-                busquedagen = Convert.ToString(conexion.comando.ExecuteScalar())
+                claveGuardada = Convert.ToString(conexion.comando.ExecuteScalar())
 
                 conexion.conexion.Close()
-                If busquedagen = MetroTextBox7.Text Then
+                If claveGuardada = MetroTextBox7.Text Then
                     ingreso()
                 Else
                     MessageBox.Show("clave no coincide")
@@ -165,20 +165,20 @@ Public Class Registarse
 
 
         Dim conexion As New Conexion
-        Dim busquedagen As String
-        Dim correobusca As String
+        Dim administradorId As String
+        Dim correoAdministrador As String
         conexion.consultatext("Select * FROM Usuarios where UsuarioNombre = '" + ComboBox3.Text.Replace("'", "''") + "'")
-        busquedagen = conexion.dr.Item("UsuarioId").ToString()
-        correobusca = conexion.dr.Item("Email").ToString()
+        administradorId = conexion.dr.Item("UsuarioId").ToString()
+        correoAdministrador = conexion.dr.Item("Email").ToString()
         conexion.conexion.Close()
         Dim savedata As String
-        savedata = "insert into CODIGOS(clave_gen, UsuarioId) values(" + RandomNumber.ToString() + ", '" + busquedagen + "')"
+        savedata = "insert into CODIGOS(clave_gen, UsuarioId) values(" + RandomNumber.ToString() + ", '" + administradorId + "')"
         conexion.insertar(savedata)
         conexion.conexion.Close()
 
         Dim correo As New MailMessage()
         correo.From = New MailAddress("registro@contable.example")
-        correo.To.Add(correobusca)
+        correo.To.Add(correoAdministrador)
         correo.Subject = "Archivos XML Validados"
 
         correo.Body = "Clave de nuevo Administrador: " + RandomNumber.ToString()
@@ -218,19 +218,18 @@ Public Class Registarse
             isHandlingEvent = True
 
             conexion_empres.consultatext("SELECT * FROM Empresa WHERE Nombre_empresa = '" + ComboBox1.Text.Replace("'", "''") + "'")
-            Dim dato_conexion1 = "Data Source="
-            Dim dato_conexion2 = conexion_empres.dr.Item("user_yes_no").ToString
-            Dim dato_conexion3 = conexion_empres.dr.Item("base_de_datos").ToString
-            Dim dato_conexion4 = conexion_empres.dr.Item("user_especifica").ToString
-            Dim dato_conexion_junta_completa = dato_conexion1 + dato_conexion2 + "\SQLEXPRESS;Initial Catalog=" + dato_conexion3 + ";" + dato_conexion4
+            Dim servidor = conexion_empres.dr.Item("user_yes_no").ToString
+            Dim baseDatos = conexion_empres.dr.Item("base_de_datos").ToString
+            Dim userEspecifica = conexion_empres.dr.Item("user_especifica").ToString
+            Dim cadenaEmpresa = "Data Source=" + servidor + "\SQLEXPRESS;Initial Catalog=" + baseDatos + ";" + userEspecifica
             conexion_empres.conexion.Close()
             If File.Exists("C:\" + conexion_empres.carpeta + "\VN_EM.txt") Then
                 My.Computer.FileSystem.DeleteFile("C:\" + conexion_empres.carpeta + "\VN_EM.txt")
             End If
-            Dim conn_empresa = "C:\" + conexion_empres.carpeta + "\VN_EM.txt"
-            Dim fs As FileStream = File.Create(conn_empresa)
-            Dim conn_emapresa_bytes As Byte() = New System.Text.UTF8Encoding(True).GetBytes(dato_conexion_junta_completa)
-            fs.Write(conn_emapresa_bytes, 0, conn_emapresa_bytes.Length)
+            Dim rutaVnEm = "C:\" + conexion_empres.carpeta + "\VN_EM.txt"
+            Dim fs As FileStream = File.Create(rutaVnEm)
+            Dim bytes As Byte() = New System.Text.UTF8Encoding(True).GetBytes(cadenaEmpresa)
+            fs.Write(bytes, 0, bytes.Length)
             fs.Close()
             isHandlingEvent = False
             ' The administrators of the chosen company, who can be mailed a key.

@@ -6,7 +6,7 @@ Imports System.Text
 Public Class Sesion
     <Runtime.InteropServices.DllImport("user32", CharSet:=Runtime.
          InteropServices.CharSet.Ansi, EntryPoint:="GetClassLongA",
-         SetLastError:=True, ExactSpelling:=True)> Public Shared Function GetClassLong(ByVal Dt As IntPtr, ByVal UI As Int32) As Int32
+         SetLastError:=True, ExactSpelling:=True)> Public Shared Function GetClassLong(ByVal hWnd As IntPtr, ByVal nIndex As Int32) As Int32
     End Function
     <Runtime.InteropServices.DllImport("user32", CharSet:=Runtime.
       InteropServices.CharSet.Ansi, EntryPoint:="GetDesktopWindow",
@@ -14,17 +14,17 @@ Public Class Sesion
     End Function
     <Runtime.InteropServices.DllImport("user32", CharSet:=Runtime.
      InteropServices.CharSet.Ansi, EntryPoint:="SetClassLongA",
-     SetLastError:=True, ExactSpelling:=True)> Public Shared Function SetClassLong(ByVal Dt As IntPtr, ByVal IDF As Int32,
-    ByVal IGT As Int32) As Int32
+     SetLastError:=True, ExactSpelling:=True)> Public Shared Function SetClassLong(ByVal hWnd As IntPtr, ByVal nIndex As Int32,
+    ByVal dwNewLong As Int32) As Int32
     End Function
     <Runtime.InteropServices.DllImport("user32", CharSet:=Runtime.
      InteropServices.CharSet.Ansi, EntryPoint:="SetWindowLongA",
-     SetLastError:=True, ExactSpelling:=True)> Public Shared Function SetWindowLong(ByVal Wo As IntPtr, ByVal Ni As Int32,
-       ByVal NK As Int32) As Int32
+     SetLastError:=True, ExactSpelling:=True)> Public Shared Function SetWindowLong(ByVal hWnd As IntPtr, ByVal nIndex As Int32,
+       ByVal dwNewLong As Int32) As Int32
     End Function
     <Runtime.InteropServices.DllImport("Gdi32.dll", EntryPoint:="CreateRoundRectRgn")>
-    Private Shared Function CreateRoundRectRgn(ByVal LR As Integer, ByVal TR As Integer, ByVal RR As Integer,
-       ByVal BR As Integer, ByVal WE As Integer, ByVal HE As Integer) As IntPtr
+    Private Shared Function CreateRoundRectRgn(ByVal nLeftRect As Integer, ByVal nTopRect As Integer, ByVal nRightRect As Integer,
+       ByVal nBottomRect As Integer, ByVal nWidthEllipse As Integer, ByVal nHeightEllipse As Integer) As IntPtr
     End Function
     ''' <summary>
     ''' A single instance is shared by every query on this screen. Its carpeta is the root folder
@@ -59,29 +59,29 @@ Public Class Sesion
         ' resized.
         RoundPictureBoxCorners(PictureBox1, 20) ' Puedes ajustar el radio de las esquinas según tu preferencia
 
-        Dim folderocal As String = "C:\" + conexion_empres.carpeta + "\actualizacion"
+        Dim carpetaActualizacion As String = "C:\" + conexion_empres.carpeta + "\actualizacion"
 
-        Dim folderocal2 As String = "C:\" + conexion_empres.carpeta + "\archivosfacturacionelectronica"
-        Dim folderocal3 As String = "C:\" + conexion_empres.carpeta + "\documentosautorizados"
-        Dim folderocal4 As String = "C:\" + conexion_empres.carpeta + "\documentosfirmados"
-        Dim folderocal5 As String = "C:\" + conexion_empres.carpeta + "\facturaelectronicaprocesados"
-        Dim folderocal6 As String = "C:\" + conexion_empres.carpeta + "\pdf"
-        Dim folderocal7 As String = "C:\" + conexion_empres.carpeta + "\catalogo"
-        Dim folderocal8 As String = "C:\" + conexion_empres.carpeta + "\catalogo\imagenes"
+        Dim carpetaArchivosFacturacion As String = "C:\" + conexion_empres.carpeta + "\archivosfacturacionelectronica"
+        Dim carpetaAutorizados As String = "C:\" + conexion_empres.carpeta + "\documentosautorizados"
+        Dim carpetaFirmados As String = "C:\" + conexion_empres.carpeta + "\documentosfirmados"
+        Dim carpetaProcesados As String = "C:\" + conexion_empres.carpeta + "\facturaelectronicaprocesados"
+        Dim carpetaPdf As String = "C:\" + conexion_empres.carpeta + "\pdf"
+        Dim carpetaCatalogo As String = "C:\" + conexion_empres.carpeta + "\catalogo"
+        Dim carpetaImagenes As String = "C:\" + conexion_empres.carpeta + "\catalogo\imagenes"
         'Si no existe la ruta, la creamos
-        If Not Directory.Exists(folderocal) Or Not Directory.Exists(folderocal8) Then
+        If Not Directory.Exists(carpetaActualizacion) Or Not Directory.Exists(carpetaImagenes) Then
             ' Only actualizacion and catalogo\imagenes are checked. If both exist, the other
             ' folders are assumed present. CreateDirectory does nothing for a folder that already
             ' exists, and the first failure skips the remaining creates and is shown.
             Try
-                Directory.CreateDirectory(folderocal)
-                Directory.CreateDirectory(folderocal2)
-                Directory.CreateDirectory(folderocal3)
-                Directory.CreateDirectory(folderocal4)
-                Directory.CreateDirectory(folderocal5)
-                Directory.CreateDirectory(folderocal6)
-                Directory.CreateDirectory(folderocal7)
-                Directory.CreateDirectory(folderocal8)
+                Directory.CreateDirectory(carpetaActualizacion)
+                Directory.CreateDirectory(carpetaArchivosFacturacion)
+                Directory.CreateDirectory(carpetaAutorizados)
+                Directory.CreateDirectory(carpetaFirmados)
+                Directory.CreateDirectory(carpetaProcesados)
+                Directory.CreateDirectory(carpetaPdf)
+                Directory.CreateDirectory(carpetaCatalogo)
+                Directory.CreateDirectory(carpetaImagenes)
             Catch ex As Exception
                 MessageBox.Show("No se pudieron crear las carpetas: " & ex.Message)
             End Try
@@ -253,43 +253,43 @@ Public Class Sesion
     ''' for it, and the user and password are valid for that company.
     ''' </summary>
     Public Sub sesionini()
-        Dim db2 As New Conexion
+        Dim conexion As New Conexion
         ' Single quotes are doubled so a name containing an apostrophe keeps the literal intact.
         ' The name must match Empresas.EmpresaNombre exactly.
-        db2.consultatext("SELECT * FROM Empresas where EmpresaNombre = '" + Replace(ComboBox1.Text, "'", "''") + "'")
-        If db2.dr.HasRows Then
+        conexion.consultatext("SELECT * FROM Empresas where EmpresaNombre = '" + Replace(ComboBox1.Text, "'", "''") + "'")
+        If conexion.dr.HasRows Then
             ' Both values are copied into locals before the connection is closed and reused for
             ' the branch query.
-            Dim idempresa As String = db2.dr.Item("EmpresaId").ToString
-            Dim rucempresa As String = db2.dr.Item("EmpresaRuc").ToString
-            db2.conexion.Close()
+            Dim idempresa As String = conexion.dr.Item("EmpresaId").ToString
+            Dim rucempresa As String = conexion.dr.Item("EmpresaRuc").ToString
+            conexion.conexion.Close()
             ' ID_PC must hold exactly this computer name. After a rename, the computer no longer
             ' matches its branch row.
             Dim pc As String = My.Computer.Name
 
-            db2.consultatext("SELECT * FROM SUCURSAL where ID_EMPRESA = '" + Replace(idempresa, "'", "''") + "' and ID_PC = '" + Replace(pc, "'", "''") + "'")
-            Dim conroll As Integer = 0
-            Dim suc As String = ""
-            If db2.dr.HasRows Then
+            conexion.consultatext("SELECT * FROM SUCURSAL where ID_EMPRESA = '" + Replace(idempresa, "'", "''") + "' and ID_PC = '" + Replace(pc, "'", "''") + "'")
+            Dim registrado As Integer = 0
+            Dim sucursal As String = ""
+            If conexion.dr.HasRows Then
                 ' With several matching rows, only the first branch is used.
-                suc = db2.dr.Item("sucursal").ToString
-                conroll = 1
+                sucursal = conexion.dr.Item("sucursal").ToString
+                registrado = 1
             Else
                 MessageBox.Show("Este computador no está registrado en esta empresa")
-                conroll = 0
+                registrado = 0
             End If
 
-            db2.conexion.Close()
-            If conroll = 1 Then
+            conexion.conexion.Close()
+            If registrado = 1 Then
 
-                Dim ff As New Domain.UserModel
-                If ff.LOGIN(User.Text, Pass.Text, idempresa) Then
+                Dim usuario As New Domain.UserModel
+                If usuario.LOGIN(User.Text, Pass.Text, idempresa) Then
 
                     Form1.Show()
 
                     Form1.Label5.Text = rucempresa
                     Form1.Label6.Text = ComboBox1.Text
-                    Form1.Label17.Text = suc
+                    Form1.Label17.Text = sucursal
                     AddHandler Form1.FormClosed, AddressOf logout
                     ' Hidden rather than closed so that logout can show it again when Form1
                     ' closes.
@@ -313,7 +313,7 @@ Public Class Sesion
             End If
         Else
             MessageBox.Show("No se encontró la empresa seleccionada.")
-            db2.conexion.Close()
+            conexion.conexion.Close()
         End If
     End Sub
     Private Sub IconButton1_Click(sender As Object, e As EventArgs) Handles IconButton1.Click
@@ -387,16 +387,15 @@ Public Class Sesion
             Dim connectionString As String
 
             conexion_empres.consultatext("SELECT * FROM Empresa WHERE Nombre_empresa = '" + Replace(ComboBox1.Text, "'", "''") + "'")
-            Dim datacamp1 As String = "Data Source="
-            Dim datacamp2 As String = conexion_empres.dr.Item("user_yes_no").ToString
-            Dim datacamp3 As String = conexion_empres.dr.Item("base_de_datos").ToString
-            Dim datacamp4 As String = conexion_empres.dr.Item("user_especifica").ToString
+            Dim servidor As String = conexion_empres.dr.Item("user_yes_no").ToString
+            Dim baseDatos As String = conexion_empres.dr.Item("base_de_datos").ToString
+            Dim userEspecifica As String = conexion_empres.dr.Item("user_especifica").ToString
             ' Example: user_yes_no "PC01", base_de_datos "Contab", user_especifica "Integrated
             ' Security=True" give "Data Source=PC01\SQLEXPRESS;Initial Catalog=Contab;Integrated
             ' Security=True".
-            Dim datacamp5 As String = datacamp1 + datacamp2 + "\SQLEXPRESS;Initial Catalog=" + datacamp3 + ";" + datacamp4
+            Dim cadenaEmpresa As String = "Data Source=" + servidor + "\SQLEXPRESS;Initial Catalog=" + baseDatos + ";" + userEspecifica
             conexion_empres.conexion.Close()
-            connectionString = datacamp5
+            connectionString = cadenaEmpresa
             Dim query As String = "SELECT EmpresaId, EmpresaActividadeconomica FROM Empresas WHERE EmpresaNombre = @EmpresaNombre"
 
             Using connection As New SqlConnection(connectionString)
@@ -467,14 +466,14 @@ Public Class Sesion
             If File.Exists("C:\" + conexion_empres.carpeta + "\VN_EM.txt") Then
                 My.Computer.FileSystem.DeleteFile("C:\" + conexion_empres.carpeta + "\VN_EM.txt")
             End If
-            Dim VN_EN As String = "C:\" + conexion_empres.carpeta + "\VN_EM.txt"
+            Dim rutaVnEm As String = "C:\" + conexion_empres.carpeta + "\VN_EM.txt"
 
-            Dim fs_EN As FileStream = File.Create(VN_EN)
+            Dim archivo As FileStream = File.Create(rutaVnEm)
             ' GetBytes never includes the preamble, so the file is written without a BOM even
             ' though the encoding was created with True.
-            Dim info_EN As Byte() = (New UTF8Encoding(True)).GetBytes(datacamp5)
-            fs_EN.Write(info_EN, 0, info_EN.Length)
-            fs_EN.Close()
+            Dim bytes As Byte() = (New UTF8Encoding(True)).GetBytes(cadenaEmpresa)
+            archivo.Write(bytes, 0, bytes.Length)
+            archivo.Close()
             isHandlingEvent = False
         End If
         User.Focus()
@@ -492,18 +491,17 @@ Public Class Sesion
             My.Computer.FileSystem.DeleteFile("C:\" + conexion_empres.carpeta + "\VN_EM.txt")
         End If
         conexion_empres.consultatext("SELECT * FROM Empresa where Nombre_empresa = '" + Replace(ComboBox1.Text, "'", "''") + "'")
-        Dim datacamp1 As String = "Data Source="
-        Dim datacamp2 As String = conexion_empres.dr.Item("user_yes_no").ToString
-        Dim datacamp3 As String = conexion_empres.dr.Item("base_de_datos").ToString
-        Dim datacamp4 As String = conexion_empres.dr.Item("user_especifica").ToString
-        Dim datacamp5 As String = datacamp1 + datacamp2 + "\SQLEXPRESS;Initial Catalog=" + datacamp3 + ";" + datacamp4
+        Dim servidor As String = conexion_empres.dr.Item("user_yes_no").ToString
+        Dim baseDatos As String = conexion_empres.dr.Item("base_de_datos").ToString
+        Dim userEspecifica As String = conexion_empres.dr.Item("user_especifica").ToString
+        Dim cadenaEmpresa As String = "Data Source=" + servidor + "\SQLEXPRESS;Initial Catalog=" + baseDatos + ";" + userEspecifica
 
-        Dim VN_EN As String = "C:\" + conexion_empres.carpeta + "\VN_EM.txt"
+        Dim rutaVnEm As String = "C:\" + conexion_empres.carpeta + "\VN_EM.txt"
 
-        Dim fs_EN As FileStream = File.Create(VN_EN)
-        Dim info_EN As Byte() = (New UTF8Encoding(True)).GetBytes(datacamp5)
-        fs_EN.Write(info_EN, 0, info_EN.Length)
-        fs_EN.Close()
+        Dim archivo As FileStream = File.Create(rutaVnEm)
+        Dim bytes As Byte() = (New UTF8Encoding(True)).GetBytes(cadenaEmpresa)
+        archivo.Write(bytes, 0, bytes.Length)
+        archivo.Close()
         conexion_empres.conexion.Close()
 
     End Sub

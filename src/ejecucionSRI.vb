@@ -651,7 +651,7 @@ Public Class ejecucionSRI
             estado1 = 2
             ' A DEVUELTA reply is read as having at least one comprobante with at least one
             ' message. An empty list throws here.
-            estado2 = "DEVUELTA " & respuestas.Comprobantes(0).Mensajes(0).mensajes.ToString
+            estado2 = "DEVUELTA " & respuestas.Comprobantes(0).Mensajes(0).Mensaje.ToString
 
         ElseIf respuestas.Estado.Equals("EN PROCESAMIENTO") Then
             estado1 = 3
@@ -700,7 +700,7 @@ Public Class ejecucionSRI
             estado4 = 1
         ElseIf responsefact.Comprobantes(0).Estado.Equals("NO AUTORIZADO") Then
             estado3 = responsefact.Comprobantes(0).Estado
-            estado4 = responsefact.Comprobantes(0).Mensajes(0).mensajes.ToString
+            estado4 = responsefact.Comprobantes(0).Mensajes(0).Mensaje.ToString
 
         End If
         conexionEstado.Actualizar(tabla, "estado_3 ='" & Replace(estado3, "'", "''") & "', estado_4 ='" & Replace(estado4, "'", "''") & "'", "ComprobantevId = " & idsri & "")
