@@ -12,10 +12,10 @@ Public Class Exportapdf
     Public Sub exporta(datagrid1 As DataGridView, columimagen As Integer, pictureBox1 As PictureBox)
         Try
             Dim doc As New Document(PageSize.A4, 10, 10, 30, 20)
-            Dim rutaReporte = Environment.GetFolderPath(Environment.SpecialFolder.MyComputer) + "C:\TELLAREX\catalogo\" + "Reporte.pdf"
+            Dim rutaReporte = "C:\TELLAREX\catalogo\Reporte.pdf"
             ' FileMode.Create overwrites an earlier Reporte.pdf.
             Dim fs As FileStream = New FileStream(rutaReporte, FileMode.Create, FileAccess.Write, FileShare.ReadWrite)
-            Dim writer = PdfWriter.GetInstance(doc, fs)
+            PdfWriter.GetInstance(doc, fs)
 
             doc.Open()
             AddLogoToDocument(doc, pictureBox1)

@@ -109,8 +109,8 @@ Public Class PDF58mm
         conexion.conexion.Close()
 
 
-        Dim Y2 As Integer = 1
-        Dim Yy3 As Integer = 0
+        Dim pagina As Integer = 1
+        Dim lineas As Integer = 0
         Dim sf As New StringFormat(StringFormatFlags.DirectionRightToLeft)
         Dim x As Integer = 5
         Dim Col3 As Integer = 155
@@ -147,7 +147,7 @@ Public Class PDF58mm
         e.Graphics.DrawString("DIRECCION:", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 0, Col3)
         e.Graphics.DrawString(Direccionv, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 70, Col3)
         Col3 = Col3 + 15
-        e.Graphics.DrawString("**************************************" & Y2, New Font("Verdana", 6, FontStyle.Bold), Brushes.Black, 0, Col3)
+        e.Graphics.DrawString("**************************************" & pagina, New Font("Verdana", 6, FontStyle.Bold), Brushes.Black, 0, Col3)
 
         Dim Cabecera As String
         If Detalle_v_n = "DetalleVenta" Then
@@ -189,18 +189,14 @@ Public Class PDF58mm
         x = x - 140
         Col3 = Col3 + 15
 
-        Dim dgvGrid_Detalle_Producto11 As New DataGridView
         conexion.consulta("select ProductoId, DetallevCantidad, DetallevValor, DetallevTotal FROM " & Detalle_v_n & " where ComprobantevId = '" & facturaId & "'")
-        dgvGrid_Detalle_Producto11.DataSource = conexion.dv
 
-        Dim Items As Integer = (conexion.dv.Count.ToString)
-
-        For Y = Y To conexion.dv.Count.ToString - 1
+        For Y = Y To conexion.dv.Count - 1
 
             ''''''''''''''''''''''''''''''''''
-            If Yy3 = 41 Then
-                Yy3 = 0
-                Y2 = Y2 + 1
+            If lineas = 41 Then
+                lineas = 0
+                pagina = pagina + 1
                 e.HasMorePages = True
                 Exit For
             End If
@@ -220,7 +216,7 @@ Public Class PDF58mm
             x = 5
             Col3 = Col3 + 12
 
-            Yy3 = Yy3 + 1
+            lineas = lineas + 1
         Next
         Col3 = Col3 + 10
         x = x + 70

@@ -97,13 +97,13 @@ Public Class PDF80mm
 
     Sub mostrar2()
         ' Prints straight to the printer set in the default printer settings, with no preview.
-        Dim dsdsd As PrintDocument = New PrintDocument()
-        AddHandler dsdsd.PrintPage, AddressOf print_PrintPage
+        Dim documento As PrintDocument = New PrintDocument()
+        AddHandler documento.PrintPage, AddressOf print_PrintPage
 
         ' Configurar tamaño del papel (en puntos, 1/100 de pulgada)
-        dsdsd.DefaultPageSettings.PaperSize = New System.Drawing.Printing.PaperSize("80mm", 300, 850)
+        documento.DefaultPageSettings.PaperSize = New System.Drawing.Printing.PaperSize("80mm", 300, 850)
 
-        dsdsd.Print()
+        documento.Print()
     End Sub
     Sub impresionfactura()
         ' Reads the branch setting for the user shown in Form1.Label4.
@@ -113,8 +113,8 @@ Public Class PDF80mm
     End Sub
     Private Sub print_PrintPage(sender As Object, e As PrintPageEventArgs)
         '------------variables de posicion datagrid-----------
-        Dim suma As Integer = 1
-        Dim nup As Integer = 0 'numero de productos en la factura 
+        Dim pagina As Integer = 1
+        Dim lineas As Integer = 0 'numero de productos en la factura 
         ' Right-to-left format makes the x given to DrawString the right edge of the text, so
         ' amounts right-align on that x.
         Dim formato = New System.Drawing.StringFormat(StringFormatFlags.DirectionRightToLeft)
@@ -193,20 +193,19 @@ Public Class PDF80mm
 
         py = py + 20 ' linea.....................................................
 
-        ' suma is appended after the separator as a page counter that starts at 1.
-        e.Graphics.DrawString("***********************************************************" & suma, New Font("Verdana", 7, FontStyle.Bold), Brushes.Black, 0, py)
-        Dim det_fac_not As String
-        det_fac_not = ""
+        ' pagina is appended after the separator as a page counter that starts at 1.
+        e.Graphics.DrawString("***********************************************************" & pagina, New Font("Verdana", 7, FontStyle.Bold), Brushes.Black, 0, py)
+        Dim titulo As String = ""
         ' Detalle_v_n sets both the printed title and the detail table queried below. Any other
         ' value prints an empty title.
         If Detalle_v_n = "DetalleVenta" Then
-            det_fac_not = "FACTURA"
+            titulo = "FACTURA"
         ElseIf Detalle_v_n = "DetalleNota" Then
-            det_fac_not = "ESTIMADO"
+            titulo = "ESTIMADO"
         End If
         py = py + 10
 
-        e.Graphics.DrawString(det_fac_not, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 60, py) ''Factura
+        e.Graphics.DrawString(titulo, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 60, py) ''Factura
 
         py = py + 20
         e.Graphics.DrawString("Comprobante:", New Font("Arial", 9, FontStyle.Bold), Brushes.Black, 15, py)  ''Numero Facturas
@@ -242,18 +241,13 @@ Public Class PDF80mm
 
         '-----------------productos DGV-------------------
         py = py + 20
-        Dim dtg = New Windows.Forms.DataGridView
-
         conexion.consulta("select ProductoId, DetallevCantidad, DetallevValor, DetallevTotal FROM " & Identificador(Detalle_v_n) & " where ComprobantevId = " & Literal(ComprobantevId))
 
-        dtg.DataSource = conexion.dv
-        Dim cont As Integer
-        cont = conexion.dv.Count.ToString 'Numero de productos a facturar
-        For item = item To conexion.dv.Count.ToString - 1
+        For item = item To conexion.dv.Count - 1
 
-            If nup = 41 Then
-                nup = 0
-                suma = suma + 1
+            If lineas = 41 Then
+                lineas = 0
+                pagina = pagina + 1
                 e.HasMorePages = True
                 Exit For
             End If
@@ -282,7 +276,7 @@ Public Class PDF80mm
             e.Graphics.DrawString(conexion.dv.Item(item).Row(3).ToString, New Font("Arial", 8, FontStyle.Bold), Brushes.Black, px, py, formato) ''Valor Total
             px = 5
             py = py + 12
-            nup = nup + 1
+            lineas = lineas + 1
         Next
         conexion.conexion.Close()
 

@@ -15,39 +15,29 @@ Public Class PDFA4
 
     Sub mostrar()
 
-        Dim Print As New System.Drawing.Printing.PrintDocument
-        AddHandler Print.PrintPage, AddressOf print_PrintPage
+        Dim documento As New System.Drawing.Printing.PrintDocument
+        AddHandler documento.PrintPage, AddressOf print_PrintPage
 
-        Dim formato As String = "A4"
         ' PaperSize uses hundredths of an inch, so 850 x 1150 is 8.5 x 11.5 inches.
-        Dim ancho As Integer = 850
-        Dim alto As Integer = 1150
-
-        Dim SizeFormato As New System.Drawing.Printing.PaperSize(formato, ancho, alto)
-        Print.DefaultPageSettings.PaperSize = SizeFormato
+        documento.DefaultPageSettings.PaperSize = New System.Drawing.Printing.PaperSize("A4", 850, 1150)
 
         Dim Pv As New PrintPreviewDialog
         Pv.WindowState = FormWindowState.Maximized
         ' A zoom of 1 shows the preview at 100 percent.
         Pv.PrintPreviewControl.Zoom = 1
-        Pv.Document = Print
+        Pv.Document = documento
         Pv.ShowDialog()
     End Sub
 
     Sub mostrar2()
-        Dim Print As New System.Drawing.Printing.PrintDocument
-        AddHandler Print.PrintPage, AddressOf print_PrintPage
+        Dim documento As New System.Drawing.Printing.PrintDocument
+        AddHandler documento.PrintPage, AddressOf print_PrintPage
 
-        Dim formato As String = "A4"
-        Dim ancho As Integer = 850
-        Dim alto As Integer = 1150
-
-        Dim SizeFormato As New System.Drawing.Printing.PaperSize(formato, ancho, alto)
-        Print.DefaultPageSettings.PaperSize = SizeFormato
+        documento.DefaultPageSettings.PaperSize = New System.Drawing.Printing.PaperSize("A4", 850, 1150)
 
         ' Sends the document straight to the printer in the document's default settings, with no
         ' dialog.
-        Print.Print()
+        documento.Print()
     End Sub
 
     Sub impresionfactura()
@@ -68,7 +58,7 @@ Public Class PDFA4
 
         ' With right-to-left direction, text drawn at a point ends at that x, which right-aligns
         ' the amount columns.
-        Dim Format As New StringFormat(StringFormatFlags.DirectionRightToLeft)
+        Dim formato As New StringFormat(StringFormatFlags.DirectionRightToLeft)
 
         ' Each query is followed by closing conexion.conexion before the same object runs the next
         ' query.
@@ -114,10 +104,9 @@ Public Class PDFA4
         ' page, and a missing file makes Image.FromFile throw.
         If conexion.dr.Item("Dfeimagen") = "no" Then
         Else
-            Dim imgcliente As Image
-            imgcliente = Image.FromFile(Convert.ToString(conexion.dr.Item("Dfeimagen")))
-            e.Graphics.DrawImage(imgcliente, 110, 0, 190, 190)
-            imgcliente.Dispose()
+            Dim logo As Image = Image.FromFile(Convert.ToString(conexion.dr.Item("Dfeimagen")))
+            e.Graphics.DrawImage(logo, 110, 0, 190, 190)
+            logo.Dispose()
         End If
 
 
@@ -201,12 +190,9 @@ Public Class PDFA4
 
         x = 35
         Dim yy = 420
-        Dim DataGridView = New DataGridView
         conexion.consulta("select ProductoId, DetallevCantidad, DetallevValor, DetallevTotal FROM " + Detalle_v_n + " where ComprobantevId = '" + Replace(ComprobantevId, "'", "''") + "'")
-        DataGridView.DataSource = (conexion.dv)
 
-        Dim contador_max As Integer = conexion.dv.Count.ToString
-        For i = filaInicio To (conexion.dv.Count.ToString - 1)
+        For i = filaInicio To (conexion.dv.Count - 1)
             ' At most 32 rows fit in the item box (y 420 to 975). Row 33 is not drawn here; it
             ' becomes filaInicio for the next page. For example, 70 rows print as 0-31, 32-63 and
             ' 64-69.
@@ -230,11 +216,11 @@ Public Class PDFA4
 
             ' CInt rounds a fractional quantity with halves to even, so 2.5 prints as 2. A
             ' non-numeric value throws.
-            e.Graphics.DrawString(CInt(conexion.dv(i).Row(1).ToString), New Font("Arial", 9, FontStyle.Bold), Brushes.Black, x, yy, Format)
+            e.Graphics.DrawString(CInt(conexion.dv(i).Row(1).ToString), New Font("Arial", 9, FontStyle.Bold), Brushes.Black, x, yy, formato)
             x = x + 100
-            e.Graphics.DrawString(conexion.dv(i).Row(2).ToString, New Font("Arial", 9, FontStyle.Bold), Brushes.Black, x, yy, Format)
+            e.Graphics.DrawString(conexion.dv(i).Row(2).ToString, New Font("Arial", 9, FontStyle.Bold), Brushes.Black, x, yy, formato)
             x = x + 100
-            e.Graphics.DrawString(conexion.dv(i).Row(3).ToString, New Font("Arial", 9, FontStyle.Bold), Brushes.Black, x, yy, Format)
+            e.Graphics.DrawString(conexion.dv(i).Row(3).ToString, New Font("Arial", 9, FontStyle.Bold), Brushes.Black, x, yy, formato)
 
             Dim Lapiz3 As Pen = New Pen(Color.Black, 1)
             ' Each row gets a separator line at its top edge before yy moves down 17.
@@ -254,19 +240,19 @@ Public Class PDFA4
         conexion.conexion.Close()
 
         e.Graphics.DrawString("Sub total:", New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 600, 1000)
-        e.Graphics.DrawString(ComprobantevSubtotal, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 750, 1000, Format)
+        e.Graphics.DrawString(ComprobantevSubtotal, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 750, 1000, formato)
 
         e.Graphics.DrawString("Sub-IVA:", New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 600, 1020)
-        e.Graphics.DrawString(ComprobantevSubtotal12, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 750, 1020, Format)
+        e.Graphics.DrawString(ComprobantevSubtotal12, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 750, 1020, formato)
 
         e.Graphics.DrawString("Sub-0:", New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 600, 1040)
-        e.Graphics.DrawString(ComprobantevSubtotal0, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 750, 1040, Format)
+        e.Graphics.DrawString(ComprobantevSubtotal0, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 750, 1040, formato)
 
         e.Graphics.DrawString("IVA:", New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 600, 1060)
-        e.Graphics.DrawString(ComprobantevIvatotal, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 750, 1060, Format)
+        e.Graphics.DrawString(ComprobantevIvatotal, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 750, 1060, formato)
 
         e.Graphics.DrawString("Total:", New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 600, 1080)
-        e.Graphics.DrawString(ComprobantevTotal, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 750, 1080, Format)
+        e.Graphics.DrawString(ComprobantevTotal, New Font("Arial", 10, FontStyle.Bold), Brushes.Black, 750, 1080, formato)
 
     End Sub
 End Class

@@ -23,7 +23,7 @@ Public Class diseño_factura
     Function GetColumnasSize(dg As DataGridView) As Single()
         Dim values As Single() = New Single(dg.ColumnCount - 1) {}
         For i As Integer = 0 To dg.ColumnCount - 1
-            values(CInt(i)) = CSng(dg.Columns(i).Width)
+            values(i) = CSng(dg.Columns(i).Width)
         Next
         Return values
     End Function
@@ -114,7 +114,6 @@ Public Class diseño_factura
     Private Sub IconPictureBox4_Click(sender As Object, e As EventArgs) Handles IconPictureBox4.Click
         ' The text is read before removal, because removing the item clears the selection.
         Dim elemento As String = ListBox1.Text
-        Dim indice As Integer = ListBox1.SelectedIndex
 
         If ListBox1.SelectedIndex >= 0 Then
             ' Agregar el elemento al ListBox2 y eliminarlo del ListBox1
@@ -128,7 +127,6 @@ Public Class diseño_factura
     ''' </summary>
     Private Sub IconPictureBox5_Click(sender As Object, e As EventArgs) Handles IconPictureBox5.Click
         Dim elemento As String = ListBox2.Text
-        Dim indice As Integer = ListBox2.SelectedIndex
 
         If ListBox2.SelectedIndex >= 0 Then
             ' Agregar el elemento al ListBox1 y eliminarlo del ListBox2
@@ -159,7 +157,7 @@ Public Class diseño_factura
 
             ' In the Button6 layout, cell 0 holds the row number, so thumbnails are named
             ' 0001.jpg, 0002.jpg and so on.
-            Dim codigoArticulo As String = row.Cells(0).Value.ToString()
+            Dim secuencial As String = row.Cells(0).Value.ToString()
             ' Cell 5 is where Button6 places the imagen column: raw bytes, or the placeholder Image
             ' that Button6 puts in rows without a picture, which is written out as PNG.
             Dim imagenBytes As Byte()
@@ -177,7 +175,7 @@ Public Class diseño_factura
                     Dim newHeight As Integer = 200
                     ' The image is scaled to exactly 200x200 without keeping its aspect ratio.
                     Using miniatura As New Bitmap(originalImagen, New System.Drawing.Size(newWidth, newHeight))
-                        Dim rutaMiniatura As String = "C:\TELLAREX\catalogo\imagenes\" & codigoArticulo & ".jpg"
+                        Dim rutaMiniatura As String = "C:\TELLAREX\catalogo\imagenes\" & secuencial & ".jpg"
                         Dim calidadMiniatura As Long = 50 ' Calidad de compresión (0-100)
 
                         Dim jpgEncoder As System.Drawing.Imaging.ImageCodecInfo = GetEncoder(System.Drawing.Imaging.ImageFormat.Jpeg)
@@ -230,20 +228,20 @@ Public Class diseño_factura
 
             ' In the Button6 layout, cells 0 to 4 hold the sequence number, ProductoCod,
             ' description, price and unit, in the same order as the headers in columns A to E.
-            Dim codigoArticulo As String = row.Cells(0).Value.ToString()
-            Dim descripcion As String = row.Cells(1).Value.ToString()
-            Dim precio As String = row.Cells(2).Value.ToString()
-            Dim medida As String = row.Cells(3).Value.ToString()
+            Dim secuencial As String = row.Cells(0).Value.ToString()
+            Dim codigo As String = row.Cells(1).Value.ToString()
+            Dim descripcion As String = row.Cells(2).Value.ToString()
+            Dim precio As String = row.Cells(3).Value.ToString()
             Dim unidad As String = row.Cells(4).Value.ToString()
 
             ' Obtener imagen desde la carpeta de imágenes
 
-            Dim imagenPath As String = imagenesPath & codigoArticulo & ".jpg"
+            Dim imagenPath As String = imagenesPath & secuencial & ".jpg"
 
-            worksheet.Cells(fila, 1).Value = codigoArticulo
-            worksheet.Cells(fila, 2).Value = descripcion
-            worksheet.Cells(fila, 3).Value = precio
-            worksheet.Cells(fila, 4).Value = medida
+            worksheet.Cells(fila, 1).Value = secuencial
+            worksheet.Cells(fila, 2).Value = codigo
+            worksheet.Cells(fila, 3).Value = descripcion
+            worksheet.Cells(fila, 4).Value = precio
             worksheet.Cells(fila, 5).Value = unidad
             ' Cantidad starts blank, so each Total shows 0 until a quantity is typed.
             worksheet.Cells(fila, 7).Value = ""
