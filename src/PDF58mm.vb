@@ -9,7 +9,7 @@ Public Class PDF58mm
     Public Detalle_v_n, det_fac_not As String
     Dim sucursalgenera As String
     ' The first detail line of the next page; back to 0 after the last page.
-    Dim Y As Integer = 0
+    Dim item As Integer = 0
 
     Dim printDoc As New PrintDocument()
     Dim currentPage As Integer = 0
@@ -113,7 +113,7 @@ Public Class PDF58mm
         Dim lineas As Integer = 0
         Dim sf As New StringFormat(StringFormatFlags.DirectionRightToLeft)
         Dim x As Integer = 5
-        Dim Col3 As Integer = 155
+        Dim y As Integer = 155
 
 
         ''''''''''''''''PARAMETROS PARA IMPRIMIR SI LA FACTURA ES DE SUCURSAL SI NO DE 1 EMPRESA
@@ -133,21 +133,21 @@ Public Class PDF58mm
                 imagen.Dispose()
             End If
         ElseIf sucursalgenera = 2 Then
-            Col3 = Col3 - 150
+            y = y - 150
         End If
         conexion.conexion.Close()
 
-        e.Graphics.DrawString(NombreS, New Font("Tahoma", 8, FontStyle.Bold), Brushes.Black, 20, Col3)
-        Col3 = Col3 + 15
-        e.Graphics.DrawString(Ruc, New Font("Verdana", 8, FontStyle.Bold), Brushes.Black, 20, Col3)
-        Col3 = Col3 + 20
-        e.Graphics.DrawString("SUCURSAL", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 0, Col3)
-        e.Graphics.DrawString(Mid(Comprobante, 1, 3), New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 70, Col3)
-        Col3 = Col3 + 15
-        e.Graphics.DrawString("DIRECCION:", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 0, Col3)
-        e.Graphics.DrawString(Direccionv, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 70, Col3)
-        Col3 = Col3 + 15
-        e.Graphics.DrawString("**************************************" & pagina, New Font("Verdana", 6, FontStyle.Bold), Brushes.Black, 0, Col3)
+        e.Graphics.DrawString(NombreS, New Font("Tahoma", 8, FontStyle.Bold), Brushes.Black, 20, y)
+        y = y + 15
+        e.Graphics.DrawString(Ruc, New Font("Verdana", 8, FontStyle.Bold), Brushes.Black, 20, y)
+        y = y + 20
+        e.Graphics.DrawString("SUCURSAL", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 0, y)
+        e.Graphics.DrawString(Mid(Comprobante, 1, 3), New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 70, y)
+        y = y + 15
+        e.Graphics.DrawString("DIRECCION:", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 0, y)
+        e.Graphics.DrawString(Direccionv, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 70, y)
+        y = y + 15
+        e.Graphics.DrawString("**************************************" & pagina, New Font("Verdana", 6, FontStyle.Bold), Brushes.Black, 0, y)
 
         Dim Cabecera As String
         If Detalle_v_n = "DetalleVenta" Then
@@ -156,42 +156,42 @@ Public Class PDF58mm
             Cabecera = "ESTIMADO"
         End If
 
-        Col3 = Col3 + 10
-        e.Graphics.DrawString(Cabecera & " PROFORMA", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, 25, Col3)
+        y = y + 10
+        e.Graphics.DrawString(Cabecera & " PROFORMA", New Font("Arial", 8, FontStyle.Bold), Brushes.Black, 25, y)
 
-        Col3 = Col3 + 20
-        e.Graphics.DrawString("Comprobante:", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 15, Col3)
-        e.Graphics.DrawString(Comprobante, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 85, Col3)
-        Col3 = Col3 + 20
-        e.Graphics.DrawString("Datos del Cliente", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 15, Col3)
-        Col3 = Col3 + 15
-        e.Graphics.DrawString("Nombre:", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 15, Col3)
-        e.Graphics.DrawString(NombreCliente, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 85, Col3)
-        Col3 = Col3 + 15
-        e.Graphics.DrawString("Cedula:", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 15, Col3)
-        e.Graphics.DrawString(Cedula, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 85, Col3)
-        Col3 = Col3 + 15
-        e.Graphics.DrawString("Direccion:", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 15, Col3)
-        e.Graphics.DrawString(direccion, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 85, Col3)
-        Col3 = Col3 + 15
-        e.Graphics.DrawString("Fecha:", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 15, Col3)
-        e.Graphics.DrawString(FechaFac, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 85, Col3)
-        Col3 = Col3 + 15
-        e.Graphics.DrawString("*****************************************", New Font("Verdana", 6, FontStyle.Bold), Brushes.Black, 0, Col3)
-        Col3 = Col3 + 15
-        e.Graphics.DrawString("Descripcion", New Font("Arial", 7, FontStyle.Bold), Brushes.Blue, x, Col3)
+        y = y + 20
+        e.Graphics.DrawString("Comprobante:", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 15, y)
+        e.Graphics.DrawString(Comprobante, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 85, y)
+        y = y + 20
+        e.Graphics.DrawString("Datos del Cliente", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 15, y)
+        y = y + 15
+        e.Graphics.DrawString("Nombre:", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 15, y)
+        e.Graphics.DrawString(NombreCliente, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 85, y)
+        y = y + 15
+        e.Graphics.DrawString("Cedula:", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 15, y)
+        e.Graphics.DrawString(Cedula, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 85, y)
+        y = y + 15
+        e.Graphics.DrawString("Direccion:", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 15, y)
+        e.Graphics.DrawString(direccion, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 85, y)
+        y = y + 15
+        e.Graphics.DrawString("Fecha:", New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 15, y)
+        e.Graphics.DrawString(FechaFac, New Font("Arial", 7, FontStyle.Bold), Brushes.Black, 85, y)
+        y = y + 15
+        e.Graphics.DrawString("*****************************************", New Font("Verdana", 6, FontStyle.Bold), Brushes.Black, 0, y)
+        y = y + 15
+        e.Graphics.DrawString("Descripcion", New Font("Arial", 7, FontStyle.Bold), Brushes.Blue, x, y)
         x = x + 80
-        e.Graphics.DrawString("Cant.", New Font("Arial", 7, FontStyle.Bold), Brushes.Blue, x, Col3)
+        e.Graphics.DrawString("Cant.", New Font("Arial", 7, FontStyle.Bold), Brushes.Blue, x, y)
         x = x + 28
-        e.Graphics.DrawString("P.UNI", New Font("Arial", 7, FontStyle.Bold), Brushes.Blue, x, Col3)
+        e.Graphics.DrawString("P.UNI", New Font("Arial", 7, FontStyle.Bold), Brushes.Blue, x, y)
         x = x + 31
-        e.Graphics.DrawString("P.TOTAL", New Font("Arial", 7, FontStyle.Bold), Brushes.Blue, x, Col3)
+        e.Graphics.DrawString("P.TOTAL", New Font("Arial", 7, FontStyle.Bold), Brushes.Blue, x, y)
         x = x - 140
-        Col3 = Col3 + 15
+        y = y + 15
 
         conexion.consulta("select ProductoId, DetallevCantidad, DetallevValor, DetallevTotal FROM " & Detalle_v_n & " where ComprobantevId = '" & facturaId & "'")
 
-        For Y = Y To conexion.dv.Count - 1
+        For item = item To conexion.dv.Count - 1
 
             ''''''''''''''''''''''''''''''''''
             If lineas = 41 Then
@@ -201,65 +201,65 @@ Public Class PDF58mm
                 Exit For
             End If
             ''''''''''''''''''''''''''''''''''
-            conexion.consultatext("SELECT * FROM Productos where ProductoId = '" & conexion.dv(Y).Row(0).ToString & "'")
+            conexion.consultatext("SELECT * FROM Productos where ProductoId = '" & conexion.dv(item).Row(0).ToString & "'")
             Dim descripcion As String = conexion.dr.Item("ProductoDescripcion").ToString
             conexion.conexion.Close()
             descripcion = Mid(descripcion, 1, 15)
-            e.Graphics.DrawString(descripcion, New Font("Arial", 6, FontStyle.Bold), Brushes.Black, x, Col3)
+            e.Graphics.DrawString(descripcion, New Font("Arial", 6, FontStyle.Bold), Brushes.Black, x, y)
             x = x + 105
-            e.Graphics.DrawString(CInt(conexion.dv(Y).Row(1).ToString), New Font("Arial", 6, FontStyle.Bold), Brushes.Black, x, Col3, sf)
+            e.Graphics.DrawString(CInt(conexion.dv(item).Row(1).ToString), New Font("Arial", 6, FontStyle.Bold), Brushes.Black, x, y, sf)
             x = x + 30
-            e.Graphics.DrawString(conexion.dv(Y).Row(2).ToString, New Font("Arial", 6, FontStyle.Bold), Brushes.Black, x, Col3, sf)
-            e.Graphics.DrawString("████████████████████████████████████████     ", New Font("Arial", 6, FontStyle.Regular), Brushes.White, x, Col3)
+            e.Graphics.DrawString(conexion.dv(item).Row(2).ToString, New Font("Arial", 6, FontStyle.Bold), Brushes.Black, x, y, sf)
+            e.Graphics.DrawString("████████████████████████████████████████     ", New Font("Arial", 6, FontStyle.Regular), Brushes.White, x, y)
             x = x + 10
-            e.Graphics.DrawString(conexion.dv(Y).Row(3).ToString, New Font("Arial", 6, FontStyle.Bold), Brushes.Black, x, Col3)
+            e.Graphics.DrawString(conexion.dv(item).Row(3).ToString, New Font("Arial", 6, FontStyle.Bold), Brushes.Black, x, y)
             x = 5
-            Col3 = Col3 + 12
+            y = y + 12
 
             lineas = lineas + 1
         Next
-        Col3 = Col3 + 10
+        y = y + 10
         x = x + 70
-        e.Graphics.DrawString("Sub total:", New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3)
+        e.Graphics.DrawString("Sub total:", New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, y)
         x = x + 100
-        e.Graphics.DrawString(subTotal, New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3, sf)
-        Col3 = Col3 + 10
+        e.Graphics.DrawString(subTotal, New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, y, sf)
+        y = y + 10
         x = x - 100
-        e.Graphics.DrawString("Sub-IVA:", New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3)
+        e.Graphics.DrawString("Sub-IVA:", New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, y)
         x = x + 100
-        e.Graphics.DrawString(subTotal12, New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3, sf)
-        Col3 = Col3 + 10
+        e.Graphics.DrawString(subTotal12, New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, y, sf)
+        y = y + 10
         x = x - 100
-        e.Graphics.DrawString("Sub-0:", New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3)
+        e.Graphics.DrawString("Sub-0:", New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, y)
         x = x + 100
-        e.Graphics.DrawString(subTotal0, New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3, sf)
-        Col3 = Col3 + 10
+        e.Graphics.DrawString(subTotal0, New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, y, sf)
+        y = y + 10
         x = x - 100
-        e.Graphics.DrawString("IVA:", New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3)
+        e.Graphics.DrawString("IVA:", New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, y)
         x = x + 100
-        e.Graphics.DrawString(SubtotalIva, New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3, sf)
-        Col3 = Col3 + 10
+        e.Graphics.DrawString(SubtotalIva, New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, y, sf)
+        y = y + 10
         x = x - 100
-        e.Graphics.DrawString("Total:", New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3)
+        e.Graphics.DrawString("Total:", New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, y)
         x = x + 100
-        e.Graphics.DrawString(Total, New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3, sf)
-        Col3 = Col3 + 20
+        e.Graphics.DrawString(Total, New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, y, sf)
+        y = y + 20
 
         x = x - 130
-        e.Graphics.DrawString("Gracias por su compra", New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3)
-        Col3 = Col3 + 25
+        e.Graphics.DrawString("Gracias por su compra", New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, y)
+        y = y + 25
         x = x - 25
-        e.Graphics.DrawString("Clave de Acceso - Autorizacion", New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, Col3)
-        Col3 = Col3 + 15
+        e.Graphics.DrawString("Clave de Acceso - Autorizacion", New Font("Tahoma", 7, FontStyle.Bold), Brushes.Black, x, y)
+        y = y + 15
         x = x + 145
-        e.Graphics.DrawString(claveacceso, New Font("Arial", 7, FontStyle.Regular), Brushes.Black, x, Col3, sf)
-        Col3 = Col3 + 15
+        e.Graphics.DrawString(claveacceso, New Font("Arial", 7, FontStyle.Regular), Brushes.Black, x, y, sf)
+        y = y + 15
         x = x - 1
-        e.Graphics.DrawString(claveacceso2, New Font("Arial", 7, FontStyle.Regular), Brushes.Black, x, Col3, sf)
-        Col3 = Col3 + 20
+        e.Graphics.DrawString(claveacceso2, New Font("Arial", 7, FontStyle.Regular), Brushes.Black, x, y, sf)
+        y = y + 20
         x = x + 20
-        e.Graphics.DrawString(".", New Font("Arial", 7, FontStyle.Regular), Brushes.Black, x, Col3, sf)
-        If Not e.HasMorePages Then Y = 0
+        e.Graphics.DrawString(".", New Font("Arial", 7, FontStyle.Regular), Brushes.Black, x, y, sf)
+        If Not e.HasMorePages Then item = 0
     End Sub
 
 End Class
