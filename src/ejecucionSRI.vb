@@ -70,7 +70,7 @@ Public Class ejecucionSRI
             tabladetall = "DetalleVenta"
 
         End If
-        conexion.consultatext("SELECT * FROM " & tabla & " where ComprobantevId = " & idsri & "")
+        conexion.consultatext("SELECT * FROM " & tabla & " where ComprobantevId = " & idsri)
 
 
         ' The date is stored as dd/MM/yyyy. calculomod11 strips the slashes to get the eight-digit
@@ -90,14 +90,14 @@ Public Class ejecucionSRI
         Me.conexion.conexion.Close()
     End Sub
     Public Sub firma()
-        conexion.consultatext("SELECT * FROM Tbdatosfacturacionelectronicas where FkEmpresa = " & EmpresaId & "")
+        conexion.consultatext("SELECT * FROM Tbdatosfacturacionelectronicas where FkEmpresa = " & EmpresaId)
         Me.Dfeubicacionarchivop12 = Me.conexion.dr("Dfeubicacionarchivop12").ToString
         Me.Dfeimagen = Me.conexion.dr("Dfeimagen").ToString
         Me.Dfecontrasena = Me.conexion.dr("Dfecontrasena").ToString
         Me.conexion.conexion.Close()
     End Sub
     Public Sub productos()
-        conexion.consultatext("SELECT * FROM Productos where ProductoId = " & ProductoId & "")
+        conexion.consultatext("SELECT * FROM Productos where ProductoId = " & ProductoId)
         Me.ProductoDescripcion = Me.conexion.dr("ProductoDescripcion").ToString
         Me.ProductoCod = Me.conexion.dr("ProductoCod").ToString
         Me.ProductoIva = Me.conexion.dr("ProductoIva").ToString
@@ -116,7 +116,7 @@ Public Class ejecucionSRI
     End Sub
 
     Public Sub cliente()
-        conexion.consultatext("SELECT * FROM Clientes where ClienteId = " & ClienteId & "")
+        conexion.consultatext("SELECT * FROM Clientes where ClienteId = " & ClienteId)
         Me.ClienteCiruc = Me.conexion.dr("ClienteCiruc").ToString
         Me.ClienteNombre = Me.conexion.dr("ClienteNombre").ToString
         Me.ClienteDireccion = Me.conexion.dr("ClienteDireccion").ToString
@@ -179,7 +179,7 @@ Public Class ejecucionSRI
         End If
         clave = clave & mod11.ToString
 
-        conexion.Actualizar(tabla, "Docsri = '" & clave & "'", " ComprobantevId = " & idsri & "")
+        conexion.Actualizar(tabla, "Docsri = '" & clave & "'", " ComprobantevId = " & idsri)
         conexion.conexion.Close()
     End Sub
 
@@ -325,7 +325,7 @@ Public Class ejecucionSRI
             Dim cantidad As String
             Dim conteo As Integer
 
-            conexion.consulta("SELECT ProductoId, DetallevCantidad, DetallevValor, DetallevDescuento, DetallevTotal FROM " & tabladetall & " where ComprobantevId = " & idsri & "")
+            conexion.consulta("SELECT ProductoId, DetallevCantidad, DetallevValor, DetallevDescuento, DetallevTotal FROM " & tabladetall & " where ComprobantevId = " & idsri)
             preciototal = 0
             cantidad = 0
             conteo = 0
@@ -512,7 +512,7 @@ Public Class ejecucionSRI
 
         Dim detalles = New XElement("detalles")
         Dim dgv As New DataGridView
-        conexion.consulta("SELECT ProductoId, DetallevCantidad, DetallevValor, DetallevDescuento, DetallevTotal FROM " & tabladetall & " where ComprobantevId = " & idsri & "")
+        conexion.consulta("SELECT ProductoId, DetallevCantidad, DetallevValor, DetallevDescuento, DetallevTotal FROM " & tabladetall & " where ComprobantevId = " & idsri)
 
         ' A grid on no form gets its rows only with a binding context of its own, and no new row.
         dgv.BindingContext = New BindingContext()
@@ -658,7 +658,7 @@ Public Class ejecucionSRI
         End If
         ' The status is written to the document's own table by idsri. Single quotes in the message are
         ' doubled for the SQL literal.
-        conexionEstado.Actualizar(tabla, "estado_1 ='" & estado1 & "', estado_2 ='" & Replace(estado2, "'", "''") & "'", "ComprobantevId = " & idsri & "")
+        conexionEstado.Actualizar(tabla, "estado_1 ='" & estado1 & "', estado_2 ='" & Replace(estado2, "'", "''") & "'", "ComprobantevId = " & idsri)
         conexionEstado.conexion.Close()
     End Sub
     ''' <summary>
@@ -703,7 +703,7 @@ Public Class ejecucionSRI
             estado4 = responsefact.Comprobantes(0).Mensajes(0).Mensaje.ToString
 
         End If
-        conexionEstado.Actualizar(tabla, "estado_3 ='" & Replace(estado3, "'", "''") & "', estado_4 ='" & Replace(estado4, "'", "''") & "'", "ComprobantevId = " & idsri & "")
+        conexionEstado.Actualizar(tabla, "estado_3 ='" & Replace(estado3, "'", "''") & "', estado_4 ='" & Replace(estado4, "'", "''") & "'", "ComprobantevId = " & idsri)
         conexionEstado.conexion.Close()
     End Sub
     ''' <summary>
