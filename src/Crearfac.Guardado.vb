@@ -6,15 +6,15 @@ Partial Public Class Crearfac
 
         ' Only sales and notes set a print source; the save calls this for those two types alone.
         If Form1.RadioButton5.Checked Then
-            pdfcon.dato = Label16.Text
-            pdfcon.datocolumna = "ComprobantevNumero"
-            pdfcon.datotabla = "ComprobanteVenta"
-            pdfcon.Detalle_v_n = "DetalleVenta"
+            pdf58.dato = Label16.Text
+            pdf58.datocolumna = "ComprobantevNumero"
+            pdf58.datotabla = "ComprobanteVenta"
+            pdf58.Detalle_v_n = "DetalleVenta"
 
-            pdfcon80.dato = Label16.Text
-            pdfcon80.datocolumna = "ComprobantevNumero"
-            pdfcon80.datotabla = "ComprobanteVenta"
-            pdfcon80.Detalle_v_n = "DetalleVenta"
+            pdf80.dato = Label16.Text
+            pdf80.datocolumna = "ComprobantevNumero"
+            pdf80.datotabla = "ComprobanteVenta"
+            pdf80.Detalle_v_n = "DetalleVenta"
 
             pdfA4.dato = Label16.Text
             pdfA4.datocolumna = "ComprobantevNumero"
@@ -23,15 +23,15 @@ Partial Public Class Crearfac
 
         ElseIf Form1.RadioButton2.Checked Then
 
-            pdfcon.dato = Label16.Text
-            pdfcon.datocolumna = "ComprobantevNumero"
-            pdfcon.datotabla = "ComprobanteNota"
-            pdfcon.Detalle_v_n = "DetalleNota"
+            pdf58.dato = Label16.Text
+            pdf58.datocolumna = "ComprobantevNumero"
+            pdf58.datotabla = "ComprobanteNota"
+            pdf58.Detalle_v_n = "DetalleNota"
 
-            pdfcon80.dato = Label16.Text
-            pdfcon80.datocolumna = "ComprobantevNumero"
-            pdfcon80.datotabla = "ComprobanteNota"
-            pdfcon80.Detalle_v_n = "DetalleNota"
+            pdf80.dato = Label16.Text
+            pdf80.datocolumna = "ComprobantevNumero"
+            pdf80.datotabla = "ComprobanteNota"
+            pdf80.Detalle_v_n = "DetalleNota"
 
             pdfA4.dato = Label16.Text
             pdfA4.datocolumna = "ComprobantevNumero"
@@ -44,21 +44,21 @@ Partial Public Class Crearfac
         ' strings exactly, or nothing is printed.
         If CheckBox1.Checked And MetroComboBox3.Text = "Punto Venta 58mm" Then
 
-            pdfcon.mostrar()
+            pdf58.mostrar()
 
         ElseIf CheckBox1.Checked = False And MetroComboBox3.Text = "Punto Venta 58mm" Then
 
-            pdfcon.mostrar2()
+            pdf58.mostrar2()
 
         End If
 
         If CheckBox1.Checked And MetroComboBox3.Text = "Punto Venta 80mm" Then
 
-            pdfcon80.mostrar()
+            pdf80.mostrar()
 
         ElseIf CheckBox1.Checked = False And MetroComboBox3.Text = "Punto Venta 80mm" Then
 
-            pdfcon80.mostrar2()
+            pdf80.mostrar2()
 
         End If
 

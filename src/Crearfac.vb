@@ -58,8 +58,8 @@ Partial Public Class Crearfac
     ''' One instance per receipt width or page size, each created with the form whether or not that
     ''' size is ever printed.
     ''' </summary>
-    Dim pdfcon As New PDF58mm
-    Dim pdfcon80 As New PDF80mm
+    Dim pdf58 As New PDF58mm
+    Dim pdf80 As New PDF80mm
     Dim pdfA4 As New PDFA4
     Dim formulario As New Formularios
     ''' <summary>

@@ -1,6 +1,6 @@
 Public Class visualimpresionfact
-    Dim pdfcon As New PDF58mm
-    Dim pdfcon80 As New PDF80mm
+    Dim pdf58 As New PDF58mm
+    Dim pdf80 As New PDF80mm
     Dim pdfA4 As New PDFA4
     Private Sub IconButton2_Click(sender As Object, e As EventArgs) Handles IconButton2.Click
         Me.Close()
@@ -13,27 +13,27 @@ Public Class visualimpresionfact
             Return
         Else
             If Form1.RadioButton5.Checked = True Then
-                pdfcon.dato = Label3.Text
-                pdfcon.datocolumna = "ComprobantevNumero"
-                pdfcon.datotabla = "ComprobanteVenta"
-                pdfcon.Detalle_v_n = "DetalleVenta"
-                pdfcon80.dato = Label3.Text
-                pdfcon80.datocolumna = "ComprobantevNumero"
-                pdfcon80.datotabla = "ComprobanteVenta"
-                pdfcon80.Detalle_v_n = "DetalleVenta"
+                pdf58.dato = Label3.Text
+                pdf58.datocolumna = "ComprobantevNumero"
+                pdf58.datotabla = "ComprobanteVenta"
+                pdf58.Detalle_v_n = "DetalleVenta"
+                pdf80.dato = Label3.Text
+                pdf80.datocolumna = "ComprobantevNumero"
+                pdf80.datotabla = "ComprobanteVenta"
+                pdf80.Detalle_v_n = "DetalleVenta"
                 pdfA4.dato = Label3.Text
                 pdfA4.datocolumna = "ComprobantevNumero"
                 pdfA4.datotabla = "ComprobanteVenta"
                 pdfA4.Detalle_v_n = "DetalleVenta"
             ElseIf Form1.RadioButton2.Checked = True Then
-                pdfcon.dato = Label3.Text
-                pdfcon.datocolumna = "ComprobantevNumero"
-                pdfcon.datotabla = "ComprobanteNota"
-                pdfcon.Detalle_v_n = "DetalleNota"
-                pdfcon80.dato = Label3.Text
-                pdfcon80.datocolumna = "ComprobantevNumero"
-                pdfcon80.datotabla = "ComprobanteNota"
-                pdfcon80.Detalle_v_n = "DetalleNota"
+                pdf58.dato = Label3.Text
+                pdf58.datocolumna = "ComprobantevNumero"
+                pdf58.datotabla = "ComprobanteNota"
+                pdf58.Detalle_v_n = "DetalleNota"
+                pdf80.dato = Label3.Text
+                pdf80.datocolumna = "ComprobantevNumero"
+                pdf80.datotabla = "ComprobanteNota"
+                pdf80.Detalle_v_n = "DetalleNota"
                 pdfA4.dato = Label3.Text
                 pdfA4.datocolumna = "ComprobantevNumero"
                 pdfA4.datotabla = "ComprobanteNota"
@@ -41,15 +41,15 @@ Public Class visualimpresionfact
             End If
 
             If ComboBox1.Text = "Formato 58mm Impresion mini" And CheckBox1.Checked = True Then
-                pdfcon.mostrar()
+                pdf58.mostrar()
             ElseIf ComboBox1.Text = "Formato 80mm Impresion mini standar" And CheckBox1.Checked = True Then
-                pdfcon80.mostrar()
+                pdf80.mostrar()
             ElseIf ComboBox1.Text = "Formato A4" And CheckBox1.Checked = True Then
                 pdfA4.mostrar()
             ElseIf ComboBox1.Text = "Formato 58mm Impresion mini" And CheckBox1.Checked = False Then
-                pdfcon.mostrar2()
+                pdf58.mostrar2()
             ElseIf ComboBox1.Text = "Formato 80mm Impresion mini standar" And CheckBox1.Checked = False Then
-                pdfcon80.mostrar2()
+                pdf80.mostrar2()
             ElseIf ComboBox1.Text = "Formato A4" And CheckBox1.Checked = False Then
                 pdfA4.mostrar2()
             End If
