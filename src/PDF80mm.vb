@@ -129,13 +129,13 @@ Public Class PDF80mm
         Dim sub_factura0 As String = conexion.dr.Item("ComprobantevSubtotal0").ToString
         Dim iva_factura As String = conexion.dr.Item("ComprobantevIvatotal").ToString
         Dim total_factura As String = conexion.dr.Item("ComprobantevTotal").ToString
-        Dim cod_sri As String = conexion.dr.Item("Docsri").ToString
+        Dim claveAcceso As String = conexion.dr.Item("Docsri").ToString
 
-        ' AC_parte1 must be cut before cod_sri is shortened on the next line. The access key
-        ' prints as two lines of up to 25 characters: characters 26 to 50 here, 1 to 25 below. A
-        ' key of 25 characters or fewer leaves this part empty.
-        Dim AC_parte1 As String = Mid(cod_sri, 26, 25)
-        cod_sri = Mid(cod_sri, 1, 25)
+        ' claveAcceso2 must be cut before claveAcceso is shortened on the next line. The access
+        ' key prints as two lines of up to 25 characters: characters 26 to 50 here, 1 to 25 below.
+        ' A key of 25 characters or fewer leaves this part empty.
+        Dim claveAcceso2 As String = Mid(claveAcceso, 26, 25)
+        claveAcceso = Mid(claveAcceso, 1, 25)
         Dim ComprobantevId As String = conexion.dr.Item("ComprobantevId")
 
         ' The same Conexion object is reused for each lookup, so it is closed before the next
@@ -332,9 +332,9 @@ Public Class PDF80mm
 
         ' 40 + 190 = 230 is the right edge for both access-key lines.
         px = px + 190
-        e.Graphics.DrawString(cod_sri, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, px, py, formato) 'numero autorizacion
+        e.Graphics.DrawString(claveAcceso, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, px, py, formato) 'numero autorizacion
         py = py + 15
-        e.Graphics.DrawString(AC_parte1, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, px, py, formato) 'numero autorizacion2
+        e.Graphics.DrawString(claveAcceso2, New Font("Arial", 9, FontStyle.Regular), Brushes.Black, px, py, formato) 'numero autorizacion2
 
         py = py + 20
         px = px + 20
